@@ -1,0 +1,56 @@
+Partial Class f77PlanoCapDetalhe
+    Inherits VBLibrary.VB6Form
+
+    Public WithEvents Picture1 As VBLibrary.VB6PictureBox
+    Public WithEvents Label38 As VBLibrary.VB6Label
+    Public WithEvents Label37 As VBLibrary.VB6Label
+    Public WithEvents cmdDados As VBLibrary.VB6CommandButton
+    Public WithEvents cbTpPess As VBLibrary.VB6ComboBox
+    Public WithEvents cbFilial As VBLibrary.VB6ComboBox
+    Public WithEvents SSTab3 As VBLibrary.VB6SSTab
+    Public WithEvents SSTab3_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents TVPlanos As VBLibrary.VB6TreeView
+    Public WithEvents txMatric As VBLibrary.VB6TextBox
+    Public WithEvents cmdPList_001 As VBLibrary.VB6CommandButton
+    Public WithEvents Label2 As VBLibrary.VB6Label
+    Public WithEvents lblNome As VBLibrary.VB6Label
+    Public WithEvents SSTab3_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents cmdDesmTodos As VBLibrary.VB6CommandButton
+    Public WithEvents cmdSelTodos As VBLibrary.VB6CommandButton
+    Public WithEvents frRegistra As VBLibrary.VB6Frame
+    Public WithEvents cmdRegistra As VBLibrary.VB6CommandButton
+    Public WithEvents txCodEvento As VBLibrary.VB6TextBox
+    Public WithEvents cmdPList_012 As VBLibrary.VB6CommandButton
+    Public WithEvents txCodCurso As VBLibrary.VB6TextBox
+    Public WithEvents cmdPList_013 As VBLibrary.VB6CommandButton
+    Public WithEvents Label29 As VBLibrary.VB6Label
+    Public WithEvents Label30 As VBLibrary.VB6Label
+    Public WithEvents Label31 As VBLibrary.VB6Label
+    Public WithEvents cmdProxBloco As VBLibrary.VB6CommandButton
+    Public WithEvents cmdRestaura As VBLibrary.VB6CommandButton
+    Public WithEvents chkOrdem As VBLibrary.VB6CheckBox
+    Public WithEvents txTamBloco As VBLibrary.VB6TextBox
+    Public WithEvents List2 As VBLibrary.VB6ListBox
+    Public WithEvents lblArgum As VBLibrary.VB6Label
+    Public WithEvents Label24 As VBLibrary.VB6Label
+    Public WithEvents SSTab3_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents Label25 As VBLibrary.VB6Label
+    Public WithEvents lblArgumVerif As VBLibrary.VB6Label
+    Public WithEvents Label27 As VBLibrary.VB6Label
+    Public WithEvents List3 As VBLibrary.VB6CheckedListBox
+    Public WithEvents cmdProxBlocoVerif As VBLibrary.VB6CommandButton
+    Public WithEvents cmdResturaVerif As VBLibrary.VB6CommandButton
+    Public WithEvents txTamBlocoVerif As VBLibrary.VB6TextBox
+    Public WithEvents optVerif_000 As VBLibrary.VB6OptionButton
+    Public WithEvents optVerif_001 As VBLibrary.VB6OptionButton
+    Public WithEvents txeDataVerif As VBLibrary.VB6MaskEdBox
+    Public WithEvents cmdImpVerif As VBLibrary.VB6CommandButton
+    Public WithEvents optVerif_002 As VBLibrary.VB6OptionButton
+    Public WithEvents cmdDemitidos As VBLibrary.VB6CommandButton
+    Public WithEvents chkOrdemVerif As VBLibrary.VB6CheckBox
+    Public WithEvents cbEmpresa As VBLibrary.VB6ComboBox
+    Public WithEvents SSTab1 As VBLibrary.VB6SSTab
+    Public WithEvents SSTab1_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents cmdExcluiColab As VBLibrary.VB6CommandButton
+    Public WithEvents cmdIncluiHabil As VBLibrary.VB6CommandButton
+End Class

@@ -1,0 +1,65 @@
+Partial Friend Class f77PlanoCapDetalhe
+    Inherits VBLibrary.VB6Form
+#Region "VB6 Auto-Generated Code"
+    Public WithEvents cmdIncluiColab As VBLibrary.VB6CommandButton
+    Public WithEvents cmdExcluiHabil As VBLibrary.VB6CommandButton
+    Public WithEvents frHabil As VBLibrary.VB6Frame
+    Public WithEvents cbPrioridade As VBLibrary.VB6ComboBox
+    Public WithEvents txCodHabil As VBLibrary.VB6TextBox
+    Public WithEvents cmdPList_002 As VBLibrary.VB6CommandButton
+    Public WithEvents Label28 As VBLibrary.VB6Label
+    Public WithEvents Label3 As VBLibrary.VB6Label
+    Public WithEvents lblHabil As VBLibrary.VB6Label
+    Public WithEvents lblLotPlano As VBLibrary.VB6Label
+    Public WithEvents lblMODO As VBLibrary.VB6Label
+    Public WithEvents SSTab1_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents Label11 As VBLibrary.VB6Label
+    Public WithEvents lblSelCargo As VBLibrary.VB6Label
+    Public WithEvents Label14 As VBLibrary.VB6Label
+    Public WithEvents lblLotacao As VBLibrary.VB6Label
+    Public WithEvents Line1 As VBLibrary.VB6Line
+    Public WithEvents Label20 As VBLibrary.VB6Label
+    Public WithEvents optSelecao_001 As VBLibrary.VB6OptionButton
+    Public WithEvents optSelecao_002 As VBLibrary.VB6OptionButton
+    Public WithEvents txSelCodCargo As VBLibrary.VB6TextBox
+    Public WithEvents cmdPList_003 As VBLibrary.VB6CommandButton
+    Public WithEvents txCodLotacao As VBLibrary.VB6TextBox
+    Public WithEvents cmdPList_004 As VBLibrary.VB6CommandButton
+    Public WithEvents chkPlanoAcomp As VBLibrary.VB6CheckBox
+    Public WithEvents optSelecao_000 As VBLibrary.VB6OptionButton
+    Public WithEvents SSTab1_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents Label9 As VBLibrary.VB6Label
+    Public WithEvents List4 As VBLibrary.VB6CheckedListBox
+    Public WithEvents List1 As VBLibrary.VB6CheckedListBox
+    Public WithEvents cmdGera As VBLibrary.VB6CommandButton
+    Public WithEvents cmdPList_005 As VBLibrary.VB6CommandButton
+    Public WithEvents SSTab2 As VBLibrary.VB6SSTab
+    Public WithEvents SSTab2_TabPage0 As System.Windows.Forms.TabPage
+    Public WithEvents chkGapAceito As VBLibrary.VB6CheckBox
+    Public WithEvents txCodCargo As VBLibrary.VB6TextBox
+    Public WithEvents cmdPList_000 As VBLibrary.VB6CommandButton
+    Public WithEvents chkHabilCargo As VBLibrary.VB6CheckBox
+    Public WithEvents Label39 As VBLibrary.VB6Label
+    Public WithEvents Label1 As VBLibrary.VB6Label
+    Public WithEvents lblCargo As VBLibrary.VB6Label
+    Public WithEvents SSTab2_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents lblLotacInicial As VBLibrary.VB6Label
+    Public WithEvents Label16 As VBLibrary.VB6Label
+    Public WithEvents lblLotacFinal As VBLibrary.VB6Label
+    Public WithEvents Label17 As VBLibrary.VB6Label
+    Public WithEvents txLotacI As VBLibrary.VB6TextBox
+    Public WithEvents cmdPList_006 As VBLibrary.VB6CommandButton
+    Public WithEvents txLotacF As VBLibrary.VB6TextBox
+    Public WithEvents cmdPList_007 As VBLibrary.VB6CommandButton
+    Public WithEvents SSTab2_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents Label26 As VBLibrary.VB6Label
+    Public WithEvents SSTab2_TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents lblCursoCargo As VBLibrary.VB6Label
+    Public WithEvents Label32 As VBLibrary.VB6Label
+    Public WithEvents Label33 As VBLibrary.VB6Label
+    Public WithEvents Label34 As VBLibrary.VB6Label
+    Public WithEvents Label35 As VBLibrary.VB6Label
+    Public WithEvents Label36 As VBLibrary.VB6Label
+    Public WithEvents txeDtVctoCurso As VBLibrary.VB6MaskEdBox
+#End Region
+End Class

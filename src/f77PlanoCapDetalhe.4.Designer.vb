@@ -1,0 +1,67 @@
+Partial Friend Class f77PlanoCapDetalhe
+    Inherits VBLibrary.VB6Form
+#Region "Windows Form Designer generated code "
+    Public WithEvents cmdPList_014 As VBLibrary.VB6CommandButton
+    Public WithEvents txCodCursoCargo As VBLibrary.VB6TextBox
+    Public WithEvents chkVerifVctoCurso As VBLibrary.VB6CheckBox
+    Public WithEvents txMesesVcto As VBLibrary.VB6TextBox
+    Public WithEvents chkGrpCurso As VBLibrary.VB6CheckBox
+    Public WithEvents SSTab1_TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents lblNroColab As VBLibrary.VB6Label
+    Public WithEvents Label7 As VBLibrary.VB6Label
+    Public WithEvents lblTitOrcam As VBLibrary.VB6Label
+    Public WithEvents lblOrcado As VBLibrary.VB6Label
+    Public WithEvents lblQHEstimada As VBLibrary.VB6Label
+    Public WithEvents lblAtivRealizada As VBLibrary.VB6Label
+    Public WithEvents Label8 As VBLibrary.VB6Label
+    Public WithEvents lblSaldo As VBLibrary.VB6Label
+    Public WithEvents lblInvest As VBLibrary.VB6Label
+    Public WithEvents lblTitInvest As VBLibrary.VB6Label
+    Public WithEvents Label12 As VBLibrary.VB6Label
+    Public WithEvents lblPercRealiz As VBLibrary.VB6Label
+    Public WithEvents lblNroHabilidades As VBLibrary.VB6Label
+    Public WithEvents Label13 As VBLibrary.VB6Label
+    Public WithEvents Label10 As VBLibrary.VB6Label
+    Public WithEvents Label4 As VBLibrary.VB6Label
+    Public WithEvents lblColabTreinados As VBLibrary.VB6Label
+    Public WithEvents Label15 As VBLibrary.VB6Label
+    Public WithEvents lblQHRealizada As VBLibrary.VB6Label
+    Public WithEvents cmdValores As VBLibrary.VB6CommandButton
+    Public WithEvents SSTab1_TabPage4 As System.Windows.Forms.TabPage
+    Public WithEvents lblLotLimp As VBLibrary.VB6Label
+    Public WithEvents Label21 As VBLibrary.VB6Label
+    Public WithEvents lblCargoLimp As VBLibrary.VB6Label
+    Public WithEvents Label23 As VBLibrary.VB6Label
+    Public WithEvents lblHCFinal As VBLibrary.VB6Label
+    Public WithEvents lblHCInicial As VBLibrary.VB6Label
+    Public WithEvents Label19 As VBLibrary.VB6Label
+    Public WithEvents Label18 As VBLibrary.VB6Label
+    Public WithEvents Label22 As VBLibrary.VB6Label
+    Public WithEvents Line2 As VBLibrary.VB6Line
+    Public WithEvents Line3 As VBLibrary.VB6Line
+    Public WithEvents optLimpeza_001 As VBLibrary.VB6OptionButton
+    Public WithEvents optLimpeza_002 As VBLibrary.VB6OptionButton
+    Public WithEvents cmdPList_010 As VBLibrary.VB6CommandButton
+    Public WithEvents txCdLotacLimp As VBLibrary.VB6TextBox
+    Public WithEvents cmdPList_011 As VBLibrary.VB6CommandButton
+    Public WithEvents txCdCargoLimp As VBLibrary.VB6TextBox
+    Public WithEvents cmdLimpa As VBLibrary.VB6CommandButton
+    Public WithEvents optLimpeza_000 As VBLibrary.VB6OptionButton
+    Public WithEvents cmdPList_009 As VBLibrary.VB6CommandButton
+    Public WithEvents cmdPList_008 As VBLibrary.VB6CommandButton
+    Public WithEvents txHCFinal As VBLibrary.VB6TextBox
+    Public WithEvents txHCInicial As VBLibrary.VB6TextBox
+    Public WithEvents stBar As VBLibrary.VB6StatusBar
+    Public WithEvents PL1 As CRPLst80.PL
+    Public WithEvents CRTBAR1 As CRToolBar80.CRTBAR
+    Public WithEvents Label6 As VBLibrary.VB6Label
+    Public WithEvents Label5 As VBLibrary.VB6Label
+    Public WithEvents stBar_Control As System.Windows.Forms.StatusStrip
+    Public WithEvents stBar_Panel1 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents stBar_Panel2 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents stBar_Panel3 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents stBar_Panel4 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents stBar_Panel5 As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents stBar_Panel6 As System.Windows.Forms.ToolStripStatusLabel
+#End Region 
+End Class
