@@ -1,0 +1,1 @@
+-- The program's tables (MariaDB). Filled by the ADODB/schema issue.

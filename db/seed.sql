@@ -1,0 +1,1 @@
+-- The rows the start needs: one company and its descriptor, one user.

@@ -1,0 +1,97 @@
+Imports System.Collections.Concurrent
+Imports System.Threading
+Imports System.Windows.Forms
+
+''' <summary>
+''' Runs test code on one Windows Forms thread, as the program runs (Mono's X11 driver keeps one
+''' message queue per thread), and answers the modal screens and message boxes that the code under
+''' test opens, from a timer that ticks inside their message loops.
+''' </summary>
+Public Module UI
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private UiThread As Thread
+
+    ''' <summary>Runs body on the UI thread and waits; an exception in body is thrown here.</summary>
+    Public Sub Run(ByVal body As Action)
+        If UiThread Is Nothing Then
+            UiThread = New Thread(Sub()
+                                      For Each a In Work.GetConsumingEnumerable()
+                                          a()
+                                      Next
+                                  End Sub)
+            UiThread.IsBackground = True
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.Start()
+        End If
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim(False)
+            Work.Add(Sub()
+                         Try
+                             body()
+                             Application.DoEvents()
+                         Catch ex As Exception
+                             failure = ex
+                         Finally
+                             Handlers.Clear()
+                             Ticker.Stop()
+                             done.Set()
+                         End Try
+                     End Sub)
+            If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI work did not end")
+        End Using
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>Lets the UI thread handle what is waiting (paint, focus, timers).</summary>
+    Public Sub Pump()
+        For i = 1 To 3
+            Application.DoEvents()
+        Next
+    End Sub
+
+    ' --- answering modal screens and message boxes ---
+    Private ReadOnly Handlers As New List(Of Func(Of Form, Boolean))
+    Private WithEvents Ticker As New Windows.Forms.Timer With {.Interval = 50}
+    ''' <summary>The texts of the message boxes answered so far (caption | text).</summary>
+    Public ReadOnly Messages As New List(Of String)
+
+    ''' <summary>When a form of type T is shown (modal or not), runs act on it once.</summary>
+    Public Sub OnShown(Of T As Form)(ByVal act As Action(Of T))
+        Handlers.Add(Function(f)
+                         If TypeOf f Is T AndAlso f.Visible Then
+                             act(DirectCast(f, T))
+                             Return True
+                         End If
+                         Return False
+                     End Function)
+        Ticker.Start()
+    End Sub
+
+    ''' <summary>Answers the next message box with the given result and records its text.</summary>
+    Public Sub AnswerMsgBox(ByVal result As DialogResult)
+        Handlers.Add(Function(f)
+                         If f.GetType().FullName <> "System.Windows.Forms.MessageBox+MessageBoxForm" OrElse Not f.Visible Then Return False
+                         Messages.Add(f.Text & " | " & MessageText(f))
+                         f.DialogResult = result
+                         Return True
+                     End Function)
+        Ticker.Start()
+    End Sub
+
+    ''' <summary>The text shown by a Mono message box form.</summary>
+    Public Function MessageText(ByVal f As Form) As String
+        Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(fi Is Nothing, "", CStr(fi.GetValue(f)))
+    End Function
+
+    Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
+        If Handlers.Count = 0 Then Ticker.Stop() : Return
+        Dim open = Application.OpenForms.Cast(Of Form)().ToList()
+        For Each f In open
+            If Handlers.Count > 0 AndAlso Handlers(0)(f) Then
+                Handlers.RemoveAt(0)
+                Exit For
+            End If
+        Next
+    End Sub
+End Module

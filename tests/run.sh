@@ -1,0 +1,10 @@
+#!/usr/bin/env bash
+# Builds the program, the stubs and the tests, then runs the tests under Mono and Xvfb.
+# MariaDB must be running with the database loaded (db/server.sh start does both).
+# Extra arguments go to xunit.console (for example: -class NorlaVia.Tests.StartTests).
+set -euo pipefail
+cd "$(dirname "$0")/.."
+dotnet build tests/NorlaVia.Tests.vbproj -nologo -v q -clp:ErrorsOnly
+runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+export MONO_IOMAP=all
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/NorlaVia.Tests.dll -noshadow -parallel none "$@"
