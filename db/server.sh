@@ -4,10 +4,10 @@
 #   db/server.sh start     start the server (and load the database when absent)
 #   db/server.sh reload    drop the database and load schema.sql and seed.sql again
 #   db/server.sh stop      stop the server this script started
-# Port, database, user and password come from src/NorlaVia.ini.
+# Port, database, user and password come from src/NorlaVia.ini (or the file NORLAVIA_INI names).
 set -euo pipefail
 here=$(cd "$(dirname "$0")" && pwd)
-ini="$here/../src/NorlaVia.ini"
+ini=${NORLAVIA_INI:-$here/../src/NorlaVia.ini}
 setting() { sed -n "s/^$1=//p" "$ini" | tr -d '\r' | head -n1; }
 PORT=$(setting Porta); DB=$(setting BancoDados); DBUSER=$(setting Usuario); DBPASS=$(setting Senha)
 DATADIR=${NORLAVIA_DB_DIR:-/tmp/norlavia-mariadb}
@@ -39,6 +39,7 @@ load() {
     CREATE USER IF NOT EXISTS '$DBUSER'@'localhost' IDENTIFIED BY '$DBPASS';
     GRANT ALL ON \`$DB\`.* TO '$DBUSER'@'127.0.0.1'; GRANT ALL ON \`$DB\`.* TO '$DBUSER'@'localhost';"
   client "$DB" < "$here/schema.sql"
+  for f in "$here"/schema_*.sql; do [ -f "$f" ] && client "$DB" < "$f"; done
   client "$DB" < "$here/seed.sql"
 }
 
