@@ -11,5 +11,6 @@ Public Class HarnessTests
                End Sub)
         Assert.Equal(MsgBoxResult.No, r)
         Assert.Contains("Titulo | pergunta", UI.Messages)
+        UI.Run(Sub() Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(f) f.Text = "UI"))
     End Sub
 End Class

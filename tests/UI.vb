@@ -1,42 +1,50 @@
-Imports System.Collections.Concurrent
 Imports System.Threading
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Runs test code on one Windows Forms thread, as the program runs (Mono's X11 driver keeps one
-''' message queue per thread), and answers the modal screens and message boxes that the code under
-''' test opens, from a timer that ticks inside their message loops.
+''' Runs test code on one Windows Forms thread inside its message loop, as the program runs (Mono's
+''' X11 driver keeps one message queue per thread), and answers the modal screens and message boxes
+''' that the code under test opens, from a timer that ticks inside their message loops.
 ''' </summary>
 Public Module UI
-    Private ReadOnly Work As New BlockingCollection(Of Action)
-    Private UiThread As Thread
+    ' A hidden form, so that the program's main window is never the only open form here (the
+    ' program's own start runs the message loop when it is).
+    Private Marshal As Form
 
-    ''' <summary>Runs body on the UI thread and waits; an exception in body is thrown here.</summary>
+    ''' <summary>
+    ''' Runs body on the UI thread, inside its message loop (Application.MessageLoop is True, as in
+    ''' the running program), and waits; an exception in body is thrown here.
+    ''' </summary>
     Public Sub Run(ByVal body As Action)
-        If UiThread Is Nothing Then
-            UiThread = New Thread(Sub()
-                                      For Each a In Work.GetConsumingEnumerable()
-                                          a()
-                                      Next
-                                  End Sub)
-            UiThread.IsBackground = True
-            UiThread.SetApartmentState(ApartmentState.STA)
-            UiThread.Start()
+        If Marshal Is Nothing Then
+            Using ready As New ManualResetEventSlim(False)
+                Dim t As New Thread(Sub()
+                                        Marshal = New Form With {.ShowInTaskbar = False, .Text = "UI", .FormBorderStyle = FormBorderStyle.None,
+                                            .StartPosition = FormStartPosition.Manual, .Location = New Drawing.Point(-2000, -2000), .Size = New Drawing.Size(1, 1)}
+                                        Marshal.Show()
+                                        ready.Set()
+                                        Application.Run(New ApplicationContext())
+                                    End Sub)
+                t.IsBackground = True
+                t.SetApartmentState(ApartmentState.STA)
+                t.Start()
+                ready.Wait()
+            End Using
         End If
         Dim failure As Exception = Nothing
         Using done As New ManualResetEventSlim(False)
-            Work.Add(Sub()
-                         Try
-                             body()
-                             Application.DoEvents()
-                         Catch ex As Exception
-                             failure = ex
-                         Finally
-                             Handlers.Clear()
-                             Ticker.Stop()
-                             done.Set()
-                         End Try
-                     End Sub)
+            Marshal.BeginInvoke(New MethodInvoker(Sub()
+                                                       Try
+                                                           body()
+                                                           Pump()
+                                                       Catch ex As Exception
+                                                           failure = ex
+                                                       Finally
+                                                           Handlers.Clear()
+                                                           Ticker.Stop()
+                                                           done.Set()
+                                                       End Try
+                                                   End Sub))
             If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI work did not end")
         End Using
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
