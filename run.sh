@@ -11,4 +11,6 @@ if [ ! -f "$exe" ]; then
   exit 1
 fi
 export MONO_IOMAP=all
+# The program was written for Brazilian regional settings (dates dd/mm/yyyy, decimal comma).
+export LANG=pt_BR.UTF-8 LC_ALL=pt_BR.UTF-8
 if [ -n "${DISPLAY:-}" ]; then mono "$exe" "$@"; else xvfb-run -a mono "$exe" "$@"; fi
