@@ -21,6 +21,19 @@ Namespace CRRelMgr80
         Public Property Formulas As Collection
     End Class
 
+    ''' <summary>The plain preview window: the text written for the report.</summary>
+    Public Class Visualizacao
+        Inherits Form
+
+        Public ReadOnly Texto As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both,
+                                                   .WordWrap = False, .Dock = DockStyle.Fill}
+
+        Public Sub New()
+            Width = 700 : Height = 500
+            Controls.Add(Texto)
+        End Sub
+    End Class
+
     Public Class CRGerenciadorRelatorios
         ''' <summary>Selection formula and formulas (by index) of the main report or of one subreport.</summary>
         Private Class Parte
@@ -107,9 +120,8 @@ Namespace CRRelMgr80
                 CodErro = 75 : MsgErro = ex.Message
                 Return False
             End Try
-            Dim janela As New Form With {.Text = If(WindowTitle = "", Path.GetFileName(ReportFileName), WindowTitle), .Width = 700, .Height = 500}
-            janela.Controls.Add(New TextBox With {.Name = "txRelatorio", .Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both,
-                                                  .WordWrap = False, .Dock = DockStyle.Fill, .Text = texto.ToString()})
+            Dim janela As New Visualizacao With {.Text = If(WindowTitle = "", Path.GetFileName(ReportFileName), WindowTitle)}
+            janela.Texto.Text = texto.ToString()
             janela.Show()
             Return True
         End Function
