@@ -9,7 +9,8 @@ Namespace CRToolBar80
     ''' <summary>
     ''' A button of the bar. The value is its place in the bar counting the gaps between groups
     ''' (2, 8, 11): SAI 1, INCLUI 3, EDITA 4, EXCLUI 5, SALVA 6, CANCELA 7, IMPRIME 10 — the numbers
-    ''' the screens pass themselves (fRecursos, fLocalGuia, fPlanoCapCusto). Place 9 has no button.
+    ''' the screens pass themselves (fRecursos, fLocalGuia, fPlanoCapCusto) — then ORDCOD 12 and
+    ''' ORDNOME 13. Place 9 has no button: no screen handles a key for it.
     ''' Each screen names the buttons its own way; the name is the button its calls act as.
     ''' </summary>
     Public Enum crEnumTBBotoes
