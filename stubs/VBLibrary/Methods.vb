@@ -9,10 +9,11 @@ Imports System.Windows.Forms
 
 Namespace VBLibrary
     Public Module VB6Methods
-        ''' <summary>VB6 Load of the main window: shows it and, when no message loop runs yet,
-        ''' runs one until it closes.</summary>
+        ''' <summary>VB6 Load of the main window: shows it and, when it is the only form (no message
+        ''' loop runs yet: the program's start), runs the loop until it closes. Mono clears
+        ''' Application.MessageLoop after any modal dialog, so the open forms tell instead.</summary>
         Public Sub Load6(ByVal Form As VB6Form)
-            If Application.MessageLoop Then Form.Show() Else Application.Run(Form)
+            If Application.OpenForms.Count > 0 Then Form.Show() Else Application.Run(Form)
         End Sub
 
         ''' <summary>VB6 Unload: QueryUnload (vbFormCode), then Unload; unless one cancels, the form
