@@ -1,0 +1,43 @@
+' Replaces the shared pieces of the VB6 support library's ActiveX controls (VBLibrary): the
+' VB6Control and VB6Component types the code casts to, and VB6's indexed properties
+' (grid.ColWidth(c) = w, tab.TabEnabled(t) = False, bar.Panels(n).Text).
+Imports System.Windows.Forms
+
+Namespace VBLibrary
+    ''' <summary>A VB6 control seen through CType(x, VB6Control): its height in twips.</summary>
+    Public Interface VB6Control
+        ReadOnly Property Height As Integer
+    End Interface
+
+    ''' <summary>A VB6 control with no window of its own (common dialog, image list), placed on a form.</summary>
+    Public Interface VB6Component
+        Property Name As String
+        Property Name6 As String
+        Property ParentForm As Form
+    End Interface
+
+    ''' <summary>A VB6 property with an index, read and written through its owner.</summary>
+    Public NotInheritable Class VB6IndexedProperty(Of T)
+        Private ReadOnly getter As Func(Of Integer, T)
+        Private ReadOnly setter As Action(Of Integer, T)
+
+        Friend Sub New(ByVal getter As Func(Of Integer, T), Optional ByVal setter As Action(Of Integer, T) = Nothing)
+            Me.getter = getter
+            Me.setter = setter
+        End Sub
+
+        Default Public Property Item(ByVal Index As Integer) As T
+            Get
+                Return getter(Index)
+            End Get
+            Set(ByVal value As T)
+                setter(Index, value)
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>VB6 measures controls in twips: 15 to a pixel on a 96 dpi screen.</summary>
+    Friend Module BTwips
+        Friend Const PerPixel As Integer = 15
+    End Module
+End Namespace
