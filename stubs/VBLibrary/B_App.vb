@@ -38,7 +38,7 @@ Namespace VBLibrary
                 ' which program they run.
                 If Not Directory.Exists("/proc") Then Return False
                 Dim exe = Path.GetFileName(program.Location)
-                Return Process.GetProcesses().Any(Function(p) p.Id <> mine.Id AndAlso Runs(p.Id, exe))
+                Return Process.GetProcesses().Any(Function(p) p.Id <> mine.Id AndAlso p.ProcessName.StartsWith("mono") AndAlso Runs(p.Id, exe))
             End Get
         End Property
 

@@ -49,9 +49,12 @@ Namespace VBLibrary
                 Return mToolStrip
             End Get
             Set(ByVal value As ToolStrip)
-                If mToolStrip IsNot Nothing Then RemoveHandler mToolStrip.ItemClicked, AddressOf OnItemClicked
                 mToolStrip = value
-                If value IsNot Nothing Then AddHandler value.ItemClicked, AddressOf OnItemClicked
+                For Each item As ToolStripItem In value.Items
+                    AddHandler item.Click, AddressOf OnButtonClick
+                Next
+                ' The designer fills the strip after handing it over.
+                AddHandler value.ItemAdded, Sub(sender, e) AddHandler e.Item.Click, AddressOf OnButtonClick
             End Set
         End Property
 
@@ -61,9 +64,10 @@ Namespace VBLibrary
         Public Property ButtonHeight As Single
         Public Property ButtonWidth As Single
 
-        Private Sub OnItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs)
-            If TypeOf e.ClickedItem Is ToolStripSeparator Then Return
-            Using button As New VB6Button With {.Key = KeyOf(e.ClickedItem), .Text = e.ClickedItem.Text}
+        Private Sub OnButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+            Dim item = DirectCast(sender, ToolStripItem)
+            If TypeOf item Is ToolStripSeparator Then Return
+            Using button As New VB6Button With {.Key = KeyOf(item), .Text = item.Text}
                 RaiseEvent ButtonClick(button)
             End Using
         End Sub

@@ -75,9 +75,11 @@ Namespace VBLibrary
             Focus()
         End Sub
 
+        ''' <summary>Change follows every change of the text once the box is on its form (the designer's
+        ''' settings, made before, raise none).</summary>
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             MyBase.OnTextChanged(e)
-            RaiseEvent Change()
+            If FindForm() IsNot Nothing Then RaiseEvent Change()
         End Sub
 
         ''' <summary>VB6 hands the key code and the Shift (1), Ctrl (2) and Alt (4) keys; a handler that

@@ -140,6 +140,7 @@ Namespace VBLibrary
         Private mImageList As VB6ImageList
         Private mStyle As MSComctlLib.TreeStyleConstants = MSComctlLib.TreeStyleConstants.tvwTreelinesPlusMinusPictureText
         Private mIndentation As Single
+        Private handlingKey As Boolean
 
         ''' <summary>Raised when the user picks a node with the mouse or the keyboard (not when code sets SelectedItem).</summary>
         Public Event NodeClick(ByVal Node As VB6Node)
@@ -224,9 +225,19 @@ Namespace VBLibrary
             End If
         End Sub
 
+        ''' <summary>Under Mono a node picked with the keys comes with no action: the key being handled tells.</summary>
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            handlingKey = True
+            Try
+                MyBase.OnKeyDown(e)
+            Finally
+                handlingKey = False
+            End Try
+        End Sub
+
         Protected Overrides Sub OnAfterSelect(ByVal e As TreeViewEventArgs)
             MyBase.OnAfterSelect(e)
-            If e.Action = TreeViewAction.ByKeyboard Then RaiseEvent NodeClick(TryCast(e.Node, VB6Node))
+            If e.Action = TreeViewAction.ByKeyboard OrElse handlingKey Then RaiseEvent NodeClick(TryCast(e.Node, VB6Node))
         End Sub
 
         Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
