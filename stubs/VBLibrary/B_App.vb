@@ -1,6 +1,6 @@
 ' Replaces VB6's App and Screen objects (VBLibrary.VB6App, VB6Screen, handed out by
 ' VisualBasic6_Support.App6 and Screen6): the program's version and help file, whether another
-' copy of it is running, the application's wait cursor and the screen's size in twips.
+' copy of it is running, the application's wait cursor and the screen's size.
 Imports System.Diagnostics
 Imports System.IO
 Imports System.Reflection
@@ -70,16 +70,17 @@ Namespace VBLibrary
             End Set
         End Property
 
-        ''' <summary>Width of the screen in twips, the unit of the forms' Left, Top, Width and Height.</summary>
+        ''' <summary>Width of the screen in pixels, the unit of the forms' Left, Top, Width and Height
+        ''' that the code centres against it.</summary>
         Public ReadOnly Property Width As Integer
             Get
-                Return Screen.PrimaryScreen.Bounds.Width * BTwips.PerPixel
+                Return Screen.PrimaryScreen.Bounds.Width
             End Get
         End Property
 
         Public ReadOnly Property Height As Integer
             Get
-                Return Screen.PrimaryScreen.Bounds.Height * BTwips.PerPixel
+                Return Screen.PrimaryScreen.Bounds.Height
             End Get
         End Property
     End Class
