@@ -82,6 +82,7 @@ Namespace VBLibrary
         Private mGridLinesFixed As MSFlexGridLib.GridLineSettings = CType(1, MSFlexGridLib.GridLineSettings)
         Private ReadOnly vBar As New VScrollBar With {.Visible = False, .Dock = DockStyle.Right}
         Private ReadOnly hBar As New HScrollBar With {.Visible = False, .Dock = DockStyle.Bottom}
+        Private resizing As Integer = -1   ' the column whose edge is being dragged
 
         Public Event DblClick()
         Public Shadows Event KeyPress(ByRef KeyAscii As Short)
@@ -611,13 +612,40 @@ Namespace VBLibrary
         ''' <summary>A click on a cell makes it current (its whole row when selecting by row); Click follows.</summary>
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             Focus()
+            resizing = BorderAt(e.Location)
             Dim r, c As Integer
-            If HitTest(e.Location, r, c) AndAlso r >= mFixedRows Then
+            If resizing < 0 AndAlso HitTest(e.Location, r, c) AndAlso r >= mFixedRows Then
                 If c < mFixedCols Then c = Math.Min(mFixedCols, mCols - 1)
                 SelectCell(r, c)
             End If
             MyBase.OnMouseDown(e)
         End Sub
+
+        ''' <summary>With AllowUserResizing, dragging the right edge of a column in the fixed rows sizes it.</summary>
+        Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
+            If resizing >= 0 Then
+                widths(resizing) = Math.Max(0, e.X - CellBounds(0, resizing).Left)
+                Changed()
+            End If
+            Cursor = If(resizing >= 0 OrElse BorderAt(e.Location) >= 0, Cursors.VSplit, Cursors.Default)
+            MyBase.OnMouseMove(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+            resizing = -1
+            MyBase.OnMouseUp(e)
+        End Sub
+
+        ''' <summary>The column whose right edge, in a fixed row, is under the pointer; -1 if none.</summary>
+        Private Function BorderAt(ByVal p As Point) As Integer
+            If (AllowUserResizing And MSFlexGridLib.AllowUserResizeSettings.flexResizeColumns) = 0 OrElse p.Y >= mFixedRows * RowHeight Then Return -1
+            Dim x = 0
+            For Each c In ShownCols()
+                x += widths(c)
+                If Math.Abs(p.X - x) <= 2 Then Return c
+            Next
+            Return -1
+        End Function
 
         Private Sub SelectCell(ByVal r As Integer, ByVal c As Integer)
             mRow = r
