@@ -5,17 +5,12 @@ Namespace CRControls
     Friend Module Consulta
         ''' <summary>Runs texto on cn with one "?" per value; a query returns its rows.</summary>
         Friend Function Executa(ByVal cn As ADODB.Connection, ByVal texto As String, ByVal ParamArray valores() As Object) As ADODB.Recordset
-            ' ADODB.Command and its enums are taken by name, so that this folder builds against the
-            ' ADODB part before and after its Command is there.
-            Dim asm As Reflection.Assembly = GetType(ADODB.Connection).Assembly
-            Dim cmd As Object = Activator.CreateInstance(asm.GetType("ADODB.Command", True))
-            Dim tipo As Object = [Enum].Parse(asm.GetType("ADODB.DataTypeEnum", True), "adVarChar")
-            Dim direcao As Object = [Enum].Parse(asm.GetType("ADODB.ParameterDirectionEnum", True), "adParamInput")
+            Dim cmd As New ADODB.Command
             cmd.ActiveConnection = cn
             cmd.CommandText = texto
             For Each v As Object In valores
                 Dim s As String = CStr(v)
-                cmd.Parameters.Append(cmd.CreateParameter("p", tipo, direcao, Math.Max(1, Len(s)), s))
+                cmd.Parameters.Append(cmd.CreateParameter("p", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Len(s)), s))
             Next
             Return cmd.Execute()
         End Function
