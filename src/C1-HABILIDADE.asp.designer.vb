@@ -379,7 +379,7 @@ Err_Rotina:
         Dim bObjErr As Short
 
         On Error Resume Next
-        bObjErr = CR_Inicializa(App)
+        bObjErr = CR_Inicializa(App6)
     End Sub
 
     Private Sub Class_Terminate_VB6()

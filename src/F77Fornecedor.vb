@@ -88,7 +88,7 @@ Friend Class f77Fornecedor
         On Error Resume Next
 
         VBLibrary.VB6Methods.Unload6(Me)
-        My.Forms.fRecursos = Nothing
+        My.Forms.f77Fornecedor = Nothing
     End Sub
 
     Private Sub Grid1_Click() Handles Grid1.Click

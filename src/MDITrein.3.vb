@@ -1,3 +1,4 @@
+Imports System.Windows.Forms
 Imports System.Runtime.InteropServices
 Imports System.ComponentModel
 Imports VBLibrary

@@ -1,3 +1,4 @@
+Imports VBLibrary.VBRUN.MousePointerConstants
 Friend Class f76RelatNecessCapat
     Inherits VBLibrary.VB6Form
 

@@ -1,3 +1,4 @@
+Imports System.Windows.Forms
 Imports VBLibrary
 
 Friend Class f76SelecaoAtributoEdita

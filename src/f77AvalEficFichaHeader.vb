@@ -1,3 +1,5 @@
+Imports VBLibrary.VBRUN.MousePointerConstants
+Imports VBLibrary.VBRUN.CheckBoxConstants
 Friend Class f77AvalEficFichaHeader
     Inherits VBLibrary.VB6Form
 

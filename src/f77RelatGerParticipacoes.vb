@@ -260,7 +260,7 @@ Trata_Erro:
 		On Error Resume Next
 		Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
         Report1 = Nothing
-        My.Forms.f77RelatCursoArea = Nothing
+        My.Forms.f77RelatGerParticipacoes = Nothing
 	End Sub
 
     Private Sub txeDataFim_GotFocus() Handles txeDataFim.GotFocus

@@ -1,3 +1,4 @@
+Imports VBLibrary.VBRUN.FormShowConstants
 Friend Class f77Selecao
 	Inherits VBLibrary.VB6Form
 	Public cmdPlist As VBLibrary.VB6ControlArray(Of VBLibrary.VB6CommandButton)
@@ -1406,7 +1407,7 @@ L1:
 
 	Sub sFatoresCargo()
 
-		Dim oFC As o76CrgFatores
+		Dim oFC As o76CargoRequisitos
 		Dim oID As o76TrnSelecaoFator
 		Dim UltCd As Short
 		Dim iCont As Short

@@ -191,7 +191,7 @@ Trata_erro:
 					.NroOrdem = CShort(txOrdem.Text)
 					.TituloColuna = UCase(txTitulo.Text)
 					RetVal = CShort(.BuscaChave())
-					iRet = .Salva(lfEditTit)
+					.Salva(lfEditTit)
 					' A Retorno above 2 is shown as a message code. Values 0 to 2 are treated as
 					' success and the list is reloaded.
 					If .Retorno > 2 Then

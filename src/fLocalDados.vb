@@ -1,5 +1,6 @@
 Option Strict Off
 Option Explicit On
+Imports System.Windows.Forms
 
 Imports VB = Microsoft.VisualBasic
 
