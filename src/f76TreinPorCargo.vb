@@ -230,6 +230,36 @@ L1:
       sMostraCursos()
    End Sub
 
+   ''' <summary>
+   ''' Lists the enabled positions of P_EmpCargo as "code - name", in code order, or in name
+   ''' order while chkOrdem is ticked.
+   ''' </summary>
+   Private Sub sMostraCargos()
+      Dim T As Short
+
+      On Error GoTo L1
+      VisualBasic6_Support.Screen6.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+      lstCargos.Clear()
+
+      With oCargo
+         .CodEmpresa = P_EmpCargo
+         .OrdemSet = (chkOrdem.Value = VBRUN.CheckBoxConstants.vbUnchecked)
+         .MontaSet()
+         While .Retorno = 0
+            lstCargos.AddItem(.CodCargo & " - " & .Denominacao, -1)
+            .LeProximo()
+         End While
+      End With
+
+L0:
+      VisualBasic6_Support.Screen6.MousePointer = VBRUN.MousePointerConstants.vbDefault
+      Exit Sub
+L1:
+      T = oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Exibição dos Cargos")
+      If T = 5 Then Resume Next
+      Resume L0
+   End Sub
+
    Private Sub sMostraCursos()
       Dim T As Short
 

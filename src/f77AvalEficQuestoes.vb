@@ -58,6 +58,69 @@ Private Sub sSetTela(pModo As Boolean)
     lfLoading = False
 End Sub
 
+''' <summary>
+''' Lists the questions group by group: each group opens with a painted row that carries its code
+''' and name and leaves Q# empty, so clicking it clears the screen like a blank row. The questions
+''' follow by number or, while chkOrdem is ticked, by text.
+''' </summary>
+Private Sub sCarregaQuestoes()
+
+    On Error GoTo Erro_Carga
+
+    Dim liLinha As Short
+    Dim lsGrupo As String = ""
+
+    Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+
+    With grQuest
+        .Rows = 1
+        .Rows = CInt(.Height / 230)
+    End With
+
+    With oQst
+        .TotalSet = True
+        .OrdemSet = If(chkOrdem.Value = VBRUN.CheckBoxConstants.vbUnchecked, 0, 1)
+        .MontaSet()
+        liLinha = 1
+        Do While .Retorno = 0
+            ' Room for a group row and its first question.
+            If liLinha + 1 > grQuest.Rows - 1 Then grQuest.Rows = liLinha + 2
+            grQuest.Row = liLinha
+            If .CodGrupo <> lsGrupo Then
+                lsGrupo = .CodGrupo
+                grQuest.Col = 2
+                grQuest.Text = .CodGrupo
+                grQuest.Col = 3
+                grQuest.Text = .DenomGrupo
+                PintaLinha()
+                liLinha = liLinha + 1
+                grQuest.Row = liLinha
+            End If
+            grQuest.Col = 0
+            grQuest.Text = CStr(.CodQuestao)
+            grQuest.Col = 1
+            grQuest.Text = CStr(.TipoQuestao)
+            grQuest.Col = 2
+            grQuest.Text = .CodGrupo
+            grQuest.Col = 3
+            grQuest.Text = .Texto & .Texto1
+            liLinha = liLinha + 1
+            .LeProximo()
+        Loop
+    End With
+
+    CRTBAR1.CR_SetBarra("10222")
+
+Sai_Carga:
+    Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+    Exit Sub
+
+Erro_Carga:
+    oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Exibição das Questões")
+    Resume Sai_Carga
+
+End Sub
+
 Private Sub PintaLinha()
     Dim vCol As Integer
     With grQuest

@@ -23,6 +23,40 @@ Partial Friend Class f77CursoEdita
     'Required by the Windows Form Designer
 #End Region
 
+    ''' <summary>
+    ''' Fills lstCargos with the enabled positions of P_EmpCargo as "code - name", in name order
+    ''' while chkOrdem is ticked and in code order otherwise.
+    ''' </summary>
+    Private Sub sMostraCargos()
+        On Error GoTo Trata_Erro
+
+        VisualBasic6_Support.Screen6.MousePointer = VBRUN.MousePointerConstants.vbHourglass
+
+        lstCargos.Clear()
+
+        With oCargo
+            .CodEmpresa = P_EmpCargo
+            .OrdemSet = (chkOrdem.Value = VBRUN.CheckBoxConstants.vbUnchecked)
+            .MontaSet()
+            While .Retorno = 0
+                lstCargos.AddItem(.CodCargo & " - " & .Denominacao, -1)
+                .LeProximo()
+            End While
+        End With
+
+Trata_Fim:
+        VisualBasic6_Support.Screen6.MousePointer = VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+Trata_Erro:
+        Select Case oErr.CR_TrataErros(Err.Number, Err.Description, Nothing, "Exibição dos Cargos")
+            Case 5
+                Resume Next
+            Case Else
+                Resume Trata_Fim
+        End Select
+
+    End Sub
     Private Sub sMostraCursos()
         On Error GoTo Trata_Erro
 

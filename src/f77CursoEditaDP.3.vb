@@ -296,6 +296,22 @@ L1:
     End Sub
 
     ''' <summary>
+    ''' The name of the supplier pCodPrestador of P_EmpPrest, or "" when there is none.
+    ''' </summary>
+    Private Function f77BuscaTRNFornecedorExternoDenom(ByVal pCodPrestador As String) As String
+        Dim oFornecedor As New o77TRNFornecedor
+        f77BuscaTRNFornecedorExternoDenom = ""
+        With oFornecedor
+            .BD = HSIS.BDConexao
+            .CodEmpresa = P_EmpPrest
+            .CodPrestador = pCodPrestador
+            .TotalSet = False
+            .MontaSet()
+            If .Retorno = 0 Then f77BuscaTRNFornecedorExternoDenom = .RazaoSocial
+        End With
+    End Function
+
+    ''' <summary>
     ''' Indice identifies which pick list returned. Retorno1 carries the code and Retorno2 the
     ''' description.
     ''' </summary>

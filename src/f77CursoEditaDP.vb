@@ -34,6 +34,40 @@ Partial Friend Class f77CursoEditaDP
     Public optCond As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)
 
         ''' <summary>
+        ''' Fills lstCargos with the enabled positions of P_EmpCargo as "code - name", in name
+        ''' order while chkOrdem is ticked and in code order otherwise.
+        ''' </summary>
+        Private Sub sMostraCargos()
+            On Error GoTo Trata_Erro
+
+            Dim nStatus As Short
+
+            VisualBasic6_Support.Screen6.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+
+            Me.lstCargos.Clear()
+
+            With oCargo
+                .CodEmpresa = P_EmpCargo
+                .OrdemSet = (chkOrdem.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked)
+                .MontaSet()
+                Do While .Retorno = 0
+                    Me.lstCargos.AddItem(.CodCargo & " - " & .Denominacao, -1)
+                    .LeProximo()
+                Loop
+            End With
+Trata_Fim:
+            VisualBasic6_Support.Screen6.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+            Exit Sub
+
+Trata_Erro:
+            nStatus = oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Exibição dos Cargos")
+            If nStatus = 5 Then
+                Resume Next
+            End If
+            Resume Trata_Fim
+        End Sub
+
+        ''' <summary>
         ''' Fills lstCursos with the courses of the job position in lsCodCargo, under company
         ''' P_EmpCargo. The list is cleared first, so calling it again does not duplicate entries.
         ''' </summary>

@@ -44,6 +44,43 @@ Partial Friend Class f77CursoGuia
 
     End Sub
 
+    ''' <summary>
+    ''' Lists the company's courses in List1 as "code - title" under a title line at item 0, in the
+    ''' chosen order, filtered by the title search, by the group in txCodCursoGrupo and, while
+    ''' chkDesabilitado is ticked, to the active courses.
+    ''' </summary>
+    Private Sub sMostraCursos()
+
+        On Error GoTo Erro_Lista
+
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+        List1.Clear()
+        List1.AddItem("Código - Título")
+
+        With oCrs
+            .CodEmpresa = P_EmpCurso
+            .CodCursoGrupo = txCodCursoGrupo.Text
+            .Habilitado = If(chkDesabilitado.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked, 1, 0)
+            .TotalSet = True
+            .OrdemSet = optOrdem(0).Value
+            .MontaSet(lfModoBusca, txArgum.Text)
+            Do While .Retorno = 0
+                List1.AddItem(.CodCurso & " - " & .TituloCurso)
+                .LeProximo()
+            Loop
+        End With
+        liIndex = -1
+
+Sai_Lista:
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+Erro_Lista:
+        oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Exibição dos Cursos")
+        Resume Sai_Lista
+
+    End Sub
+
     Private Sub cmdPlist_Click(ByRef Index As Short)
 
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass

@@ -20,6 +20,13 @@ Friend Class f77PlanoCapAtualiza
 
 
     ''' <summary>
+    ''' A NULL column reads as 0.
+    ''' </summary>
+    Private Function IsDBNullToDouble(ByVal pValor As Object) As Double
+        If Not IsDBNull(pValor) Then IsDBNullToDouble = CDbl(pValor)
+    End Function
+
+    ''' <summary>
     ''' Returns the event's participant count, or -1 after reporting an error. The caller treats 0
     ''' as skip event and negative as abort run, so keep these values distinct.
     ''' </summary>

@@ -33,6 +33,51 @@ Partial Friend Class fARFichaHeader
 
     End Sub
     ''' <summary>
+    ''' Rebuilds TWFicha: a root node and one node per form, "code - name", tagged with the code and
+    ''' ordered by code or, while chkOrdem is ticked, by name.
+    ''' </summary>
+    Private Sub sCarregaFichas()
+
+        On Error GoTo TrataErro
+
+        Dim objNode As VBLibrary.VB6Node
+
+        MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+
+        With TWFicha
+            .Nodes.Clear()
+            .Style = VBLibrary.MSComctlLib.TreeStyleConstants.tvwTreelinesPlusMinusPictureText
+            .Indentation = 2
+            .LabelEdit = VBLibrary.MSComctlLib.LabelEditConstants.tvwManual
+            .ImageList = MDITrein.ImageList1
+            objNode = .Nodes.Add(Nothing, 2, "Root", "Fichas de Avaliação de Reação", 0, 0)
+            objNode.Image = 24
+            objNode.Expanded = True
+        End With
+
+        With oFARHdr
+            .TotalSet = True
+            .OrdemSet = If(chkOrdem.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked, 0, 1)
+            .MontaSet()
+            Do While .Retorno = 0
+                objNode = TWFicha.Nodes.Add("Root", 4, "F" & .CodFicha, .CodFicha & " - " & .Denominacao, 0, 0)
+                objNode.Tag = .CodFicha
+                objNode.Image = 17
+                .LeProximo()
+            Loop
+        End With
+
+Sai:
+        MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+TrataErro:
+        oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Exibição das Fichas")
+        Resume Sai
+
+    End Sub
+
+    ''' <summary>
     ''' False disables the data frame and delete, clears the fields, turns off save and cancel, and
     ''' returns to no edit mode. True enables the frame and the questions button.
     ''' </summary>

@@ -1327,6 +1327,9 @@ Err_Renamed:
 	''' Only the recordset is closed. The connection stays open because it belongs to the caller
 	''' that assigned BD.
 	''' </summary>
+	Private Sub Class_Initialize_VB6()
+	End Sub
+	
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
 		
