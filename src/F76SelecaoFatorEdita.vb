@@ -69,6 +69,47 @@ Friend Class f76SelecaoFatorEdita
 
     End Sub
 
+	''' <summary>
+	''' Wired in New. SALVA writes the factor and degree into the selection in I_PERFIL through oIdFat
+	''' (inserting when liModoEdicao is ModoEdita), packing the options into Ligacao as Form_Load
+	''' unpacks them, and closes with T_Retorno True. SAI and CANCELA close without saving.
+	''' </summary>
+	Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+		On Error GoTo TrataErro
+		Select Case button.Key
+			Case "SAI", "CANCELA"
+				VBLibrary.VB6Methods.Unload6(Me)
+			Case "SALVA"
+				If Trim(lblCodGrupoFator.Caption) = "" Or Trim(txCdFator.Text) = "" Then
+					CR77Lib.oErr.CR_Msg(13, 16, "Crítica")
+					Exit Sub
+				End If
+				If Not VBLibrary.VB6Methods.IsNumeric6(txGrau.Text) Then
+					CR77Lib.oErr.CR_Msg(168, 16, "Crítica")
+					txGrau.SetFocus()
+					Exit Sub
+				End If
+				With oIdFat
+					.CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
+					.CodIdent = I_PERFIL.P_pflIdentif
+					.CodGrupoFator = lblCodGrupoFator.Caption
+					.CodFator = txCdFator.Text
+					.CodGrau = CShort(txGrau.Text)
+					.AbreParentese = chkParent(0).Value
+					.FechaParentese = chkParent(1).Value
+					.Ligacao = If(opGF(1).Value, 6, 0) + If(opCond(1).Value, 3, 0) + iLigacao
+					.Salva(liModoEdicao)
+					If .Retorno = 0 Then
+						T_TRN.T_Retorno = True
+						VBLibrary.VB6Methods.Unload6(Me)
+					End If
+				End With
+		End Select
+		Exit Sub
+TrataErro:
+		CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+	End Sub
+
 	Private Sub cmdPickList_Click() Handles cmdPickList.Click
         With PL1
             .Tipo = 0

@@ -8,6 +8,8 @@ Friend Class f77Fornecedor
     Private lsUsrPrivInd As String = ""
     Dim oFornecedor As New o77TRNFornecedor
     Dim mCodPrestador As String = ""
+    ' 1 while a new supplier is being entered, 0 while the selected one is edited.
+    Private lfModoEdicao As Short
 
     Private Sub cmdPL_Click(ByRef Index As System.Int16)
         ' The hourglass is reset only in PL1_Change or PL1_TrapError, so the pick list must raise
@@ -54,6 +56,106 @@ Friend Class f77Fornecedor
         txFAX.Text = ""
 
         chkDesabilitado.Value = 0
+    End Sub
+    ''' <summary>
+    ''' Wired in the designer. INCLUI and EDITA (also the grid's double click) open the Edição tab on
+    ''' a blank or on the selected supplier, SALVA writes it through oFornecedor, EXCLUI deletes the
+    ''' selected one, CANCELA goes back to the list and IMPRIME opens the supplier report.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+        On Error GoTo L1
+
+        Select Case button.Key
+            Case "SAI"
+                VBLibrary.VB6Methods.Unload6(Me)
+                Exit Sub
+            Case "INCLUI"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crInclusao, 0) Then Exit Sub
+                lfModoEdicao = 1
+                sLimpaCampos()
+                sAbreEdicao()
+            Case "EDITA"
+                lfModoEdicao = 0
+                sCarregaItem()
+                sAbreEdicao()
+            Case "SALVA"
+                If Trim(txCodigo.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(13, 16, "Crítica")
+                    txCodigo.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txNome.Text) = "" Then
+                    CR77Lib.oErr.CR_Msg(14, 16, "Crítica")
+                    txNome.SetFocus()
+                    Exit Sub
+                End If
+                With oFornecedor
+                    .CodEmpresa = CR77Lib.P_EmpCurso
+                    .CodPrestador = txCodigo.Text
+                    .RazaoSocial = txNome.Text
+                    .CGCCompleto = txCNPJ.Text
+                    .InscrEstadual = txIE.Text
+                    .InscrMunicipal = txIM.Text
+                    .EndRua = txLogradouro.Text
+                    .EndNumero = txNro.Text
+                    .EndComplem = txCompl.Text
+                    .EndBairro = txBairro.Text
+                    .EndCidade = txMunicipio.Text
+                    .EndEstado = txUF.Text
+                    .EndCEP = txCEP.Text
+                    .Telefone = txTelefone.Text
+                    .Fax = txFAX.Text
+                    .Habilitado = chkDesabilitado.Value
+                    .Salva(lfModoEdicao)
+                    If .Retorno = 0 Then
+                        CR77Lib.oAudit.CR_Registra("Fornecedores/" & If(lfModoEdicao = 1, "Inclui", "Edita") & "/Cód.:" & txCodigo.Text)
+                        sVoltaLista()
+                    End If
+                End With
+            Case "EXCLUI"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crExclusao, 0) Then Exit Sub
+                If CR77Lib.oErr.CR_Msg(12, 292, "Confirmação") <> vbYes Then Exit Sub
+                With oFornecedor
+                    .CodEmpresa = CR77Lib.P_EmpCurso
+                    .CodPrestador = mCodPrestador
+                    .Exclui()
+                    If .Retorno = 0 Then
+                        CR77Lib.oAudit.CR_Registra("Fornecedores/Exclui/Cód.:" & mCodPrestador)
+                        sVoltaLista()
+                    End If
+                End With
+            Case "CANCELA"
+                sVoltaLista()
+            Case "IMPRIME"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crImpressao, 0) Then Exit Sub
+                f77FornecedorImprime.CodFornecedor = mCodPrestador
+                f77FornecedorImprime.Show(0)
+        End Select
+
+L0:
+        Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
+        Exit Sub
+
+L1:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume L0
+    End Sub
+    ''' <summary>
+    ''' Shows the Edição tab; the code can be typed only for a new supplier.
+    ''' </summary>
+    Private Sub sAbreEdicao()
+        txCodigo.Enabled = (lfModoEdicao = 1)
+        SSTab1.set_TabEnabled(1, True)
+        SSTab1.Tab = 1
+        CRTBAR1.CR_SetBarra("2222102")
+    End Sub
+    Private Sub sVoltaLista()
+        SSTab1.Tab = 0
+        SSTab1.set_TabEnabled(1, False)
+        mCodPrestador = ""
+        cmdPortfolio.Enabled = False
+        CRTBAR1.CR_SetBarra("1222201")
+        sMontaGrid()
     End Sub
     Private Sub Form_Activate() Handles MyBase.Activate
         ' lfPrimVez is a Short, so True is stored as -1 and Not -1 is 0. The first activation

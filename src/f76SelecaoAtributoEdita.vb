@@ -175,6 +175,53 @@ Friend Class f76SelecaoAtributoEdita
     End Sub
 
 	
+    ''' <summary>
+    ''' Wired in New. SALVA writes the attribute condition into the selection in I_PERFIL through
+    ''' oIdAtr (inserting when iModoEdicao is 1) and closes with T_Retorno True. SAI and CANCELA close
+    ''' without saving.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+
+        On Error GoTo TrataErro
+
+        Select Case button.Key
+            Case "SAI", "CANCELA"
+                VB6Methods.Unload6(Me)
+            Case "SALVA"
+                If Not VB6Methods.IsNumeric6(txCdAtrib.Text) Then
+                    CR77Lib.oErr.CR_Msg(13, 16, "Crítica")
+                    Exit Sub
+                End If
+                If Not VB6Methods.IsNumeric6(txNroSeq.Text) Then
+                    CR77Lib.oErr.CR_Msg(168, 16, "Crítica")
+                    txNroSeq.SetFocus()
+                    Exit Sub
+                End If
+                With oIdAtr
+                    .CodEmpresa = CR77LibLogin.HSIS.CodEmpresa
+                    .CodIdent = I_PERFIL.P_pflIdentif
+                    .NroSequencial = CShort(txNroSeq.Text)
+                    .CodAtributo = CShort(txCdAtrib.Text)
+                    .Condicao = iCondicao
+                    .ValorAtributo = txValor.Text
+                    .AbreParentese = chkParent(0).Value
+                    .FechaParentese = chkParent(1).Value
+                    .Ligacao = iLigacao
+                    .Salva(iModoEdicao)
+                    If .Retorno = 0 Then
+                        T_TRN.T_Retorno = True
+                        VB6Methods.Unload6(Me)
+                    End If
+                End With
+        End Select
+        Exit Sub
+
+TrataErro:
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+
+    End Sub
+
+	
     Private Sub Form_Load() Handles MyBase.Load
 
         CR77Lib.setaHelpContextID(Me)

@@ -114,6 +114,92 @@ TrataErro:
 
         MousePointer = vbDefault
     End Sub
+    ''' <summary>
+    ''' Wired in New, as the reaction forms' header screen: INCLUI opens a blank form, SALVA writes the
+    ''' header through oFARHdr, EXCLUI deletes the selected form after a confirmation (a stronger one
+    ''' when evaluations use it) and CANCELA clears the panel.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+
+        On Error GoTo TrataErro
+
+        Select Case button.Key
+            Case "SAI"
+                Unload6(Me)
+                Exit Sub
+            Case "INCLUI"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, crPrivInclui, 0) Then Exit Sub
+                lfLoading = True
+                sSetTela(True)
+                liModoEdicao = TRE00640_INC
+                frDados.Caption = "Inclusão"
+                cmdQuestoes.Enabled = False
+                txCodFicha.Enabled = True
+                txCodFicha.Text = ""
+                txDenom.Text = ""
+                chkHabilitado.Value = vbUnchecked
+                lfLoading = False
+                txCodFicha.SetFocus()
+            Case "SALVA"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, crPrivInclui, 0) Then Exit Sub
+                If Trim(txCodFicha.Text) = "" Then
+                    oErr.CR_Msg(13, 16, "Crítica")
+                    txCodFicha.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txDenom.Text) = "" Then
+                    oErr.CR_Msg(14, 16, "Crítica")
+                    txDenom.SetFocus()
+                    Exit Sub
+                End If
+                MousePointer = vbHourglass
+                With oFARHdr
+                    .CodFicha = txCodFicha.Text
+                    .Denominacao = txDenom.Text
+                    .Habilitado = chkHabilitado.Value
+                    .BuscaChave()
+                    .Salva(If(liModoEdicao = TRE00640_INC, 1, 2))
+                    If .Retorno > 2 Then
+                        oErr.CR_Msg(.Retorno, 16, "Crítica")
+                    ElseIf .Retorno = 0 Then
+                        oAudit.CR_Registra("Avaliação de Eficácia/Cabeçalho/" & If(liModoEdicao = TRE00640_INC, "Inclui", "Edita") & "/Ficha: " & txCodFicha.Text)
+                        sSetTela(False)
+                        sCarregaFichas()
+                    End If
+                End With
+            Case "EXCLUI"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, crPrivExclui, 0) Then Exit Sub
+                With oFARHdr
+                    .CodFicha = txCodFicha.Text
+                    Select Case .TemFichaAssociada()
+                        Case 1
+                            If MsgBox6("Esta Ficha possui avaliações registradas! Exclui assim mesmo?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Confirmação") <> MsgBoxResult.Yes Then GoTo Fim
+                        Case -1
+                            GoTo Fim
+                        Case Else
+                            If oErr.CR_Msg(12, 292, "Confirmação") <> vbYes Then GoTo Fim
+                    End Select
+                    MousePointer = vbHourglass
+                    .Exclui()
+                    If .Retorno = 0 Then
+                        oAudit.CR_Registra("Avaliação de Eficácia/Cabeçalho/Exclusão/Ficha: " & txCodFicha.Text)
+                        sSetTela(False)
+                        sCarregaFichas()
+                    End If
+                End With
+            Case "CANCELA"
+                sSetTela(False)
+        End Select
+
+Fim:
+        MousePointer = vbDefault
+        Exit Sub
+
+TrataErro:
+        oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Fim
+
+    End Sub
     Private Sub Form_Load() Handles Me.Load
         setaHelpContextID(Me)
         Icon = FMDI.Icon

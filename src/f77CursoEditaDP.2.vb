@@ -278,6 +278,124 @@ Partial Friend Class f77CursoEditaDP
         f76CursoPrograma.Show(1, Nothing)
     End Sub
 
+    ''' <summary>
+    ''' SAI closes the screen, SALVA writes the course through oCrs (inserting it while lfModoEdicao
+    ''' is 1, then updating it) and CANCELA drops the changes: a new course is cleared again, a
+    ''' stored one read back.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button) Handles CRTBAR1.Clicado
+        On Error GoTo TrataErro
+        Dim i As Short
+        Select Case button.Key
+            Case "SAI"
+                Unload6(Me)
+                Exit Sub
+            Case "SALVA"
+                If Not CR_f76ChecaUsrPriv(T_Priv.CadCurso, crInsert, 0) Then Exit Sub
+                If Trim(txCdCurso.Text) = "" Then
+                    oErr.CR_Msg(13, 16, "Crítica")
+                    txCdCurso.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txDenom.Text) = "" Then
+                    oErr.CR_Msg(14, 16, "Crítica")
+                    txDenom.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txQH.Text) = "" Then txQH.Text = "0"
+                If Not IsNumeric6(txQH.Text) Then
+                    oErr.CR_Msg(168, 16, "Crítica")
+                    txQH.SetFocus()
+                    Exit Sub
+                End If
+                Me.MousePointer = 11
+                With oCrs
+                    .CodEmpresa = P_EmpCurso
+                    .CodCurso = txCdCurso.Text
+                    .TituloCurso = txDenom.Text
+                    .Categoria = txCateg.Text
+                    .Area = txArea.Text
+                    .Interno = If(optTipo(0).Value, 0, 1)
+                    .TipoEstrutura = liTipo
+                    .CargaHoraria = CDbl(txQH.Text)
+                    .NumeroVagas = Val(txNroVagas.Text)
+                    ' The description is stored in twelve pieces of 250 characters and the observation
+                    ' in four, in the order sMostraTela joins them.
+                    .Descricao = Strings.Left(txDescricao.Text, 250)
+                    .Descricao1 = Mid(txDescricao.Text, 251, 250)
+                    .Descricao2 = Mid(txDescricao.Text, 501, 250)
+                    .Descricao3 = Mid(txDescricao.Text, 751, 250)
+                    .Descricao4 = Mid(txDescricao.Text, 1001, 250)
+                    .Descricao5 = Mid(txDescricao.Text, 1251, 250)
+                    .Descricao6 = Mid(txDescricao.Text, 1501, 250)
+                    .Descricao7 = Mid(txDescricao.Text, 1751, 250)
+                    .Descricao8 = Mid(txDescricao.Text, 2001, 250)
+                    .Descricao9 = Mid(txDescricao.Text, 2251, 250)
+                    .Descricao10 = Mid(txDescricao.Text, 2501, 250)
+                    .Descricao11 = Mid(txDescricao.Text, 2751)
+                    .Observacao1 = Strings.Left(txObservacao.Text, 250)
+                    .Observacao2 = Mid(txObservacao.Text, 251, 250)
+                    .Observacao3 = Mid(txObservacao.Text, 501, 250)
+                    .Observacao4 = Mid(txObservacao.Text, 751)
+                    .FormaTreinamento = txFormaTreinamento.Text
+                    .MetodoTecnica = txMetodoTreinamento.Text
+                    .TipoTreinamento = txTipoTreinamento.Text
+                    .Exigido = chkExigido.Value
+                    .Habilitado = chkDesabilitado.Value
+                    ' Both are stored 1-based, 0 meaning none chosen, as sMostraTela reads them.
+                    .Treinamento = cbTreinamento.ListIndex + 1
+                    .PeriodicidadeVencimento = cbPeriodicidadeVencimento.ListIndex
+                    .codTreiCap = txcodTreiCap.Text
+                    .modTreiCap = 0
+                    For i = 0 To 2
+                        If opModTreiCap(i).Value Then .modTreiCap = i + 1
+                    Next i
+                    .tpTreiCap = 0
+                    For i = 0 To 4
+                        If opTpTreiCap(i).Value Then .tpTreiCap = i + 1
+                    Next i
+                    If f77ExisteColunaTabela("TRN_CURSO", "crsCriterioAprov") Then
+                        .CriterioAprov = txCriterioAprov.Text
+                        .PublicoAlvo = txPublicoAlvo.Text
+                    End If
+                    .Salva(lfModoEdicao)
+                    If .Retorno = 0 Then
+                        oAudit.CR_Registra("Cursos/" & If(lfModoEdicao = 1, "Inclui", "Edita") & "/Curso:" & txCdCurso.Text)
+                        ' An external course keeps its supplier in TRN_CURSO_EXTERNO, read back by sMostraTela.
+                        If f77ExisteColunaTabela("TRN_CURSO_EXTERNO", "*") Then
+                            oCursoExterno.CodEmpresa = P_EmpCurso
+                            oCursoExterno.CodCurso = txCdCurso.Text
+                            oCursoExterno.CodPrestador = txFornecedor.Text
+                            If optTipo(1).Value And Trim(txFornecedor.Text) <> "" Then
+                                oCursoExterno.Salva()
+                            Else
+                                oCursoExterno.Exclui()
+                            End If
+                        End If
+                        ' Reading the course back leaves edit mode and opens the tabs keyed on its code.
+                        T_crsCodCurso = txCdCurso.Text
+                        sMostraTela(0)
+                        CRTBAR1.CR_SetBarra("00022")
+                    End If
+                End With
+            Case "CANCELA"
+                If lfModoEdicao = 1 Then
+                    lfLoading = True
+                    sMostraTela(1)
+                    lfLoading = False
+                Else
+                    sMostraTela(0)
+                End If
+                CRTBAR1.CR_SetBarra("00022")
+        End Select
+Sai:
+        Me.MousePointer = 0
+        Exit Sub
+TrataErro:
+        oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Sai
+    End Sub
+
     Private Sub Form_Load() Handles MyBase.Load
         'abre banco de dados
         '==========================================================================================

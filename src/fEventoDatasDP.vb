@@ -50,6 +50,81 @@ Partial Friend Class fEventoDatasDP
 
 
   ''' <summary>
+  ''' Wired in New. INCLUI opens the panel on a new date, keeping the hours typed last; SALVA writes
+  ''' the date of the panel, refusing a venue booked at the same hours; EXCLUI deletes the selected date; CANCELA drops the changes.
+  ''' </summary>
+  Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+
+    On Error GoTo TrataErro
+
+    Select Case button.Key
+      Case "SAI"
+        VBLibrary.VB6Methods.Unload6(Me)
+        Exit Sub
+      Case "INCLUI"
+        lfModoEdicao = 1
+        sLimpaTela(1)
+        frEdita.Enabled = True
+        txeDataInicio.Enabled = True
+        txeDataInicio.SetFocus()
+      Case "SALVA"
+        If lfModoEdicao = 1 Then ldData = Trim(txeDataInicio.FormattedText)
+        If Not IsDate(ldData) Then
+          VBLibrary.VB6Methods.MsgBox6("Data inválida!", MsgBoxStyle.Critical, "Crítica")
+          Exit Sub
+        End If
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+        With oDtEve
+          .CodEmpresa = CR77Lib.P_EmpCurso
+          .CodCurso = T_TRN.T_eveCodCurso
+          .CodEvento = T_TRN.T_eveCodEvento
+          .Data = Trim(ldData)
+          .HoraInicioManha = CRLib80.CRBiblioteca.GetTextBoxValue(txeHoraIni)
+          .HoraTerminoManha = CRLib80.CRBiblioteca.GetTextBoxValue(txeHoraFim)
+          .HoraInicioTarde = CRLib80.CRBiblioteca.GetTextBoxValue(txeHoraIniT)
+          .HoraTerminoTarde = CRLib80.CRBiblioteca.GetTextBoxValue(txeHoraFimT)
+          .TipoDeData = If(optTipo(0).Value, 0, 1)
+          .SalvaNovo(lfModoEdicao, mCodLocal)
+          If .Retorno > 2 Then
+            CR77Lib.oErr.CR_Msg(.Retorno, 16, "Salva")
+          ElseIf .Retorno = 0 Then
+            sCarregaDatas()
+            CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.tbGravar, CRToolBar80.crEnumTBBotaoStatus.Disable)
+            CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.tbCancelar, CRToolBar80.crEnumTBBotaoStatus.Disable)
+          End If
+        End With
+      Case "EXCLUI"
+        If CR77Lib.oErr.CR_Msg(12, 292, "Confirmação") <> 6 Then Exit Sub
+        With oDtEve
+          .CodEmpresa = CR77Lib.P_EmpCurso
+          .CodCurso = T_TRN.T_eveCodCurso
+          .CodEvento = T_TRN.T_eveCodEvento
+          .Data = Trim(ldData)
+          .Exclui()
+          If .Retorno = 0 Then sCarregaDatas()
+        End With
+      Case "CANCELA"
+        lfModoEdicao = 0
+        If cbDatas.ListIndex > -1 Then
+          sMostraDados()
+        Else
+          sLimpaTela(0)
+        End If
+        CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.tbGravar, CRToolBar80.crEnumTBBotaoStatus.Disable)
+        CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.tbCancelar, CRToolBar80.crEnumTBBotaoStatus.Disable)
+    End Select
+
+Sai:
+    Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+    Exit Sub
+
+TrataErro:
+    CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+    Resume Sai
+
+  End Sub
+
+  ''' <summary>
   ''' pModo 1 keeps the hour fields; lfLoading stops the change handlers from enabling save while
   ''' fields are cleared.
   ''' </summary>
