@@ -367,6 +367,80 @@ L2:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Lists in List2 the next block of people in the plan (all, or those of the cargo or lotação
+    ''' chosen by Opc), by registration or, while chkOrdem is ticked, by name.
+    ''' </summary>
+    Private Sub cmdProxBloco_Click() Handles cmdProxBloco.Click
+        Dim lsDe As String = lsArgIni
+        On Error GoTo L1
+        If Not fCriticaArgOpc() Then Exit Sub
+        With oPlnCapDet
+            .CodEmpresaAtual = lsCodEmpresa
+            .CodEmpresa = P_EmpCurso
+            .CodPlanoCapacitacao = T_pcpCodPlano
+            .VERSAO = T_pcpVersao
+            .Revisao = T_pcpRevisao
+            .ListaPessoasNoPlano(If(chkOrdem.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked, 0, 1), lsArgIni, Opc, If(Opc = 1, txSelCodCargo.Text, txCodLotacao.Text))
+        End With
+        sMostraBloco(List2, Val(txTamBloco.Text), 3, chkOrdem.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked, lsArgIni, lsArgFim)
+        lblArgum.Caption = lsDe & " - " & lsArgFim
+        Exit Sub
+L1:
+        oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Próximo Bloco")
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+    End Sub
+
+    ''' <summary>
+    ''' Lists in List3 the next block of people of the company left out of the plan: all of them, or
+    ''' (optVerif 1) those admitted from txeDataVerif on.
+    ''' </summary>
+    Private Sub cmdProxBlocoVerif_Click() Handles cmdProxBlocoVerif.Click
+        Dim lsDe As String = lsArgIniV
+        On Error GoTo L1
+        With oPlnCapDet
+            .CodEmpresaAtual = lsCodEmpresa
+            .CodEmpresa = P_EmpCurso
+            .CodPlanoCapacitacao = T_pcpCodPlano
+            .VERSAO = T_pcpVersao
+            .Revisao = T_pcpRevisao
+            .ListaPessoasForaDoPlano(If(chkOrdemVerif.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked, 0, 1), lsArgIniV, lsCodAgrupMatr, optVerif(0).Value, txeDataVerif.FormattedText)
+        End With
+        sMostraBloco(List3, Val(txTamBlocoVerif.Text), 2, chkOrdemVerif.Value = VBLibrary.VBRUN.CheckBoxConstants.vbUnchecked, lsArgIniV, lsArgFimV)
+        lblArgumVerif.Caption = lsDe & " - " & lsArgFimV
+        Exit Sub
+L1:
+        oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Próximo Bloco")
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+    End Sub
+
+    ''' <summary>
+    ''' Fills pLista with up to pTamanho people, "registration-name" with the person code in
+    ''' ItemData, from the set oPlnCapDet has just opened (LeProximo(pQuem) reads it). pArgIni moves
+    ''' to the first person left out, so the next call lists the next block, or back to the start
+    ''' after the last one; pArgFim keeps the last person listed.
+    ''' </summary>
+    Private Sub sMostraBloco(ByVal pLista As VBLibrary.VB6ListBox, ByVal pTamanho As Short, ByVal pQuem As Short, ByVal pPorMatricula As Boolean, ByRef pArgIni As String, ByRef pArgFim As String)
+        Dim liCont As Short
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
+        pLista.Clear()
+        With oPlnCapDet
+            Do While .Retorno = 0 And liCont < pTamanho
+                pLista.AddItem(.Matricula & "-" & .NomePessoa)
+                pLista.ItemData(pLista.NewIndex) = .CodPessoa
+                pArgFim = If(pPorMatricula, CStr(.Matricula), .NomePessoa)
+                liCont = liCont + 1
+                .LeProximo(pQuem)
+            Loop
+            If .Retorno = 0 Then
+                pArgIni = If(pPorMatricula, CStr(.Matricula), .NomePessoa)
+            Else
+                pArgIni = If(pPorMatricula, "1", "")
+            End If
+        End With
+        Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
+    End Sub
+
     Private Sub txTamBloco_Change() Handles txTamBloco.Change
         Dim vlRetorno As String = ""
         ' A failed registry write is ignored, and the text is still copied to the verification

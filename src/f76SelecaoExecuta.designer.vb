@@ -10,6 +10,7 @@ Partial Class f76SelecaoExecuta
 	Public optAval As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)
 	Public OptEmp As VBLibrary.VB6ControlArray(Of VBLibrary.VB6OptionButton)
 
+	Public ToolTip1 As New System.Windows.Forms.ToolTip
 	Public WithEvents cmdSelTodos As VBLibrary.VB6CommandButton
 	Public WithEvents cmdDesmTodos As VBLibrary.VB6CommandButton
 	Public WithEvents Frame3 As VBLibrary.VB6Frame

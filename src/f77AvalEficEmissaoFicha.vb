@@ -1077,6 +1077,21 @@ TrataErro:
 		End If
 	End Function
 	
+    ''' <summary>
+    ''' Wired in New. The branch, lotação, position and course lists follow the companies ticked on
+    ''' the first tab, so leaving that tab after the ticks changed reloads them; with no company
+    ''' ticked the loaders warn and come back to the first tab.
+    ''' </summary>
+    Private Sub SSTab1_Click(ByRef PreviousTab As Short)
+        If PreviousTab <> 0 Or iSelEmpresa = 0 Then Exit Sub
+        iSelEmpresa = 0
+        sListaFilial()
+        If Me.SSTab1.Tab = 0 Then Exit Sub
+        sListaLotacao(ChkHabilitado(0).Value)
+        sListaCargo(ChkHabilitado(1).Value)
+        sListaCurso()
+    End Sub
+
     Private Sub lstEmpresa_Click() Handles lstEmpresa.Click
         iSelEmpresa = 1
     End Sub

@@ -165,6 +165,205 @@ Err_sImprime:
         Resume Sai_sImprime
     End Sub
 
+    ''' <summary>
+    ''' Wired in New. Tabulates the answers to the form txCodFicha for course txCodCurso in the
+    ''' period: under each question the tree shows, for a choice question, every answer column with
+    ''' its count and its share of the forms (N/R for no answer), and for a free-text question the
+    ''' people who answered (Tag "#question%person", read by TVQuestoes_NodeClick). Every row also
+    ''' goes to oTabImp for printing. With a break by branch or lotação (opRes) it is done once for
+    ''' each branch or lotação with answers in the emission scope (optOpc).
+    ''' </summary>
+    Private Sub cmdTabula_Click()
+        Dim i As Short
+        Dim vFil() As String
+        Dim vLot() As String
+        Dim NoGrupo As VBLibrary.VB6Node
+
+        If Trim(txCodFicha.Text) = "" Then
+            CR77Lib.oErr.CR_Msg(MSG24, MB_OK + MB_ICONSTOP, C_Critica)
+            cmdPlst(1).SetFocus()
+            Exit Sub
+        End If
+        If Trim(txCodCurso.Text) = "" Then
+            CR77Lib.oErr.CR_Msg(407, 16, "Crítica")
+            cmdPlst(2).SetFocus()
+            Exit Sub
+        End If
+
+        On Error GoTo Trata_Erro
+        Me.MousePointer = ProcExecutg
+
+        oTabImp.NroEstacao = HSIS.NroEstacao
+        oTabImp.Exclui()
+        With TVQuestoes
+            .Nodes.Clear()
+            .Style = VBLibrary.MSComctlLib.TreeStyleConstants.tvwTreelinesPlusMinusText
+            .Indentation = 2
+            .LabelEdit = VBLibrary.MSComctlLib.LabelEditConstants.tvwManual
+            .ImageList = MDITrein.ImageList1
+            NoGrupo = .Nodes.Add(Nothing, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwNext, "Root", "Questões Tabuladas", 0, 0)
+            NoGrupo.Image = 24
+            NoGrupo.Expanded = True
+        End With
+
+        With oFchInd
+            .CodEmpresa = HSIS.CodEmpresa
+            .CodEmpCurso = P_EmpCurso
+            .CodCurso = txCodCurso.Text
+            .CodFicha = txCodFicha.Text
+            .Candidato = iCandidato
+            .IncluiDesligados = chkIncluiDesligados.Value
+            .SqlTpPess = fSqlTpPess()
+            .TipoBusca = 0
+            .TotalSet = True
+            .GerEsp = If(optOpc(0).Value, 0, If(optOpc(1).Value, 1, 2))
+            .NroFilialEsp = Val(cbFilial.Text)
+            .CodLotacaoEsp = sLotac
+            .CodQuebra = If(opRes(0).Value, 0, If(opRes(1).Value, 1, 2))
+            If opRes(0).Value Then
+                sTabulaGrupo("Root", 0, "")
+            Else
+                .BuscaFilialLotacao(txeDtInicio.FormattedText, txeDtFim.FormattedText)
+                ' Both lists end with a comma, so their last element is empty.
+                vFil = Split(.ListaFil, ",")
+                vLot = Split(.ListaFilLot, ",")
+                For i = 0 To UBound(vFil) - 1
+                    .NroFilialEsp = Val(vFil(i))
+                    .CodLotacaoEsp = If(opRes(2).Value, vLot(i), "")
+                    NoGrupo = TVQuestoes.Nodes.Add("Root", VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, "G" & i, "Filial " & vFil(i) & If(opRes(2).Value, " / Lotação " & vLot(i), ""), 0, 0)
+                    NoGrupo.Image = 12
+                    NoGrupo.Expanded = True
+                    sTabulaGrupo("G" & i, Val(vFil(i)), If(opRes(2).Value, vLot(i), ""))
+                Next i
+            End If
+        End With
+        CRTBAR1.CR_SetBarra("0000001")
+
+Sai:
+        Me.MousePointer = ProcNormal
+        Exit Sub
+
+Trata_Erro:
+        CR77Lib.oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Tabulação")
+        Resume Sai
+    End Sub
+
+    ''' <summary>
+    ''' The person types ticked in lstTpPes as a condition for SqlTpPess, or "" when none is ticked.
+    ''' </summary>
+    Private Function fSqlTpPess() As String
+        Dim i As Short
+        Dim lsLista As String = ""
+        For i = 0 To lstTpPes.ListCount - 1
+            If lstTpPes.Selected(i) Then
+                lsLista = lsLista & ",'" & Replace(Strings.Left(lstTpPes.List(i), InStr(lstTpPes.List(i), "-") - 1), "'", "''") & "'"
+            End If
+        Next i
+        If lsLista <> "" Then fSqlTpPess = " AND pesTipoPessoa IN (" & Mid(lsLista, 2) & ")" Else fSqlTpPess = ""
+    End Function
+
+    ''' <summary>
+    ''' One tabulation under the tree node pPai, for the branch and lotação oFchInd is set to. The
+    ''' answer counts are read into T_TRN.T_Tab, one row per question and answer column, with the
+    ''' rows of a question next to each other.
+    ''' </summary>
+    Private Sub sTabulaGrupo(ByVal pPai As String, ByVal iFilProc As Short, ByVal iLotProc As String)
+        Dim iQtdFichas, PtrQst, Ult, iQstAtual, iPtrQst, iQst, iDimCol, iNroQstAnt, iCont As Short
+        Dim vCols() As TD_TabRespostas
+
+        iQtdFichas = oFchInd.CalcNroFichas(txeDtInicio.FormattedText, txeDtFim.FormattedText)
+        If iQtdFichas < 1 Then Exit Sub
+        oFchInd.BuscaDadosTabulacao(txeDtInicio.FormattedText, txeDtFim.FormattedText)
+        PtrQst = -1
+        ReDim T_TRN.T_Tab(0)
+        Do While oFchInd.Retorno = 0
+            MakeNoHdr(PtrQst)
+            With T_TRN.T_Tab(PtrQst)
+                .CdQst = oFchInd.CodQuestao
+                .TpQst = oFchInd.TipoQuestao
+                .TipoResposta = oFchInd.TipoResposta
+                .Cols = oFchInd.NroColunas
+                .ColResp = oFchInd.ColunaResposta
+                .TotResp = oFchInd.SomaRespostas
+            End With
+            oFchInd.LeProximoTab()
+        Loop
+
+        iQstAtual = -1
+        For Ult = 0 To PtrQst
+            If T_TRN.T_Tab(Ult).CdQst <> iQstAtual Then
+                If iQstAtual <> -1 Then sGravaQuestao(pPai, iPtrQst, iQst, vCols, iQtdFichas, iFilProc, iLotProc, iNroQstAnt, iCont)
+                iQst = iQst + 1
+                iQstAtual = T_TRN.T_Tab(Ult).CdQst
+                iPtrQst = Ult + 1
+                ' Columns 1 to Cols hold the answer titles of the question type and Cols + 1 is N/R.
+                ReDim vCols(T_TRN.T_Tab(Ult).Cols + 1)
+                iDimCol = T_TRN.T_Tab(Ult).Cols + 1
+                vCols(iDimCol).Titulo = "N/R"
+                oQstTit.TipoQuestao = T_TRN.T_Tab(Ult).TpQst
+                oQstTit.TotalSet = True
+                oQstTit.MontaSet()
+                Do While oQstTit.Retorno = 0
+                    vCols(oQstTit.NroOrdem).NroCol = oQstTit.NroOrdem
+                    vCols(oQstTit.NroOrdem).Titulo = oQstTit.TituloColuna
+                    oQstTit.LeProximo()
+                Loop
+            End If
+            ' The share is taken over all forms of the period.
+            If T_TRN.T_Tab(Ult).ColResp Then
+                vCols(T_TRN.T_Tab(Ult).ColResp).FrqResp = T_TRN.T_Tab(Ult).TotResp
+                vCols(T_TRN.T_Tab(Ult).ColResp).Percent = (T_TRN.T_Tab(Ult).TotResp * 100) / iQtdFichas
+            Else
+                vCols(iDimCol).FrqResp += T_TRN.T_Tab(Ult).TotResp
+                vCols(iDimCol).Percent = (vCols(iDimCol).FrqResp * 100) / iQtdFichas
+            End If
+        Next Ult
+        If iQstAtual <> -1 Then sGravaQuestao(pPai, iPtrQst, iQst, vCols, iQtdFichas, iFilProc, iLotProc, iNroQstAnt, iCont)
+    End Sub
+
+    ''' <summary>
+    ''' Adds question pQst, whose first T_Tab row is pPtr - 1, under pPai with its answers and writes
+    ''' them to oTabImp: the columns of vCols for a choice question, each answer for a text one.
+    ''' </summary>
+    Private Sub sGravaQuestao(ByVal pPai As String, ByVal pPtr As Short, ByVal pQst As Short, ByVal vCols() As TD_TabRespostas, ByVal pQtdFichas As Short,
+                              ByVal iFilProc As Short, ByVal iLotProc As String, ByRef iNroQstAnt As Short, ByRef iCont As Short)
+        Dim No As VBLibrary.VB6Node
+        Dim lpi As Short
+        Dim lsChave As String = pPai & "Q" & pQst
+        Dim iCdQst As Short = T_TRN.T_Tab(pPtr - 1).CdQst
+
+        oQst.CodQuestao = iCdQst
+        oQst.TotalSet = False
+        oQst.MontaSet()
+        No = TVQuestoes.Nodes.Add(pPai, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, lsChave, oQst.texto & oQst.texto1, 0, 0)
+        No.Tag = iCdQst
+        No.Image = 11
+        No.Expanded = True
+        If T_TRN.T_Tab(pPtr - 1).TipoResposta = 0 Then
+            For lpi = 1 To UBound6(vCols, 1)
+                GravaImgImpressao(pPtr, pQst, vCols, lpi, pQtdFichas, iCdQst, iNroQstAnt, iCont, iFilProc, iLotProc)
+                No = TVQuestoes.Nodes.Add(lsChave, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, lsChave & "C" & lpi, vCols(lpi).FrqResp & " - " & Format6(vCols(lpi).Percent, "##0.00", 0, 0) & " - " & vCols(lpi).Titulo, 0, 0)
+                No.Image = 17
+            Next lpi
+        Else
+            With oFchInd
+                .CodQuestao = iCdQst
+                .TotalSet = False
+                .BuscaRespTextuais(txeDtInicio.FormattedText, txeDtFim.FormattedText)
+                lpi = 0
+                Do While .Retorno = 0
+                    GravaImgImpressao(pPtr, pQst, vCols, 1, pQtdFichas, iCdQst, iNroQstAnt, iCont, iFilProc, iLotProc)
+                    lpi = lpi + 1
+                    No = TVQuestoes.Nodes.Add(lsChave, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, lsChave & "T" & lpi, .Matricula & " - " & .NomeColaborador, 0, 0)
+                    No.Tag = "#" & iCdQst & "%" & .CodPessoa
+                    No.Image = 11
+                    .LeProximaResp()
+                Loop
+                .TotalSet = True
+            End With
+        End If
+    End Sub
+
     Private Sub cmdPlist_Click(ByRef Index As Short)
 
     End Sub

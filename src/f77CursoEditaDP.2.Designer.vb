@@ -1,6 +1,7 @@
 Partial Class f77CursoEditaDP
 	Inherits VBLibrary.VB6Form
 
+	Public ToolTip1 As New System.Windows.Forms.ToolTip
 	Public WithEvents cmdPlist_012 As VBLibrary.VB6CommandButton
 	Public WithEvents CRTBAR1 As CRToolBar80.CRTBAR
 	Public WithEvents SSTab1 As VBLibrary.VB6SSTab

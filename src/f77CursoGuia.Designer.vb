@@ -394,6 +394,7 @@ Partial Friend Class f77CursoGuia
         Me.PerformLayout()
 
     End Sub
+    Public ToolTip1 As New System.Windows.Forms.ToolTip
     Public WithEvents chkDesabilitado As VBLibrary.VB6CheckBox
     Public WithEvents cmdPList_001 As VBLibrary.VB6CommandButton
     Public WithEvents txCodCursoGrupo As VBLibrary.VB6TextBox

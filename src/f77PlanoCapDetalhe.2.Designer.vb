@@ -1,6 +1,7 @@
 Partial Class f77PlanoCapDetalhe
     Inherits VBLibrary.VB6Form
 
+    Public ToolTip1 As New System.Windows.Forms.ToolTip
     Public WithEvents Picture1 As VBLibrary.VB6PictureBox
     Public WithEvents Label38 As VBLibrary.VB6Label
     Public WithEvents Label37 As VBLibrary.VB6Label

@@ -494,6 +494,7 @@ Partial Class f77PlanoCapacitacao
         Me.ResumeLayout(False)
 
     End Sub
+    Public ToolTip1 As New System.Windows.Forms.ToolTip
     Public WithEvents Picture1 As VBLibrary.VB6PictureBox
     Public WithEvents Label10 As VBLibrary.VB6Label
     Public WithEvents Label9 As VBLibrary.VB6Label
