@@ -48,7 +48,7 @@ Friend Class fEventoDatas
 				txeDataInicio.SetFocus()
 			Case "SALVA"
 				If lfModoEdicao = 1 Then ldData = Trim(txeDataInicio.FormattedText)
-				If Not IsDate(ldData) Then
+				If Not VBLibrary.VB6Methods.IsDate6(ldData) Then
 					VBLibrary.VB6Methods.MsgBox6("Data inválida!", MsgBoxStyle.Critical, "Crítica")
 					Exit Sub
 				End If

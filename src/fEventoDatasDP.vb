@@ -69,7 +69,7 @@ Partial Friend Class fEventoDatasDP
         txeDataInicio.SetFocus()
       Case "SALVA"
         If lfModoEdicao = 1 Then ldData = Trim(txeDataInicio.FormattedText)
-        If Not IsDate(ldData) Then
+        If Not VBLibrary.VB6Methods.IsDate6(ldData) Then
           VBLibrary.VB6Methods.MsgBox6("Data inválida!", MsgBoxStyle.Critical, "Crítica")
           Exit Sub
         End If
