@@ -1,3 +1,5 @@
+Imports VBLibrary.VBRUN.MousePointerConstants
+Imports VBLibrary.VBRUN.CheckBoxConstants
 Friend Class f77AvalEficFichaHeader
     Inherits VBLibrary.VB6Form
 
@@ -38,6 +40,51 @@ Friend Class f77AvalEficFichaHeader
         End If
         Call sCarregaFichas()
     End Sub
+    ''' <summary>
+    ''' Rebuilds TWFicha: a root node and one node per form, "code - name", tagged with the code and
+    ''' ordered by code or, while chkOrdem is ticked, by name.
+    ''' </summary>
+    Private Sub sCarregaFichas()
+
+        On Error GoTo TrataErro
+
+        Dim objNode As VBLibrary.VB6Node
+
+        MousePointer = vbHourglass
+
+        With TWFicha
+            .Nodes.Clear()
+            .Style = VBLibrary.MSComctlLib.TreeStyleConstants.tvwTreelinesPlusMinusPictureText
+            .Indentation = 2
+            .LabelEdit = VBLibrary.MSComctlLib.LabelEditConstants.tvwManual
+            .ImageList = MDITrein.ImageList1
+            objNode = .Nodes.Add(Nothing, 2, "Root", "Fichas de Avaliação de Eficácia", 0, 0)
+            objNode.Image = 24
+            objNode.Expanded = True
+        End With
+
+        With oFARHdr
+            .TotalSet = True
+            .OrdemSet = If(chkOrdem.Value = vbUnchecked, 0, 1)
+            .MontaSet()
+            Do While .Retorno = 0
+                objNode = TWFicha.Nodes.Add("Root", 4, "F" & .CodFicha, .CodFicha & " - " & .Denominacao, 0, 0)
+                objNode.Tag = .CodFicha
+                objNode.Image = 17
+                .LeProximo()
+            Loop
+        End With
+
+Sai:
+        MousePointer = vbDefault
+        Exit Sub
+
+TrataErro:
+        oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Exibição das Fichas")
+        Resume Sai
+
+    End Sub
+
     Private Sub sSetTela(ByVal pMode As Boolean)
         If pMode Then
             CRTBAR1.CR_SetBotao(CR2080.crtbIncluir, CR2080.crtbBotaoStatusEnabled)
@@ -66,6 +113,92 @@ Friend Class f77AvalEficFichaHeader
         f77AvalEficFichaDetalhe.Show(1)
 
         MousePointer = vbDefault
+    End Sub
+    ''' <summary>
+    ''' Wired in New, as the reaction forms' header screen: INCLUI opens a blank form, SALVA writes the
+    ''' header through oFARHdr, EXCLUI deletes the selected form after a confirmation (a stronger one
+    ''' when evaluations use it) and CANCELA clears the panel.
+    ''' </summary>
+    Private Sub CRTBAR1_Clicado(ByVal button As VBLibrary.VB6Button)
+
+        On Error GoTo TrataErro
+
+        Select Case button.Key
+            Case "SAI"
+                Unload6(Me)
+                Exit Sub
+            Case "INCLUI"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, crPrivInclui, 0) Then Exit Sub
+                lfLoading = True
+                sSetTela(True)
+                liModoEdicao = TRE00640_INC
+                frDados.Caption = "Inclusão"
+                cmdQuestoes.Enabled = False
+                txCodFicha.Enabled = True
+                txCodFicha.Text = ""
+                txDenom.Text = ""
+                chkHabilitado.Value = vbUnchecked
+                lfLoading = False
+                txCodFicha.SetFocus()
+            Case "SALVA"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, crPrivInclui, 0) Then Exit Sub
+                If Trim(txCodFicha.Text) = "" Then
+                    oErr.CR_Msg(13, 16, "Crítica")
+                    txCodFicha.SetFocus()
+                    Exit Sub
+                End If
+                If Trim(txDenom.Text) = "" Then
+                    oErr.CR_Msg(14, 16, "Crítica")
+                    txDenom.SetFocus()
+                    Exit Sub
+                End If
+                MousePointer = vbHourglass
+                With oFARHdr
+                    .CodFicha = txCodFicha.Text
+                    .Denominacao = txDenom.Text
+                    .Habilitado = chkHabilitado.Value
+                    .BuscaChave()
+                    .Salva(If(liModoEdicao = TRE00640_INC, 1, 2))
+                    If .Retorno > 2 Then
+                        oErr.CR_Msg(.Retorno, 16, "Crítica")
+                    ElseIf .Retorno = 0 Then
+                        oAudit.CR_Registra("Avaliação de Eficácia/Cabeçalho/" & If(liModoEdicao = TRE00640_INC, "Inclui", "Edita") & "/Ficha: " & txCodFicha.Text)
+                        sSetTela(False)
+                        sCarregaFichas()
+                    End If
+                End With
+            Case "EXCLUI"
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, crPrivExclui, 0) Then Exit Sub
+                With oFARHdr
+                    .CodFicha = txCodFicha.Text
+                    Select Case .TemFichaAssociada()
+                        Case 1
+                            If MsgBox6("Esta Ficha possui avaliações registradas! Exclui assim mesmo?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Confirmação") <> MsgBoxResult.Yes Then GoTo Fim
+                        Case -1
+                            GoTo Fim
+                        Case Else
+                            If oErr.CR_Msg(12, 292, "Confirmação") <> vbYes Then GoTo Fim
+                    End Select
+                    MousePointer = vbHourglass
+                    .Exclui()
+                    If .Retorno = 0 Then
+                        oAudit.CR_Registra("Avaliação de Eficácia/Cabeçalho/Exclusão/Ficha: " & txCodFicha.Text)
+                        sSetTela(False)
+                        sCarregaFichas()
+                    End If
+                End With
+            Case "CANCELA"
+                sSetTela(False)
+        End Select
+
+Fim:
+        MousePointer = vbDefault
+        Exit Sub
+
+TrataErro:
+        oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        Resume Fim
+
     End Sub
     Private Sub Form_Load() Handles Me.Load
         setaHelpContextID(Me)
