@@ -87,30 +87,40 @@ Namespace CRObsoletas
         ''' <summary>Fills a combo with "code - name" of the companies the user may use (all for level 0,
         ''' else SIS_USUARIO_EMPRESA's) and selects CodEmpresa when given.</summary>
         Public Sub CR_sCarregaEmpresas(ByVal Lista As Object, ByVal Usuario As String, ByVal Nivel As Short, ByVal CodEmpresa As String)
-            Dim rs = If(Nivel = 0,
-                        CR77Lib.BD.Consulta("SELECT empCodEmpresa, empRazaoSocial FROM EMPRESA WHERE (empReserva IS NULL OR empReserva <> '1') ORDER BY empCodEmpresa"),
-                        CR77Lib.BD.Consulta("SELECT E.empCodEmpresa, E.empRazaoSocial FROM EMPRESA E JOIN SIS_USUARIO_EMPRESA U ON U.CodEmpresa = E.empCodEmpresa" &
-                                            " WHERE U.CodUsuario = ? AND (E.empReserva IS NULL OR E.empReserva <> '1') ORDER BY E.empCodEmpresa", UCase(Usuario)))
-            Lista.Clear()
-            Do While Not rs.EOF
-                Lista.AddItem(rs.Fields("empCodEmpresa").Value & " - " & rs.Fields("empRazaoSocial").Value)
-                rs.MoveNext()
-            Loop
+            Preenche(Lista, Usuario, Nivel)
             If CodEmpresa <> "" Then CR_sSetCbEmpresa(CodEmpresa, Lista)
         End Sub
 
+        ''' <summary>The same in a list with check boxes, with CodEmpresa ticked.</summary>
         Public Sub CR_sCarregaEmpresasLstBox(ByVal Lista As Object, ByVal Usuario As String, ByVal Nivel As Short, ByVal CodEmpresa As String)
-            CR_sCarregaEmpresas(Lista, Usuario, Nivel, CodEmpresa)
+            Preenche(Lista, Usuario, Nivel)
+            Dim i = Indice(CodEmpresa, Lista)
+            If i >= 0 Then Lista.Selected(i) = True
         End Sub
+
+        Private Sub Preenche(ByVal lista As Object, ByVal usuario As String, ByVal nivel As Short)
+            Dim rs = If(nivel = 0,
+                        CR77Lib.BD.Consulta("SELECT empCodEmpresa, empRazaoSocial FROM EMPRESA WHERE (empReserva IS NULL OR empReserva <> '1') ORDER BY empCodEmpresa"),
+                        CR77Lib.BD.Consulta("SELECT E.empCodEmpresa, E.empRazaoSocial FROM EMPRESA E JOIN SIS_USUARIO_EMPRESA U ON U.CodEmpresa = E.empCodEmpresa" &
+                                            " WHERE U.CodUsuario = ? AND (E.empReserva IS NULL OR E.empReserva <> '1') ORDER BY E.empCodEmpresa", UCase(usuario)))
+            lista.Clear()
+            Do While Not rs.EOF
+                lista.AddItem(rs.Fields("empCodEmpresa").Value & " - " & rs.Fields("empRazaoSocial").Value)
+                rs.MoveNext()
+            Loop
+        End Sub
+
+        Private Function Indice(ByVal codEmpresa As String, ByVal lista As Object) As Integer
+            For i = 0 To lista.ListCount - 1
+                If Trim(Split(CStr(lista.List(i)), "-")(0)) = Trim(codEmpresa) Then Return i
+            Next
+            Return -1
+        End Function
 
         ''' <summary>Selects the "code - name" item of the company.</summary>
         Public Sub CR_sSetCbEmpresa(ByVal CodEmpresa As String, ByVal Lista As Object)
-            For i = 0 To Lista.ListCount - 1
-                If Trim(Split(CStr(Lista.List(i)), "-")(0)) = Trim(CodEmpresa) Then
-                    Lista.ListIndex = i
-                    Return
-                End If
-            Next
+            Dim i = Indice(CodEmpresa, Lista)
+            If i >= 0 Then Lista.ListIndex = i
         End Sub
     End Module
 End Namespace
