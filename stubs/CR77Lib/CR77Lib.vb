@@ -1,7 +1,8 @@
 ' Replaces the maker's CR77Lib library: the session globals set from the selected company and its
 ' descriptor, the start-up steps (connection, boot-up, company start, program version), the
 ' privilege check, report file names, help, customizations and the licence check. The licence
-' check always refuses here: no key exists and nothing passes it.
+' check always refuses here: no key exists and nothing passes it. The screen recorder
+' (sAbreGravador) is a plain stand-in that says it is not available.
 Imports System.IO
 Imports System.Windows.Forms
 Imports CR77LibLogin

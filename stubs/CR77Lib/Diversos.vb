@@ -38,7 +38,7 @@ Namespace CR77Email
             Dim linhas As New List(Of String) From {"Assunto: " & If(Assunto = "", sConvite & " - curso " & CodCurso & ", evento " & CodEvento, Assunto)}
             Do While Not rs.EOF
                 linhas.Add("Para: " & rs.Fields("pesNomeExtenso").Value & " (" & rs.Fields("evpCodPessoa").Value & ")")
-                If linhas.Count = 2 Then linhas.Add("Evento: " & rs.Fields("eveTituloEvento").Value & ", início " & Format(rs.Fields("eveDataInicio").Value, "dd/MM/yyyy"))
+                If linhas.Count = 2 Then linhas.Add("Evento: " & rs.Fields("eveTituloEvento").Value & If(IsDBNull(rs.Fields("eveDataInicio").Value), "", ", início " & Format(rs.Fields("eveDataInicio").Value, "dd/MM/yyyy")))
                 rs.MoveNext()
             Loop
             If Texto <> "" Then linhas.Add(Texto)
