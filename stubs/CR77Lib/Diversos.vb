@@ -9,8 +9,11 @@ Imports VBLibrary.VB6Methods
 Namespace CR2080
     ''' <summary>Toolbar buttons (position in the bar) and their states, for CRTBAR.CR_SetBotao.</summary>
     Public Module CR2080Globals
-        Public Const crtbIncluir As Integer = 1, crtbSalvarItem As Integer = 4, crtbDesfazer As Integer = 5
-        Public Const crtbBotaoStatusDisabled As Integer = 0, crtbBotaoStatusEnabled As Integer = 1
+        Public Const crtbIncluir As Integer = CRToolBar80.crEnumTBBotoes.crTBInclui
+        Public Const crtbSalvarItem As Integer = CRToolBar80.crEnumTBBotoes.crTBSalva
+        Public Const crtbDesfazer As Integer = CRToolBar80.crEnumTBBotoes.crTBCancela
+        Public Const crtbBotaoStatusDisabled As Integer = CRToolBar80.crEnumTBBotaoStatus.crTBDesabilitado
+        Public Const crtbBotaoStatusEnabled As Integer = CRToolBar80.crEnumTBBotaoStatus.crTBHabilitado
     End Module
 End Namespace
 

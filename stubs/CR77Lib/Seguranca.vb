@@ -7,27 +7,12 @@ Namespace CR77Lib
     ''' <summary>Runs the SQL this replacement writes on the session connection, values as ? parameters.</summary>
     Friend Module BD
         Friend Function Consulta(ByVal sql As String, ByVal ParamArray valores() As Object) As ADODB.Recordset
-            Return CType(Comando(sql, valores).Execute(), ADODB.Recordset)
+            Return CRControls.Executa(HSIS.BDConexao, sql, valores)
         End Function
 
         Friend Sub Executa(ByVal sql As String, ByVal ParamArray valores() As Object)
-            Comando(sql, valores).Execute()
+            CRControls.Executa(HSIS.BDConexao, sql, valores)
         End Sub
-
-        ' ADODB.Command (the ADODB part's contract) is created by its name, so this part builds while
-        ' that class is being written; its members are the contract's.
-        Private Function Comando(ByVal sql As String, ByVal valores() As Object) As Object
-            Dim cmd As Object = Activator.CreateInstance(GetType(ADODB.Connection).Assembly.GetType("ADODB.Command", True))
-            cmd.ActiveConnection = HSIS.BDConexao
-            cmd.CommandText = sql
-            For i = 0 To valores.Length - 1
-                Dim v = valores(i)
-                ' adVarChar 200, adInteger 3, adBigInt 20, adSmallInt 2, adDouble 5, adDate 7; input 1.
-                Dim tipo = If(TypeOf v Is Date, 7, If(TypeOf v Is Short, 2, If(TypeOf v Is Integer, 3, If(TypeOf v Is Long, 20, If(TypeOf v Is Double, 5, 200)))))
-                cmd.Parameters.Append(cmd.CreateParameter("p" & i, tipo, 1, Math.Max(1, (v & "").Length), v))
-            Next
-            Return cmd
-        End Function
     End Module
 
     Public Class CR_SegMgr

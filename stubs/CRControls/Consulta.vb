@@ -1,4 +1,4 @@
-' Part of the replacements of the maker's controls and managers (stubs/CRControls): runs the SQL
+' Part of the replacements of the maker's libraries (stubs/CRControls, stubs/CR77Lib): runs the SQL
 ' these replacements write themselves, its values passed as parameters ("?" placeholders)
 ' through ADODB.Command.
 Namespace CRControls
@@ -9,8 +9,9 @@ Namespace CRControls
             cmd.ActiveConnection = cn
             cmd.CommandText = texto
             For Each v As Object In valores
-                Dim s As String = CStr(v)
-                cmd.Parameters.Append(cmd.CreateParameter("p", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Len(s)), s))
+                ' adVarChar 200, adInteger 3, adBigInt 20, adSmallInt 2, adDouble 5, adDate 7.
+                Dim tipo = If(TypeOf v Is Date, 7, If(TypeOf v Is Short, 2, If(TypeOf v Is Integer, 3, If(TypeOf v Is Long, 20, If(TypeOf v Is Double, 5, 200)))))
+                cmd.Parameters.Append(cmd.CreateParameter("p", CType(tipo, ADODB.DataTypeEnum), ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, (v & "").Length), v))
             Next
             Return cmd.Execute()
         End Function
