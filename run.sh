@@ -12,5 +12,5 @@ if [ ! -f "$exe" ]; then
 fi
 export MONO_IOMAP=all
 # The program was written for Brazilian regional settings (dates dd/mm/yyyy, decimal comma).
-export LANG=pt_BR.UTF-8 LC_ALL=pt_BR.UTF-8
+export LANG=pt_BR.UTF-8
 if [ -n "${DISPLAY:-}" ]; then mono "$exe" "$@"; else xvfb-run -a mono "$exe" "$@"; fi

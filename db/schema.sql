@@ -252,9 +252,10 @@ CREATE TABLE TRN_CURSO_EXTERNO (
   PRIMARY KEY (creCodEmpresa, creCodCurso)
 );
 CREATE TABLE TRN_CURSO_GRUPO (
-  CodCursoGrupo VARCHAR(50),
-  CodEmpresa VARCHAR(50),
-  Denominacao VARCHAR(255)
+  CodCursoGrupo VARCHAR(50) NOT NULL,
+  CodEmpresa VARCHAR(50) NOT NULL,
+  Denominacao VARCHAR(255),
+  PRIMARY KEY (CodEmpresa, CodCursoGrupo)
 );
 CREATE TABLE TRN_CURSO_GRUPO_VINC (
   CodEmpresa VARCHAR(50) NOT NULL,
@@ -377,11 +378,12 @@ CREATE TABLE TRN_EVENTO_DATA (
   PRIMARY KEY (edtCodEmpresa, edtCodCurso, edtCodEvento, edtData)
 );
 CREATE TABLE TRN_EVENTO_INSTRUTOR (
-  ievCodCurso VARCHAR(50),
-  ievCodDisciplina VARCHAR(50),
-  ievCodEmpresa VARCHAR(50),
-  ievCodEvento VARCHAR(50),
-  ievCodInstrutor VARCHAR(50)
+  ievCodCurso VARCHAR(50) NOT NULL,
+  ievCodDisciplina VARCHAR(50) NOT NULL,
+  ievCodEmpresa VARCHAR(50) NOT NULL,
+  ievCodEvento VARCHAR(50) NOT NULL,
+  ievCodInstrutor VARCHAR(50) NOT NULL,
+  PRIMARY KEY (ievCodEmpresa, ievCodCurso, ievCodEvento, ievCodDisciplina, ievCodInstrutor)
 );
 CREATE TABLE TRN_EVENTO_PARTICIP (
   evpCodEmpresa VARCHAR(50) NOT NULL,
@@ -514,11 +516,28 @@ CREATE TABLE TRN_IMPORT_PARTICIP (
   PRIMARY KEY (ippCodEmpresa, ippCodCurso, ippCodEvento, ippCodPessoa)
 );
 CREATE TABLE TRN_INSTRUTOR (
-  itrCodEmpresa VARCHAR(50),
-  itrCodInstrutor VARCHAR(50),
+  itrCodEmpresa VARCHAR(50) NOT NULL,
+  itrCodInstrutor VARCHAR(50) NOT NULL,
   itrNome VARCHAR(255),
   itrOrigem INT,
-  itrValorHoraAula DOUBLE
+  itrValorHoraAula DOUBLE,
+  itrCodEmpOrigem VARCHAR(50),
+  itrNroFilialOrigem INT,
+  itrTipoPessoa VARCHAR(50),
+  itrCodPessoa INT,
+  itrNroMatricula INT,
+  itrConceito VARCHAR(50),
+  itrEndEMail VARCHAR(255),
+  itrEndInternet VARCHAR(255),
+  itrCurriculoBreve VARCHAR(255),
+  itrCurriculoBreve1 VARCHAR(255),
+  itrCurriculoBreve2 VARCHAR(255),
+  itrCurriculoBreve3 VARCHAR(255),
+  itrCurriculoBreve4 VARCHAR(255),
+  itrCurriculoBreve5 VARCHAR(255),
+  itrFormProf VARCHAR(255),
+  itrNacProf INT,
+  PRIMARY KEY (itrCodEmpresa, itrCodInstrutor)
 );
 CREATE TABLE TRN_LOCAL (
   locCodLocal VARCHAR(50) NOT NULL,
@@ -785,10 +804,11 @@ CREATE TABLE CENTRO_CUSTO (
   ccuDenominacao VARCHAR(255)
 );
 CREATE TABLE CES_CARGO (
-  CodCargo VARCHAR(50),
-  CodEmpresa VARCHAR(50),
+  CodCargo VARCHAR(50) NOT NULL,
+  CodEmpresa VARCHAR(50) NOT NULL,
   Denominacao VARCHAR(255),
-  Habilitado INT
+  Habilitado INT,
+  PRIMARY KEY (CodEmpresa, CodCargo)
 );
 CREATE TABLE CES_CARGO_ESPECIFICACAO (
   CodEmpresa VARCHAR(50) NOT NULL,
@@ -1086,9 +1106,10 @@ CREATE TABLE SIS_VERSAO_PROGRAMA (
   PRIMARY KEY (vpgNomePrograma)
 );
 CREATE TABLE TIPO_PESSOA (
-  tppCodTipoPessoa VARCHAR(50),
+  tppCodTipoPessoa VARCHAR(50) NOT NULL,
   tppDenominacao VARCHAR(255),
-  tppPesFisCadastro INT
+  tppPesFisCadastro INT,
+  PRIMARY KEY (tppCodTipoPessoa)
 );
 
 -- Subject tables (a code and its description): the pick lists name them by code, and

@@ -420,7 +420,7 @@ L1:
     ''' to the first person left out, so the next call lists the next block, or back to the start
     ''' after the last one; pArgFim keeps the last person listed.
     ''' </summary>
-    Private Sub sMostraBloco(ByVal pLista As VBLibrary.VB6ListBox, ByVal pTamanho As Short, ByVal pQuem As Short, ByVal pPorMatricula As Boolean, ByRef pArgIni As String, ByRef pArgFim As String)
+    Private Sub sMostraBloco(ByVal pLista As Object, ByVal pTamanho As Short, ByVal pQuem As Short, ByVal pPorMatricula As Boolean, ByRef pArgIni As String, ByRef pArgFim As String)
         Dim liCont As Short
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
         pLista.Clear()

@@ -24,7 +24,7 @@ Partial Friend Class f76CursoPrograma
                     ' The text is split into 1000-character segments and rejoined in the same
                     ' order on load. With MaxLength 3000 the third segment holds at most 1000
                     ' characters. For example, 2500 characters split into 1000, 1000 and 500.
-                    .TextoLinha1 = Left(txPrograma.Text, 1000)
+                    .TextoLinha1 = Strings.Left(txPrograma.Text, 1000)
                     .TextoLinha2 = Mid(txPrograma.Text, 1001, 1000)
                     .TextoLinha3 = Mid(txPrograma.Text, 2001)
                     .Salva(-1)

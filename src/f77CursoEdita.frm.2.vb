@@ -398,7 +398,7 @@ TrataErro:
         lstHabil.Clear()
         ' Item text is "code - title", split at the first hyphen. For example, "0123 - Analista"
         ' gives lsCodCargo "0123" and the caption "Analista".
-        lsCodCargo = Trim(Left(lstCargos.Text, InStr(lstCargos.Text, "-") - 1))
+        lsCodCargo = Trim(Strings.Left(lstCargos.Text, InStr(lstCargos.Text, "-") - 1))
         lblCargo.Caption = Trim(Mid(lstCargos.Text, InStr(lstCargos.Text, "-") + 1))
 
         Call sMostraHabilidades()

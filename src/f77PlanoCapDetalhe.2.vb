@@ -88,7 +88,7 @@ L1:
         End With
 
         ' The company code is the text before the first "-".
-        lsCodEmpresa = Left(Me.cbEmpresa.Text, InStr(Me.cbEmpresa.Text, "-") - 1)
+        lsCodEmpresa = Strings.Left(Me.cbEmpresa.Text, InStr(Me.cbEmpresa.Text, "-") - 1)
 
         If P_InsNumMatr = 1 Then
             lbFilial = True
@@ -171,7 +171,7 @@ L0:
         On Error Resume Next
 
         ii = InStr(Me.cbTpPess.Text, "-")
-        lsCodTpPess = Left(Me.cbTpPess.Text, ii - 1)
+        lsCodTpPess = Strings.Left(Me.cbTpPess.Text, ii - 1)
 
         ii = oFAD.CR_fGetAgrupMatricula(lsCodTpPess, lsCodAgrupMatr)
 
@@ -441,7 +441,7 @@ L1:
                             .CodPessoa = llCodPessoa
                             ' The skill code is the trimmed text before the first "-" of the list
                             ' entry.
-                            .CodHabilConhecimento = Trim(Left(List1.List(i), InStr(List1.List(i), "-") - 1))
+                            .CodHabilConhecimento = Trim(Strings.Left(List1.List(i), InStr(List1.List(i), "-") - 1))
                             .Realizado = 0
                             ' Salva runs only when BuscaChave finds no entry for this person and
                             ' skill, so existing plan entries are kept rather than duplicated.
@@ -485,7 +485,7 @@ L1:
                                 If chkGrpCurso.Value = 1 Then
                                     'veriifca grupo de cursos
                                     If T_fVerifVctoGrupoCurso(.CodPessoa, txCodCursoCargo.Text, llCodItemMatriz) = False Then
-                                        .CodHabilConhecimento = Trim(Left(List1.List(j), InStr(List1.List(j), "-") - 1))
+                                        .CodHabilConhecimento = Trim(Strings.Left(List1.List(j), InStr(List1.List(j), "-") - 1))
                                         .Realizado = 0
                                         If Not .BuscaChave() Then
                                             .Salva(1)
@@ -494,7 +494,7 @@ L1:
 
                                     'por curso
                                 ElseIf T_fVerifVctoCurso(.CodPessoa, txCodCursoCargo.Text, llCodItemMatriz) = False Then
-                                    .CodHabilConhecimento = Trim(Left(List1.List(j), InStr(List1.List(j), "-") - 1))
+                                    .CodHabilConhecimento = Trim(Strings.Left(List1.List(j), InStr(List1.List(j), "-") - 1))
                                     .Realizado = 0
                                     If Not .BuscaChave() Then
                                         .Salva(1)
@@ -506,7 +506,7 @@ L1:
                                 ii = InStr(1, List1.List(j), "- (")
                                 jj = InStr(ii + 1, List1.List(j), ")")
                                 vcCodGrupo = Mid(List1.List(j), ii + 3, jj - (ii + 3))
-                                vcCodHabil = Trim(Left(List1.List(j), InStr(List1.List(j), "-") - 1))
+                                vcCodHabil = Trim(Strings.Left(List1.List(j), InStr(List1.List(j), "-") - 1))
 
                                 'se habilidade pertencer a um grupo fator:
                                 If Trim(vcCodGrupo) <> "" Then
@@ -518,7 +518,7 @@ L1:
                                     'GAP ACEITO 
                                     If liVlrMatr < liVlrLote - liResult Then
                                         'inclui grupo de habilidade
-                                        .CodHabilConhecimento = Trim(Left(List1.List(j), InStr(List1.List(j), "-") - 1))
+                                        .CodHabilConhecimento = Trim(Strings.Left(List1.List(j), InStr(List1.List(j), "-") - 1))
                                         .Realizado = 0
                                         'determina prioridade
                                         If liVlrMatr = 0 Then
@@ -545,7 +545,7 @@ L1:
                                     End If
                                 End If
                             Else
-                                .CodHabilConhecimento = Trim(Left(List1.List(j), InStr(List1.List(j), "-") - 1))
+                                .CodHabilConhecimento = Trim(Strings.Left(List1.List(j), InStr(List1.List(j), "-") - 1))
                                 .Realizado = 0
                                 If Not .BuscaChave() Then
                                     .Salva(1)

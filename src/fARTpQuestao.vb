@@ -256,7 +256,7 @@ Trata_erro:
 							.TipoResposta = CShort(If(optResp(0).Value, 0, 1))
 							.NroColunas = .TotalColunas()
 							RetVal = CShort(.BuscaChave())
-							iRet = .Salva(lfModoEdicao)
+							.Salva(lfModoEdicao)
 							' Retorno above 2 is an error message code. Only 0 writes the audit
 							' entry and refreshes.
 							If .Retorno > 2 Then 

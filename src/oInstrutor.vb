@@ -269,6 +269,18 @@ TrataErro:
         Resume Final
     End Sub
     ''' <summary>
+    ''' Deletes the instructor of CodEmpresa and CodInstrutor (fInstrutorGuia checks its uses first).
+    ''' </summary>
+    Public Sub Exclui()
+        On Error GoTo TrataErro
+        T_fExecutaSQL(mvarCn, "DELETE FROM TRN_INSTRUTOR WHERE itrCodEmpresa = ? AND itrCodInstrutor = ?", mitrCodEmpresa, mitrCodInstrutor)
+        mvarRetorno = 0
+        Exit Sub
+TrataErro:
+        Call CR_TrataErros(Err.Number, Err.Description, 0, "Método: Exclui")
+        mvarRetorno = 2
+    End Sub
+    ''' <summary>
     ''' The values of Salva's INSERT and UPDATE, in the order of their placeholders, key last.
     ''' </summary>
     Private Function fValores() As Object()

@@ -8,5 +8,5 @@ dotnet build tests/NorlaVia.Tests.vbproj -nologo -v q -clp:ErrorsOnly
 runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 export MONO_IOMAP=all
 # The program was written for Brazilian regional settings (dates dd/mm/yyyy, decimal comma).
-export LANG=pt_BR.UTF-8 LC_ALL=pt_BR.UTF-8
+export LANG=pt_BR.UTF-8
 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/NorlaVia.Tests.dll -noshadow -parallel none "$@"

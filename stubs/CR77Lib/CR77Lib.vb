@@ -69,6 +69,10 @@ Namespace CR77Lib
         Public Const MSG22 As Short = 22, MSG24 As Short = 24, C_Critica As String = "Crítica"
         Public Const crDefault As Short = 0, crHourGlass As Short = 11, ProcNormal As Short = 0, ProcExecutg As Short = 11
         Public Const CR_FALSO As Short = 0, CR_VERDADE As Short = -1, crFALSO As Short = 0, crVERDADEIRO As Short = -1
+        ''' <summary>Edit modes of the efficacy form header (TRE00640) and the "no error" returns.</summary>
+        Public Const TRE00640_INC As Short = 1, TRE00640_EDT As Short = 2, RET_SEMERRO As Short = 0, CR_ERRO_NENHUM As Short = 0
+        ''' <summary>The user's privilege string for factors and grades, set by the module's access check.</summary>
+        Public P_PrivFatGraus As String = ""
 
         Public ReadOnly oErr As New CR_Erros
         Public ReadOnly oSQL As New CR_SQL
@@ -80,6 +84,11 @@ Namespace CR77Lib
         Private mVersaoLicenca As String = ""
 
         ' oErr's methods, also reached bare by files that import CR77Lib.oErr.
+        ''' <summary>Readies the error object for the program App: these messages need nothing from it
+        ''' here, so it always succeeds (0).</summary>
+        Public Function CR_Inicializa(ByVal App As Object) As Short
+            Return 0
+        End Function
         Public Function CR_TrataErros(ByVal CodErro As Integer, ByVal Descricao As String, Optional ByVal Icone As Integer = 0, Optional ByVal Onde As String = "") As MsgBoxResult
             Return oErr.CR_TrataErros(CodErro, Descricao, Icone, Onde)
         End Function

@@ -261,3 +261,12 @@ Namespace CRPLst80
         End Sub
     End Class
 End Namespace
+
+Namespace CRPLst80
+    ''' <summary>The pick-list kinds as globals, for the screens that write them bare (see CRToolBar80Globals).</summary>
+    Public Module CRPLst80Globals
+        Public Const crPLTabela As crEnumTipoPickList = crEnumTipoPickList.crPLTabela
+        Public Const PL_SELECIONA_1_COLUNA As crEnumTipoPickList = crEnumTipoPickList.PL_SELECIONA_1_COLUNA
+        Public Const CRP_GERAL As crEnumTipoPickList = crEnumTipoPickList.CRP_GERAL
+    End Module
+End Namespace

@@ -165,9 +165,9 @@ Namespace CRToolBar80
         End Sub
 
         ''' <summary>Shows the buttons' captions, or leaves only their tooltips.</summary>
-        Public Sub CR_MostraTitulo(ByVal mostra As Boolean)
+        Public Sub CR_MostraTitulo(ByVal MostraTituloTBar As Boolean)
             For Each b As VBLibrary.VB6Button In botoes.Values
-                b.Text = If(mostra, CStr(b.Tag), "")
+                b.Text = If(MostraTituloTBar, CStr(b.Tag), "")
             Next
         End Sub
 
@@ -190,4 +190,26 @@ Namespace CRToolBar80
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
     End Class
+End Namespace
+
+Namespace CRToolBar80
+    ''' <summary>
+    ''' The library's button and state names as globals (a type library's enum members were global
+    ''' names in VB6): the few screens that write them bare reach them through the project Import of
+    ''' CRToolBar80 (importing the enums themselves would hide Visual Basic's Format).
+    ''' </summary>
+    Public Module CRToolBar80Globals
+        Public Const crInclui As crEnumTBBotoes = crEnumTBBotoes.crInclui, crExclui As crEnumTBBotoes = crEnumTBBotoes.crExclui
+        Public Const crEdita As crEnumTBBotoes = crEnumTBBotoes.crEdita, crSaida As crEnumTBBotoes = crEnumTBBotoes.crSaida
+        Public Const crExecuta As crEnumTBBotoes = crEnumTBBotoes.crExecuta, crTBCancela As crEnumTBBotoes = crEnumTBBotoes.crTBCancela
+        Public Const CR_tbCANCELA As crEnumTBBotoes = crEnumTBBotoes.CR_tbCANCELA, CR_tbEDICAO As crEnumTBBotoes = crEnumTBBotoes.CR_tbEDICAO
+        Public Const CR_tbINCLUSAO As crEnumTBBotoes = crEnumTBBotoes.CR_tbINCLUSAO, CR_tbEXCLUSAO As crEnumTBBotoes = crEnumTBBotoes.CR_tbEXCLUSAO
+        Public Const crTBIncluiTab As crEnumTBBotoes = crEnumTBBotoes.crTBIncluiTab, crTBExcluiTab As crEnumTBBotoes = crEnumTBBotoes.crTBExcluiTab
+        Public Const crTBSalvaTab As crEnumTBBotoes = crEnumTBBotoes.crTBSalvaTab, crTBCancelaTab As crEnumTBBotoes = crEnumTBBotoes.crTBCancelaTab
+        Public Const crTBSaiTab As crEnumTBBotoes = crEnumTBBotoes.crTBSaiTab, ENABLE_BTN As crEnumTBBotoes = crEnumTBBotoes.ENABLE_BTN
+        Public Const crEstadoBtnEnab As crEnumTBBotaoStatus = crEnumTBBotaoStatus.crEstadoBtnEnab, crEstadoBtnDesab As crEnumTBBotaoStatus = crEnumTBBotaoStatus.crEstadoBtnDesab
+        Public Const CR_tbBotaoAtivo As crEnumTBBotaoStatus = crEnumTBBotaoStatus.CR_tbBotaoAtivo, CR_tbBotaoNaoExecutavel As crEnumTBBotaoStatus = crEnumTBBotaoStatus.CR_tbBotaoNaoExecutavel
+        Public Const crBotaoHabOff As crEnumTBBotaoStatus = crEnumTBBotaoStatus.crBotaoHabOff, crBotaoInabilitado As crEnumTBBotaoStatus = crEnumTBBotaoStatus.crBotaoInabilitado
+        Public Const CR_BOT_BLOQ As crEnumTBBotaoStatus = crEnumTBBotaoStatus.CR_BOT_BLOQ
+    End Module
 End Namespace
