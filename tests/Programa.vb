@@ -1,0 +1,49 @@
+Imports System.Windows.Forms
+Imports NorlaVia
+
+''' <summary>
+''' Starts the program as T_Main.Main does, but from behind the licence check, which refuses here:
+''' settings, connection and sign-in (the steps before the check), then the steps after it, boot-up
+''' and MDITrein through VB6Methods.Load6, and the company choice a user makes first. Call inside
+''' UI.Run.
+''' </summary>
+Friend Module Programa
+    ''' <summary>The program's default form instances (its My.Forms).</summary>
+    Public ReadOnly Property Telas As Global.NorlaVia.My.MyProject.MyForms
+        Get
+            Return Global.NorlaVia.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>The main window with the seed company chosen, started once and reused.</summary>
+    Public Function Principal() As MDITrein
+        If Telas.MDITrein.Visible AndAlso CR77LibLogin.HSIS.CodEmpresa <> "" Then Return Telas.MDITrein
+        Assert(CR77LibConfig.CR_f77BuscaConfiguracao(), "settings")
+        Assert(CR77Lib.CR_f77AbreConexao(CR77Lib.RTuser_nivel.RTP_USUARIO_ANONIMO, False, 0, False, "", ""), "connection")
+        Assert(CR77LibLogin.CR_f77Login(False, False, ""), "sign-in")
+        ' (CR_f77VerificaLicenca refuses here: the test begins behind it.)
+        Assert(CR77Lib.CR_f77BootUp(), "boot-up")
+        ' MDIForm_Load asks for the client key, which is refused with the licence message.
+        UI.AnswerMsgBox(DialogResult.OK)
+        VBLibrary.VB6Methods.Load6(Telas.MDITrein)
+        UI.Pump()
+        EscolheEmpresa("001")
+        Return Telas.MDITrein
+    End Function
+
+    ''' <summary>Picks the company in MDITrein's company list (its Click runs the company start);
+    ''' the licence message of that start is answered.</summary>
+    Public Sub EscolheEmpresa(ByVal codigo As String)
+        Dim mdi = Telas.MDITrein
+        UI.AnswerMsgBox(DialogResult.OK)
+        For i = 0 To mdi.cbEmpresa.ListCount - 1
+            If mdi.cbEmpresa.List(i).StartsWith(codigo) Then mdi.cbEmpresa.ListIndex = i
+        Next
+        UI.Pump()
+        Assert(CR77LibLogin.HSIS.CodEmpresa = codigo, "company " & codigo)
+    End Sub
+
+    Private Sub Assert(ByVal ok As Boolean, ByVal passo As String)
+        If Not ok Then Throw New Exception("start failed at: " & passo & " " & String.Join(" / ", UI.Messages))
+    End Sub
+End Module
