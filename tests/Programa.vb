@@ -43,6 +43,42 @@ Friend Module Programa
         Assert(CR77LibLogin.HSIS.CodEmpresa = codigo, "company " & codigo)
     End Sub
 
+    ''' <summary>Closes what an earlier test left open (screens and the report previews), so that
+    ''' each test starts from the main window alone.</summary>
+    Public Sub FechaTelas()
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            If f Is Telas.MDITrein OrElse f.Text = "UI" Then Continue For
+            f.Dispose()
+        Next
+        UI.Pump()
+    End Sub
+
+    ''' <summary>Clicks item indice of one of MDITrein's menu arrays (mnuCadOpc, mnuTrnOpc, ...), as a
+    ''' user does, and returns the form it made active (Nothing when none).</summary>
+    Public Function Menu(ByVal arranjo As String, ByVal indice As Short) As Form
+        Dim mdi = Principal()
+        CallByName(mdi, arranjo, CallType.Get)(indice).PerformClick()
+        UI.Pump()
+        Return mdi.ActiveMdiChild
+    End Function
+
+    ''' <summary>The button of a screen's CRTBAR toolbar (or any toolbar) with the given key.</summary>
+    Public Function Botao(ByVal tela As Control, ByVal chave As String) As Button
+        Return CType(tela.Controls.Find("btn" & chave, True).First(), Button)
+    End Function
+
+    ''' <summary>Clicks the toolbar button with the given key, as a user does (a disabled button does
+    ''' nothing).</summary>
+    Public Sub Clica(ByVal tela As Control, ByVal chave As String)
+        Botao(tela, chave).PerformClick()
+        UI.Pump()
+    End Sub
+
+    ''' <summary>What the report stand-in wrote for report nome (its .txt in the reports folder).</summary>
+    Public Function Relatorio(ByVal nome As String) As String
+        Return IO.File.ReadAllText(IO.Path.ChangeExtension(CR77Lib.CR_f76MontaNomeExterno(nome), ".txt"))
+    End Function
+
     Private Sub Assert(ByVal ok As Boolean, ByVal passo As String)
         If Not ok Then Throw New Exception("start failed at: " & passo & " " & String.Join(" / ", UI.Messages))
     End Sub
