@@ -15,9 +15,13 @@ Friend Module Programa
         End Get
     End Property
 
-    ''' <summary>The main window with the seed company chosen, started once and reused.</summary>
+    ''' <summary>The main window with the seed company chosen, started once and reused (what an
+    ''' earlier test left open is closed first).</summary>
     Public Function Principal() As MDITrein
-        If Telas.MDITrein.Visible AndAlso CR77LibLogin.HSIS.CodEmpresa <> "" Then Return Telas.MDITrein
+        If Telas.MDITrein.Visible AndAlso CR77LibLogin.HSIS.CodEmpresa <> "" Then
+            FechaTelas()
+            Return Telas.MDITrein
+        End If
         Assert(CR77LibConfig.CR_f77BuscaConfiguracao(), "settings")
         Assert(CR77Lib.CR_f77AbreConexao(CR77Lib.RTuser_nivel.RTP_USUARIO_ANONIMO, False, 0, False, "", ""), "connection")
         Assert(CR77LibLogin.CR_f77Login(False, False, ""), "sign-in")
@@ -56,7 +60,7 @@ Friend Module Programa
     ''' <summary>Clicks item indice of one of MDITrein's menu arrays (mnuCadOpc, mnuTrnOpc, ...), as a
     ''' user does, and returns the form it made active (Nothing when none).</summary>
     Public Function Menu(ByVal arranjo As String, ByVal indice As Short) As Form
-        Dim mdi = Principal()
+        Dim mdi = If(Telas.MDITrein.Visible, Telas.MDITrein, Principal())
         CallByName(mdi, arranjo, CallType.Get)(indice).PerformClick()
         UI.Pump()
         Return mdi.ActiveMdiChild
