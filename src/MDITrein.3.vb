@@ -44,7 +44,7 @@ Partial Class MDITrein
         Me.mnuAvlReacOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {Me.mnuAvlReacOpc_000, Me.mnuAvlReacOpc_001, Me.mnuAvlReacOpc_002, Me.mnuAvlReacOpc_004, Me.mnuAvlReacOpc_006, Me.mnuAvlReacOpc_007})
         Me.mnuAvalEficOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {Me.mnuAvalEficOpc_000, Me.mnuAvalEficOpc_001, Me.mnuAvalEficOpc_002, Me.mnuAvalEficOpc_004, Me.mnuAvalEficOpc_006, Me.mnuAvalEficOpc_008, Me.mnuAvalEficOpc_009})
         Me.mnuBibOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {Me.mnuBibOpc_000, Me.mnuBibOpc_001})
-        Me.mnuRelOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {Me.mnuRelOpc_000, Me.mnuRelOpc_001, Me.mnuRelOpc_002, Me.mnuRelOpc_003, Me.mnuRelOpc_004, Me.mnuRelOpc_005, Me.mnuRelOpc_006, Me.mnuRelOpc_007, Me.mnuRelOpc_008, Me.mnuRelOpc_013})
+        Me.mnuRelOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {Me.mnuRelOpc_000, Me.mnuRelOpc_001, Me.mnuRelOpc_002, Me.mnuRelOpc_003, Me.mnuRelOpc_004, Me.mnuRelOpc_005, Me.mnuRelOpc_006, Me.mnuRelOpc_007, Me.mnuRelOpc_008, Me.mnuRelOpc_010, Me.mnuRelOpc_012, Me.mnuRelOpc_013})
         Me.mnuCustomOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {Me.mnuCustomOpc_000})
         Me.mnuAjuOpc = New VBLibrary.VB6ControlArray(Of VBLibrary.VB6Menu)(New VBLibrary.VB6Menu() {Me.mnuAjuOpc_000, Me.mnuAjuOpc_002})
         Me.ObjectIsInitializing = False
