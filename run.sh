@@ -13,4 +13,6 @@ fi
 export MONO_IOMAP=all
 # The program was written for Brazilian regional settings (dates dd/mm/yyyy, decimal comma).
 export LANG=pt_BR.UTF-8
+# The stand-in for the Windows calculator that the main toolbar starts (stubs/calc).
+export PATH="$PWD/stubs/calc:$PATH"
 if [ -n "${DISPLAY:-}" ]; then mono "$exe" "$@"; else xvfb-run -a mono "$exe" "$@"; fi

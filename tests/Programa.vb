@@ -22,6 +22,14 @@ Friend Module Programa
             FechaTelas()
             Return Telas.MDITrein
         End If
+        ' Sub Main's first steps.
+        CR77LibLogin.HSIS.NroModulo = 8
+        CR77LibLogin.HSIS.NroChaveModKey = 120100008
+        CR77LibLogin.HSIS.VERSAO = VisualBasic6_Support.App6.Major & "." & VisualBasic6_Support.App6.Minor
+        VisualBasic6_Support.EnsureVB6LibraryInitialization()
+        ' MDITrein's Unload releases the options manager as the program ends; a start after that in
+        ' this same process gets the one a new process would have.
+        If T_TRN.oOpcMgr Is Nothing Then T_TRN.oOpcMgr = New CROpcMgr80.CRGerenciadorOpcoes
         Assert(CR77LibConfig.CR_f77BuscaConfiguracao(), "settings")
         Assert(CR77Lib.CR_f77AbreConexao(CR77Lib.RTuser_nivel.RTP_USUARIO_ANONIMO, False, 0, False, "", ""), "connection")
         Assert(CR77LibLogin.CR_f77Login(False, False, ""), "sign-in")
@@ -41,7 +49,13 @@ Friend Module Programa
         Dim mdi = Telas.MDITrein
         UI.AnswerMsgBox(DialogResult.OK)
         For i = 0 To mdi.cbEmpresa.ListCount - 1
-            If mdi.cbEmpresa.List(i).StartsWith(codigo) Then mdi.cbEmpresa.ListIndex = i
+            If Not mdi.cbEmpresa.List(i).StartsWith(codigo) Then Continue For
+            ' The user opens the list and picks the company (also when it is the one shown).
+            Dim combo = GetType(ComboBox)
+            Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+            combo.GetMethod("OnDropDown", flags).Invoke(mdi.cbEmpresa, {EventArgs.Empty})
+            mdi.cbEmpresa.ListIndex = i
+            combo.GetMethod("OnSelectionChangeCommitted", flags).Invoke(mdi.cbEmpresa, {EventArgs.Empty})
         Next
         UI.Pump()
         Assert(CR77LibLogin.HSIS.CodEmpresa = codigo, "company " & codigo)

@@ -75,6 +75,19 @@ Public Module UI
         Ticker.Start()
     End Sub
 
+    ''' <summary>When a form whose caption starts with titulo is shown, runs act on it once (for the
+    ''' plain dialogs of the stand-ins, which have no type of their own).</summary>
+    Public Sub OnShownTitle(ByVal titulo As String, ByVal act As Action(Of Form))
+        Handlers.Add(Function(f)
+                         If f.Visible AndAlso f.Text.StartsWith(titulo) Then
+                             act(f)
+                             Return True
+                         End If
+                         Return False
+                     End Function)
+        Ticker.Start()
+    End Sub
+
     ''' <summary>Answers the next message box with the given result and records its text.</summary>
     Public Sub AnswerMsgBox(ByVal result As DialogResult)
         Handlers.Add(Function(f)

@@ -9,4 +9,6 @@ runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2
 export MONO_IOMAP=all
 # The program was written for Brazilian regional settings (dates dd/mm/yyyy, decimal comma).
 export LANG=pt_BR.UTF-8
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/NorlaVia.Tests.dll -noshadow -parallel none "$@"
+# The stand-in for the Windows calculator that the main toolbar starts (stubs/calc).
+export PATH="$PWD/stubs/calc:$PATH"
+xvfb-run -a -s "-screen 0 1280x1024x24" mono --debug "$runner" tests/bin/Debug/net48/NorlaVia.Tests.dll -noshadow -parallel none "$@"

@@ -129,10 +129,26 @@ Namespace CR77LibLogin
             Return PedeUsuario(Usuario, True)
         End Function
 
-        ''' <summary>Passwords are not kept here, so there is nothing to change: says so and returns False.</summary>
+        ''' <summary>The password change dialog: the new password typed twice. Sign-in is a plain
+        ''' stand-in that keeps no passwords, so nothing is stored; True when the two match and the
+        ''' user confirms, as the caller then audits the change.</summary>
         Public Function CR_TrocaSenha(ByVal Usuario As String) As Boolean
-            MsgBox6("As senhas não são mantidas por este programa; nada foi alterado.", MsgBoxStyle.Information, "Troca de Senha")
-            Return False
+            Using f As New Form With {.Text = "Troca de Senha - " & Usuario, .FormBorderStyle = FormBorderStyle.FixedDialog, .StartPosition = FormStartPosition.CenterScreen,
+                                      .ClientSize = New Drawing.Size(300, 110), .MinimizeBox = False, .MaximizeBox = False}
+                Dim nova As New TextBox With {.Name = "txNova", .Left = 10, .Top = 10, .Width = 280, .UseSystemPasswordChar = True}
+                Dim confirma As New TextBox With {.Name = "txConfirma", .Left = 10, .Top = 40, .Width = 280, .UseSystemPasswordChar = True}
+                Dim ok As New Button With {.Name = "cmdOK", .Text = "OK", .Left = 130, .Top = 75, .DialogResult = DialogResult.OK}
+                Dim cancela As New Button With {.Name = "cmdCancela", .Text = "Cancela", .Left = 210, .Top = 75, .DialogResult = DialogResult.Cancel}
+                f.Controls.AddRange(New Control() {nova, confirma, ok, cancela})
+                f.AcceptButton = ok
+                f.CancelButton = cancela
+                If f.ShowDialog() <> DialogResult.OK Then Return False
+                If nova.Text = "" OrElse nova.Text <> confirma.Text Then
+                    MsgBox6("A confirmação não confere com a nova senha.", MsgBoxStyle.Critical, "Troca de Senha")
+                    Return False
+                End If
+                Return True
+            End Using
         End Function
 
         Private Function PedeUsuario(ByVal usuario As String, ByVal podeTrocar As Boolean) As CRLgnMgr80.CRPerfil

@@ -254,6 +254,14 @@ Namespace VBLibrary
             IsMdiContainer = True
         End Sub
 
+        ''' <summary>VB6 MDIForm.ActiveForm: the active MDI child, Nothing when none is open (the
+        ''' Windows Forms ActiveForm is the application's active window, never Nothing here).</summary>
+        Public Shadows ReadOnly Property ActiveForm As Form
+            Get
+                Return ActiveMdiChild
+            End Get
+        End Property
+
         ''' <summary>The picture behind the MDI children.</summary>
         Public Property Picture As Image
             Get

@@ -123,6 +123,20 @@ Namespace VBLibrary
             If Live(Me) AndAlso Not clearing Then RaiseEvent Click()
         End Sub
 
+        Private indexAtDropDown As Integer = -1
+
+        Protected Overrides Sub OnDropDown(ByVal e As EventArgs)
+            indexAtDropDown = SelectedIndex
+            MyBase.OnDropDown(e)
+        End Sub
+
+        ''' <summary>VB6 raises Click for every pick from the list, also of the item already
+        ''' selected, which Windows Forms reports only here.</summary>
+        Protected Overrides Sub OnSelectionChangeCommitted(ByVal e As EventArgs)
+            MyBase.OnSelectionChangeCommitted(e)
+            If Live(Me) AndAlso SelectedIndex = indexAtDropDown AndAlso SelectedIndex >= 0 Then RaiseEvent Click()
+        End Sub
+
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
             Dim KeyAscii = CShort(AscW(e.KeyChar))
