@@ -99,6 +99,11 @@ Public Module UI
         Ticker.Start()
     End Sub
 
+    ''' <summary>Drops the answers queued that nothing asked for.</summary>
+    Public Sub DescartaRespostas()
+        Handlers.Clear()
+    End Sub
+
     ''' <summary>The text shown by a Mono message box form.</summary>
     Public Function MessageText(ByVal f As Form) As String
         Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)

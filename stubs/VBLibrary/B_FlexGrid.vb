@@ -59,7 +59,14 @@ End Namespace
 Namespace VBLibrary
     Public Class VB6MSFlexGrid
         Inherits Control
-        Implements VB6Control
+        Implements VB6Control, System.ComponentModel.ISupportInitialize
+
+        ''' <summary>The designers bracket the grid's settings with these; nothing waits for them.</summary>
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Private Class Cell
             Public Text As String = ""

@@ -154,6 +154,8 @@ Namespace VBLibrary
         ''' <summary>VB6 Unload: QueryUnload (vbFormCode), Unload, then the form is closed and gone.
         ''' A form never loaded only goes.</summary>
         Friend Sub DoUnload()
+            ' An Unload of the form from its own Unload event: it is already going (VB6 ignores it).
+            If inUnloadEvent Then Return
             If Not loaded Then
                 Dispose()
                 Return
@@ -178,9 +180,16 @@ Namespace VBLibrary
             Return cancel = 0
         End Function
 
+        Private inUnloadEvent As Boolean
+
         Private Function RunUnload() As Boolean
             Dim cancel As Short = 0
-            RaiseEvent Unload(cancel)
+            inUnloadEvent = True
+            Try
+                RaiseEvent Unload(cancel)
+            Finally
+                inUnloadEvent = False
+            End Try
             unloaded = (cancel = 0)
             Return unloaded
         End Function
