@@ -45,11 +45,11 @@ Namespace Global.VisualBasic6_Support
         End Property
 
         ''' <summary>
-        ''' The program's open forms.
+        ''' The program's open forms (VB6's Forms: its own screens, not the libraries' dialogs).
         ''' </summary>
-        Public ReadOnly Property Forms6() As System.Windows.Forms.FormCollection
+        Public ReadOnly Property Forms6() As System.Collections.Generic.List(Of VBLibrary.VB6Form)
             Get
-                Forms6 = System.Windows.Forms.Application.OpenForms
+                Forms6 = System.Windows.Forms.Application.OpenForms.OfType(Of VBLibrary.VB6Form)().ToList()
             End Get
         End Property
     End Module

@@ -118,6 +118,42 @@ Public Class ArquivoTests
                End Sub)
     End Sub
 
+    ''' <summary>Outside the user's hours the main window's timer locks the module at once and asks
+    ''' for the internal login, which unlocks it.</summary>
+    <Fact>
+    Public Sub HorarioRestritoBloqueiaPeloTimer()
+        UI.Run(Sub()
+                   Dim mdi = Programa.Principal()
+                   Dim fora = Now.AddHours(2).ToString("HH:mm")
+                   Banco.Executa("UPDATE SIS_USUARIO SET HoraInicio = ?, HoraTermino = ? WHERE CodUsuario = 'ADMIN'", fora, fora)
+                   CR77Lib.I_RestricaoHorario = 1
+                   CR77LibLogin.HSIS.UsrNivel = 1
+                   Dim bloqueado As String = "", menus As Boolean = True
+                   Try
+                       UI.OnShownTitle("Login", Sub(f)
+                                                    bloqueado = mdi.stBar.Panels(3).Text
+                                                    menus = mdi.mnuCadastros.Enabled
+                                                    CR77Lib.I_RestricaoHorario = 0
+                                                    Clica(f, "cmdOK")
+                                                End Sub)
+                       Dim fim = Now.AddSeconds(5)
+                       Do While bloqueado = "" AndAlso Now < fim
+                           Application.DoEvents()
+                           Threading.Thread.Sleep(20)
+                       Loop
+                       UI.Pump()
+                       Assert.Equal("BLOQUEADO", bloqueado)
+                       Assert.False(menus)
+                       Assert.Equal("ATIVO", mdi.stBar.Panels(3).Text)
+                       Assert.True(mdi.mnuCadastros.Enabled)
+                       Assert.Equal(0S, CR77LibLogin.HSIS.UsrNivel)
+                   Finally
+                       CR77Lib.I_RestricaoHorario = 0
+                       Banco.Executa("UPDATE SIS_USUARIO SET HoraInicio = NULL, HoraTermino = NULL WHERE CodUsuario = 'ADMIN'")
+                   End Try
+               End Sub)
+    End Sub
+
     ''' <summary>Sair asks first; on Yes the main window closes with its connection. The next start
     ''' loads the module's customizations into the menu, and one of them runs.</summary>
     <Fact>

@@ -20,6 +20,9 @@ Namespace CR77LibView
 
         Public Sub CR_s76SetMDI(ByVal Janela As Form)
             FMDI = Janela
+            ' Its Timer1 watches the session's inactivity limit and restricted hours, every second.
+            FMDI.Timer1.Interval = 1000
+            FMDI.Timer1.Enabled = True
         End Sub
 
         ''' <summary>Centres a form in the main window's client area when it is a child of it, else on

@@ -91,9 +91,13 @@ Namespace VBLibrary
             Return IsNumeric(Expression)
         End Function
 
-        ''' <summary>Length of the value as text; 0 for an empty or null value.</summary>
+        ''' <summary>Length of the value as text; 0 for an empty or null value; a structure's size in
+        ''' bytes, as VB6's Len of a user-defined type.</summary>
         Public Function Len6(ByVal Expression As Object) As Integer
             If Expression Is Nothing OrElse IsDBNull(Expression) Then Return 0
+            If Expression.GetType().IsValueType AndAlso Not Expression.GetType().IsPrimitive AndAlso TypeOf Expression IsNot Date AndAlso TypeOf Expression IsNot Decimal Then
+                Return Runtime.InteropServices.Marshal.SizeOf(Expression)
+            End If
             Return CStr(Expression).Length
         End Function
 
