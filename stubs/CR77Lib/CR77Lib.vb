@@ -68,7 +68,8 @@ Namespace CR77Lib
         Public Const crCRITICA As Short = 16, MB_OK As Short = 0, MB_ICONSTOP As Short = 16, MB_ICONINFORMATION As Short = 64
         Public Const MSG22 As Short = 22, MSG24 As Short = 24, C_Critica As String = "Crítica"
         Public Const crDefault As Short = 0, crHourGlass As Short = 11, ProcNormal As Short = 0, ProcExecutg As Short = 11
-        Public Const CR_FALSO As Short = 0, CR_VERDADE As Short = -1, crFALSO As Short = 0, crVERDADEIRO As Short = -1
+        ' crVERDADEIRO is the record-is-new mode f77BibliotecaAcervoEdita hands to oBibAcervo.Salva, where 1 inserts.
+        Public Const CR_FALSO As Short = 0, CR_VERDADE As Short = -1, crFALSO As Short = 0, crVERDADEIRO As Short = 1
         ''' <summary>Edit modes of the efficacy form header (TRE00640) and the "no error" returns.</summary>
         Public Const TRE00640_INC As Short = 1, TRE00640_EDT As Short = 2, RET_SEMERRO As Short = 0, CR_ERRO_NENHUM As Short = 0
         ''' <summary>The user's privilege string for factors and grades, set by the module's access check.</summary>

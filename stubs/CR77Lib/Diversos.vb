@@ -19,7 +19,7 @@ End Namespace
 
 Namespace CR77BD
     Public Module CR77BDGlobals
-        Public Const crFALSO As Short = 0, crVERDADEIRO As Short = -1
+        Public Const crFALSO As Short = 0, crVERDADEIRO As Short = 1
     End Module
 End Namespace
 
