@@ -276,7 +276,7 @@ Form_Load_Error:
       ' The tag holds the publisher code set when the tree was loaded.
       txCdEditor.Text = Node.Tag
       Call sMostraTela()
-      Call CRTBAR1.CR_SetBarra("2222102")
+      Call CRTBAR1.CR_SetBarra("2112201")
 
    End Sub
 
