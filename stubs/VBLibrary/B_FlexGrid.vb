@@ -61,13 +61,6 @@ Namespace VBLibrary
         Inherits Control
         Implements VB6Control, System.ComponentModel.ISupportInitialize
 
-        ''' <summary>The designers bracket the grid's settings with these; nothing waits for them.</summary>
-        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
-        End Sub
-
-        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
-        End Sub
-
         Private Class Cell
             Public Text As String = ""
             Public Alignment As Integer = -1
@@ -92,6 +85,13 @@ Namespace VBLibrary
         Private resizing As Integer = -1   ' the column whose edge is being dragged
 
         Public Event DblClick()
+
+        ' The designers bracket the grid's settings with BeginInit/EndInit; nothing waits for them.
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
         Public Shadows Event KeyPress(ByRef KeyAscii As Short)
 
         Public Sub New()
