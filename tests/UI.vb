@@ -58,45 +58,35 @@ Public Module UI
     End Sub
 
     ' --- answering modal screens and message boxes ---
-    Private ReadOnly Handlers As New List(Of Func(Of Form, Boolean))
+    ' Each answer: which open form it is for, and what to do with it.
+    Private ReadOnly Handlers As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private WithEvents Ticker As New Windows.Forms.Timer With {.Interval = 50}
     ''' <summary>The texts of the message boxes answered so far (caption | text).</summary>
     Public ReadOnly Messages As New List(Of String)
 
+    Private Sub Add(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+        Handlers.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(match, act))
+        Ticker.Start()
+    End Sub
+
     ''' <summary>When a form of type T is shown (modal or not), runs act on it once.</summary>
     Public Sub OnShown(Of T As Form)(ByVal act As Action(Of T))
-        Handlers.Add(Function(f)
-                         If TypeOf f Is T AndAlso f.Visible Then
-                             act(DirectCast(f, T))
-                             Return True
-                         End If
-                         Return False
-                     End Function)
-        Ticker.Start()
+        Add(Function(f) TypeOf f Is T, Sub(f) act(DirectCast(f, T)))
     End Sub
 
     ''' <summary>When a form whose caption starts with titulo is shown, runs act on it once (for the
     ''' plain dialogs of the stand-ins, which have no type of their own).</summary>
     Public Sub OnShownTitle(ByVal titulo As String, ByVal act As Action(Of Form))
-        Handlers.Add(Function(f)
-                         If f.Visible AndAlso f.Text.StartsWith(titulo) Then
-                             act(f)
-                             Return True
-                         End If
-                         Return False
-                     End Function)
-        Ticker.Start()
+        Add(Function(f) f.Text.StartsWith(titulo), act)
     End Sub
 
     ''' <summary>Answers the next message box with the given result and records its text.</summary>
     Public Sub AnswerMsgBox(ByVal result As DialogResult)
-        Handlers.Add(Function(f)
-                         If f.GetType().FullName <> "System.Windows.Forms.MessageBox+MessageBoxForm" OrElse Not f.Visible Then Return False
-                         Messages.Add(f.Text & " | " & MessageText(f))
-                         f.DialogResult = result
-                         Return True
-                     End Function)
-        Ticker.Start()
+        Add(Function(f) f.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm",
+            Sub(f)
+                Messages.Add(f.Text & " | " & MessageText(f))
+                f.DialogResult = result
+            End Sub)
     End Sub
 
     ''' <summary>Drops the answers queued that nothing asked for.</summary>
@@ -110,14 +100,15 @@ Public Module UI
         Return If(fi Is Nothing, "", CStr(fi.GetValue(f)))
     End Function
 
+    ''' <summary>Runs the first queued answer once its form is shown. The answer runs after the tick
+    ''' returns, so that a dialog it opens in turn is answered by later ticks.</summary>
     Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
         If Handlers.Count = 0 Then Ticker.Stop() : Return
-        Dim open = Application.OpenForms.Cast(Of Form)().ToList()
-        For Each f In open
-            If Handlers.Count > 0 AndAlso Handlers(0)(f) Then
-                Handlers.RemoveAt(0)
-                Exit For
-            End If
-        Next
+        Dim h = Handlers(0)
+        Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x IsNot Marshal AndAlso x.Visible AndAlso h.Key(x))
+        If f Is Nothing Then Return
+        Handlers.RemoveAt(0)
+        Dim act = h.Value
+        Marshal.BeginInvoke(New MethodInvoker(Sub() act(f)))
     End Sub
 End Module
