@@ -90,8 +90,8 @@ Namespace CR77Lib
     End Module
 
     ''' <summary>Turns the program's portable SQL into the server's: $[text] becomes a quoted literal,
-    ''' %number the number, and the NULL that marks an outer-join column ("A.col NULL") goes away,
-    ''' as the JOIN already says it.</summary>
+    ''' %number the number, @date (dd/MM/yyyy) the date's literal, and the NULL or @ that marks an
+    ''' outer-join column ("A.col NULL", "A.col@)") goes away, as the JOIN already says it.</summary>
     Public Class CR_SQL
         Public Property CR_SQLGerado As String = ""
         Public Property CR_MsgErro As String = ""
@@ -101,6 +101,8 @@ Namespace CR77Lib
             Dim s = Regex.Replace(Sql, "\$\[([^\]]*)\]", Function(m) "'" & m.Groups(1).Value.Replace("'", "''") & "'")
             s = Regex.Replace(s, "(?<=[=,(<>\s])%(-?[0-9][0-9.]*)", "$1")
             s = Regex.Replace(s, "(\b\w+\.\w+)\s+NULL\b", "$1")
+            s = Regex.Replace(s, "@(\d{1,2}/\d{1,2}/\d{4}(?: \d{1,2}:\d{2}(?::\d{2})?)?)", Function(m) CR_FormatData(m.Groups(1).Value, 0))
+            s = Regex.Replace(s, "(?<=\w)@\)", ")")
             CR_SQLGerado = s
             If s.Contains("$[") Then CR_MsgErro = "Texto $[ sem o fechamento ]."
             If CR_MsgErro <> "" AndAlso MostraErro Then oErr.CR_ExibeErros(1019, CR_MsgErro, 16, "CR_Traduz", CR_TrataErr.CR_TrataErr_Continue)
