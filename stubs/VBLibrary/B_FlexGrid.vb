@@ -59,7 +59,7 @@ End Namespace
 Namespace VBLibrary
     Public Class VB6MSFlexGrid
         Inherits Control
-        Implements VB6Control
+        Implements VB6Control, System.ComponentModel.ISupportInitialize
 
         Private Class Cell
             Public Text As String = ""
@@ -108,6 +108,13 @@ Namespace VBLibrary
             ColAlignment = New VB6IndexedProperty(Of Integer)(Function(c) colAligns(c), Sub(c, v) SetFormat(colAligns, c, v))
             FixedAlignment = New VB6IndexedProperty(Of Integer)(Function(c) fixedAligns(c), Sub(c, v) SetFormat(fixedAligns, c, v))
             ColWidth = New VB6IndexedProperty(Of Integer)(Function(c) widths(c) * BTwips.PerPixel, Sub(c, v) SetFormat(widths, c, v \ BTwips.PerPixel))
+        End Sub
+
+        ' The designers wrap the grid's settings in BeginInit/EndInit.
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
         End Sub
 
         ' ---- size and content ----
