@@ -38,13 +38,16 @@ Namespace VBLibrary
                 ' which program they run.
                 If Not Directory.Exists("/proc") Then Return False
                 Dim exe = Path.GetFileName(program.Location)
-                Return Process.GetProcesses().Any(Function(p) p.Id <> mine.Id AndAlso p.ProcessName.StartsWith("mono") AndAlso Runs(p.Id, exe))
+                Return Process.GetProcesses().Any(Function(p) p.Id <> mine.Id AndAlso Runs(p, exe))
             End Get
         End Property
 
-        Private Shared Function Runs(ByVal processId As Integer, ByVal exe As String) As Boolean
+        Private Shared Function Runs(ByVal process As Process, ByVal exe As String) As Boolean
             Try
-                Return File.ReadAllText("/proc/" & processId & "/cmdline").Split(ChrW(0)).Any(Function(arg) String.Equals(Path.GetFileName(arg), exe, StringComparison.OrdinalIgnoreCase))
+                Return process.ProcessName.StartsWith("mono") AndAlso
+                    File.ReadAllText("/proc/" & process.Id & "/cmdline").Split(ChrW(0)).Any(Function(arg) String.Equals(Path.GetFileName(arg), exe, StringComparison.OrdinalIgnoreCase))
+            Catch ex As InvalidOperationException
+                Return False ' it ended meanwhile
             Catch ex As IOException
                 Return False
             Catch ex As UnauthorizedAccessException
