@@ -40,7 +40,7 @@ Partial Friend Class f77CursoEditaDP
     <System.Diagnostics.DebuggerNonUserCode()> Protected Overrides Sub InitializeComponents()
         Me.ObjectIsInitializing = True
         InitializeComponent()
-        cmdPlist = New VB6ControlArray(Of VB6CommandButton)(New VB6CommandButton() {Me.cmdPlist_011, Me.cmdPlist_010, Me.cmdPlist_012, Me.cmdPlist_009, Me.cmdPlist_008, Me.cmdPlist_007, Me.cmdPlist_006, Me.cmdPlist_005, Me.cmdPlist_003, Me.cmdPlist_000, Me.cmdPlist_001, Me.cmdPlist_002})
+        cmdPlist = New VB6ControlArray(Of VB6CommandButton)(New VB6CommandButton() {Me.cmdPlist_011, Me.cmdPlist_010, Me.cmdPlist_013, Me.cmdPlist_009, Me.cmdPlist_008, Me.cmdPlist_007, Me.cmdPlist_006, Me.cmdPlist_005, Me.cmdPlist_003, Me.cmdPlist_000, Me.cmdPlist_001, Me.cmdPlist_002})
         optEstrutura = New VB6ControlArray(Of VB6OptionButton)(New VB6OptionButton() {Me.optEstrutura_000, Me.optEstrutura_001})
         opTpTreiCap = New VB6ControlArray(Of VB6OptionButton)(New VB6OptionButton() {Me.opTpTreiCap_004, Me.opTpTreiCap_003, Me.opTpTreiCap_002, Me.opTpTreiCap_001, Me.opTpTreiCap_000})
         opModTreiCap = New VB6ControlArray(Of VB6OptionButton)(New VB6OptionButton() {Me.opModTreiCap_002, Me.opModTreiCap_000, Me.opModTreiCap_001})
