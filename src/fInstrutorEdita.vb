@@ -53,6 +53,23 @@ Friend Class fInstrutorEdita
 		' Shown modally, so the hourglass stays until that screen closes.
 		fInstrutorDados.Show(1)
 		
+		' The details screen saves these fields itself: show what it stored, so that saving here
+		' does not write the old values back. The other fields keep what was typed.
+		lfLoading = True
+		With oInstr
+			.CodEmpresa = P_EmpCurso
+			.CodInstrutor = txCdInstr.Text
+			.TotalSet = False
+			.MontaSet()
+			If .Retorno = 0 Then
+				txEMail.Text = .EndEMail
+				txInternet.Text = .EndInternet
+				txFormProf.Text = .formProf
+				txCurriculo.Text = .CurriculoBreve & .CurriculoBreve1 & .CurriculoBreve2 & .CurriculoBreve3 & .CurriculoBreve4 & .CurriculoBreve5
+			End If
+		End With
+		lfLoading = 0
+		
 		MousePointer = VBLibrary.VBRUN.MousePointerConstants.VB6Default
 		
 	End Sub
