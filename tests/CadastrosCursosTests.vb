@@ -13,12 +13,12 @@ Public Class CadastrosCursosTests
 
     <Fact>
     Public Sub CursosDoEditorSaoListadosEditadosBuscadosImpressosEExcluidos()
-        Roda(Sub()
+        UI.Run(Sub()
                  Programa.Principal()
                  LimpaCursos()
                  Dim guia As f77CursoGuia = Programa.Menu("mnuCadOpc", 0)
                  For Each c In {"A02", "A01"}
-                     Quando(Of f77CursoEdita)(Sub(f)
+                     UI.OnShown(Of f77CursoEdita)(Sub(f)
                                                   f.txCdCurso.Text = c
                                                   f.txDenom.Text = If(c = "A01", "Beta", "Alfa")
                                                   f.txNroVagas.Text = "12"
@@ -33,7 +33,7 @@ Public Class CadastrosCursosTests
                  Assert.Equal({"A02 - Alfa", "A01 - Beta"}, Itens(guia.List1))
 
                  Seleciona(guia.List1, "A02 - Alfa")
-                 Quando(Of f77CursoEdita)(Sub(f)
+                 UI.OnShown(Of f77CursoEdita)(Sub(f)
                                               Assert.Equal("Alfa", f.txDenom.Text)
                                               f.txDenom.Text = "Gama"
                                               Programa.Clica(f, "SALVA")
@@ -61,7 +61,7 @@ Public Class CadastrosCursosTests
                  Banco.Executa("INSERT INTO TRN_CURSO_HABILIDADE VALUES ('001','A01','AH1',1)")
                  guia.optBusca(0).Value = True
                  Seleciona(guia.List1, "A01 - Beta")
-                 Responde(DialogResult.Yes)
+                 UI.AnswerMsgBox(DialogResult.Yes)
                  Programa.Clica(guia, "EXCLUI")
                  Assert.Equal({"A02 - Gama"}, Itens(guia.List1))
                  Assert.Equal({"A02"}, Texto("SELECT crsCodCurso FROM TRN_CURSO WHERE crsCodCurso LIKE 'A%'"))
@@ -73,37 +73,37 @@ Public Class CadastrosCursosTests
     <Fact>
     Public Sub CursoSemTituloRepetidoSumidoOuComEventoNaoSeGrava()
         Dim antes As Integer
-        Roda(Sub()
+        UI.Run(Sub()
                  Programa.Principal()
                  antes = UI.Messages.Count
                  LimpaCursos()
                  Banco.Executa("INSERT INTO TRN_CURSO (crsCodEmpresa, crsCodCurso, crsTituloCurso) VALUES ('001','A01','Beta')")
                  Banco.Executa("INSERT INTO TRN_EVENTO (eveCodEmpresa, eveCodCurso, eveCodEvento) VALUES ('001','A01','AE1')")
                  Dim guia As f77CursoGuia = Programa.Menu("mnuCadOpc", 0)
-                 Quando(Of f77CursoEdita)(Sub(f)
+                 UI.OnShown(Of f77CursoEdita)(Sub(f)
                                               f.txCdCurso.Text = "A01"
                                               f.txNroVagas.Text = "3"
-                                              Responde(DialogResult.OK)
+                                              UI.AnswerMsgBox(DialogResult.OK)
                                               Programa.Clica(f, "SALVA")
                                               f.txDenom.Text = "Outro"
-                                              Responde(DialogResult.Cancel)
+                                              UI.AnswerMsgBox(DialogResult.Cancel)
                                               Programa.Clica(f, "SALVA")
-                                              Responde(DialogResult.No)
+                                              UI.AnswerMsgBox(DialogResult.No)
                                               Programa.Clica(f, "SAI")
                                           End Sub)
                  Programa.Clica(guia, "INCLUI")
 
                  Seleciona(guia.List1, "A01 - Beta")
-                 Responde(DialogResult.OK)
+                 UI.AnswerMsgBox(DialogResult.OK)
                  Programa.Clica(guia, "EXCLUI")
 
                  Seleciona(guia.List1, "A01 - Beta")
-                 Quando(Of f77CursoEdita)(Sub(f)
+                 UI.OnShown(Of f77CursoEdita)(Sub(f)
                                               Banco.Executa("DELETE FROM TRN_CURSO WHERE crsCodCurso = 'A01'")
                                               f.txDenom.Text = "Sumido"
-                                              Responde(DialogResult.Cancel)
+                                              UI.AnswerMsgBox(DialogResult.Cancel)
                                               Programa.Clica(f, "SALVA")
-                                              Responde(DialogResult.No)
+                                              UI.AnswerMsgBox(DialogResult.No)
                                               Programa.Clica(f, "SAI")
                                           End Sub)
                  Programa.Clica(guia, "EDITA")
@@ -118,7 +118,7 @@ Public Class CadastrosCursosTests
 
     <Fact>
     Public Sub CursoGuardaDisciplinasProgramaPreRequisitoEHabilidade()
-        Roda(Sub()
+        UI.Run(Sub()
                  Programa.Principal()
                  LimpaCursos()
                  Banco.Executa("INSERT INTO TRN_DISCIPLINA (dcpCodEmpresa, dcpCodDisciplina, dcpTitulo, dcpCargaHoraria) VALUES ('001','A1','Disc A1',2),('001','A2','Disc A2',3.5)")
@@ -127,11 +127,11 @@ Public Class CadastrosCursosTests
                  Banco.Executa("INSERT INTO TRN_CURSO (crsCodEmpresa, crsCodCurso, crsTituloCurso, crsTipoEstrutura) VALUES ('001','A02','Por programa',1)")
                  Dim guia As f77CursoGuia = Programa.Menu("mnuCadOpc", 0)
                  Dim carga As String = ""
-                 Quando(Of f77CursoEdita)(Sub(f)
+                 UI.OnShown(Of f77CursoEdita)(Sub(f)
                                               f.txCdCurso.Text = "A01"
                                               f.txDenom.Text = "Por disciplinas"
                                               Programa.Clica(f, "SALVA")
-                                              Quando(Of f76CursoDisciplina)(Sub(d)
+                                              UI.OnShown(Of f76CursoDisciplina)(Sub(d)
                                                                                 Escolhe("A1")
                                                                                 Programa.Clica(d, "INCLUI")
                                                                                 Escolhe("A2")
@@ -163,8 +163,8 @@ Public Class CadastrosCursosTests
                  Assert.Equal({"AH1|2"}, Texto("SELECT chcCodHabilidade, chcNroGrau FROM TRN_CURSO_HABILIDADE WHERE chcCodCurso = 'A01'"))
 
                  Seleciona(guia.List1, "A02 - Por programa")
-                 Quando(Of f77CursoEdita)(Sub(f)
-                                              Quando(Of f76CursoPrograma)(Sub(p)
+                 UI.OnShown(Of f77CursoEdita)(Sub(f)
+                                              UI.OnShown(Of f76CursoPrograma)(Sub(p)
                                                                               p.txPrograma.Text = "Conteúdo do A02"
                                                                               Programa.Clica(p, "SALVA")
                                                                               Programa.Clica(p, "SAI")
@@ -179,7 +179,7 @@ Public Class CadastrosCursosTests
 
     <Fact>
     Public Sub CursoExternoVemDoPortfolioDoFornecedor()
-        Roda(Sub()
+        UI.Run(Sub()
                  Programa.Principal()
                  LimpaCursos()
                  Banco.Executa("DELETE FROM TRN_FORNECEDOR WHERE frnCodPrestador LIKE 'A%'")
@@ -189,7 +189,7 @@ Public Class CadastrosCursosTests
                  CR77LibLogin.HSIS.CustomID = "CST0139"
                  Try
                      Dim guia As f77CursoGuia = Programa.Menu("mnuCadOpc", 0)
-                     Quando(Of f77CursoEditaDP)(Sub(f)
+                     UI.OnShown(Of f77CursoEditaDP)(Sub(f)
                                                     f.txCdCurso.Text = "A03"
                                                     f.optTipo(1).Value = True
                                                     Escolhe("AF1")
@@ -211,13 +211,13 @@ Public Class CadastrosCursosTests
     <Fact>
     Public Sub GruposDeCursosOrdenadosEditadosVinculadosEExcluidos()
         Dim antes As Integer
-        Roda(Sub()
+        UI.Run(Sub()
                  Programa.Principal()
                  antes = UI.Messages.Count
                  LimpaCursos()
                  Banco.Executa("INSERT INTO TRN_CURSO (crsCodEmpresa, crsCodCurso, crsTituloCurso) VALUES ('001','A01','Curso A01'),('001','A02','Curso A02')")
                  Dim guia As f77CursoGuia = Programa.Menu("mnuCadOpc", 0)
-                 Quando(Of f77CursoGrupo)(Sub(g)
+                 UI.OnShown(Of f77CursoGrupo)(Sub(g)
                                               For Each c In {"AG2", "AG1"}
                                                   Programa.Clica(g, "INCLUI")
                                                   g.txCodCursoGrupo.Text = c
@@ -232,7 +232,7 @@ Public Class CadastrosCursosTests
                                               g.txDenomCursoGrupo.Text = "Zeta 2"
                                               Programa.Clica(g, "SALVA")
                                               ClicaCelula(g.grArea, 2)
-                                              Quando(Of f77CursoGrupoVinc)(Sub(v)
+                                              UI.OnShown(Of f77CursoGrupoVinc)(Sub(v)
                                                                                Assert.Equal({"A01 - Curso A01", "A02 - Curso A02"}, Itens(v.lstNaoVinc))
                                                                                Seleciona(v.lstNaoVinc, "A01 - Curso A01")
                                                                                v.cmdVincula.PerformClick()
@@ -242,10 +242,10 @@ Public Class CadastrosCursosTests
                                               g.cmdVcCursos.PerformClick()
                                               ' A group with linked courses is kept; the other one goes.
                                               ClicaCelula(g.grArea, 2)
-                                              Responde(DialogResult.OK)
+                                              UI.AnswerMsgBox(DialogResult.OK)
                                               Programa.Clica(g, "EXCLUI")
                                               ClicaCelula(g.grArea, 1)
-                                              Responde(DialogResult.Yes)
+                                              UI.AnswerMsgBox(DialogResult.Yes)
                                               Programa.Clica(g, "EXCLUI")
                                               Assert.Equal({"AG1"}, Coluna(g.grArea))
                                               Programa.Clica(g, "SAI")
@@ -266,7 +266,7 @@ Public Class CadastrosCursosTests
     <Fact>
     Public Sub DisciplinasMontaArvoreEBarraDaTela()
         Dim antes As Integer
-        Roda(Sub()
+        UI.Run(Sub()
                  Programa.Principal()
                  antes = UI.Messages.Count
                  LimpaCursos()
@@ -281,7 +281,7 @@ Public Class CadastrosCursosTests
                  Assert.Equal("<Inclusão>", d.frDisciplinas.Caption)
                  Assert.True(d.txCdDisc.Enabled)
                  d.txDenom.Text = "Sem código"
-                 Responde(DialogResult.OK)
+                 UI.AnswerMsgBox(DialogResult.OK)
                  Programa.Clica(d, "SALVA")
                  Programa.Clica(d, "CANCELA")
                  Assert.Equal(2, CInt(Banco.Valor("SELECT COUNT(*) FROM TRN_DISCIPLINA WHERE dcpCodDisciplina LIKE 'A%'")))
@@ -298,7 +298,7 @@ Public Class CadastrosCursosTests
     <Fact>
     Public Sub DisciplinasComInstrutoresSaoEditadasImpressasEExcluidas()
         Dim antes As Integer
-        Roda(Sub()
+        UI.Run(Sub()
                  Programa.Principal()
                  antes = UI.Messages.Count
                  LimpaCursos()
@@ -316,12 +316,12 @@ Public Class CadastrosCursosTests
                  Programa.Clica(d, "EDITA")
                  Assert.Equal("2,50", d.txQH.Text)
                  d.txDenom.Text = "Alterada"
-                 Quando(Of f76DisciplinaInstrutor)(Sub(t)
+                 UI.OnShown(Of f76DisciplinaInstrutor)(Sub(t)
                                                        Escolhe("AI1")
                                                        Programa.Clica(t, "INCLUI")
                                                        Assert.Equal({"AI1"}, Coluna(t.Grid1))
                                                        ClicaCelula(t.Grid1, 1)
-                                                       Responde(DialogResult.Yes)
+                                                       UI.AnswerMsgBox(DialogResult.Yes)
                                                        Programa.Clica(t, "EXCLUI")
                                                        Assert.Empty(Coluna(t.Grid1))
                                                        Escolhe("AI1")
@@ -343,10 +343,10 @@ Public Class CadastrosCursosTests
 
                  ' A discipline of a course is kept; an unused one goes.
                  ClicaNo(d.TWDiscip, d.TWDiscip.Nodes("DA9"))
-                 Responde(DialogResult.OK)
+                 UI.AnswerMsgBox(DialogResult.OK)
                  Programa.Clica(d, "EXCLUI")
                  ClicaNo(d.TWDiscip, d.TWDiscip.Nodes("DA2"))
-                 Responde(DialogResult.Yes)
+                 UI.AnswerMsgBox(DialogResult.Yes)
                  Programa.Clica(d, "EXCLUI")
                  Assert.Equal({"A1|Alterada|2.5", "A9|Disciplina A9|2.5"}, Texto("SELECT dcpCodDisciplina, dcpTitulo, CAST(dcpCargaHoraria AS CHAR) FROM TRN_DISCIPLINA WHERE dcpCodDisciplina LIKE 'A%' ORDER BY 1"))
                  Assert.Equal({"A1|AI1"}, Texto("SELECT tidCodDisciplina, tidCodInstrutor FROM TRN_DISC_INSTRUTOR WHERE tidCodDisciplina LIKE 'A%'"))
@@ -359,12 +359,12 @@ Public Class CadastrosCursosTests
     <Fact>
     Public Sub InstrutoresInternoEExternoSaoListadosEditadosEExcluidos()
         Dim antes As Integer
-        Roda(Sub()
+        UI.Run(Sub()
                  Programa.Principal()
                  antes = UI.Messages.Count
                  LimpaInstrutores()
                  Dim g As fInstrutorGuia = Programa.Menu("mnuCadOpc", 2)
-                 Quando(Of fInstrutorEdita)(Sub(f)
+                 UI.OnShown(Of fInstrutorEdita)(Sub(f)
                                                 f.txCdInstr.Text = "AI1"
                                                 Matricula(f, "7101")
                                                 f.txValorHora.Text = "50"
@@ -374,7 +374,7 @@ Public Class CadastrosCursosTests
                                                 Programa.Clica(f, "SAI")
                                             End Sub)
                  Programa.Clica(g, "INCLUI")
-                 Quando(Of fInstrutorEdita)(Sub(f)
+                 UI.OnShown(Of fInstrutorEdita)(Sub(f)
                                                 f.txCdInstr.Text = "AI2"
                                                 f.optOrigInstr(1).Value = True
                                                 f.txNome.Text = "Beto"
@@ -389,8 +389,8 @@ Public Class CadastrosCursosTests
 
                  ' The details screen saves its fields; the editor then shows and keeps them.
                  ClicaCelula(g.Grid1, Coluna(g.Grid1).IndexOf("AI2") + 1)
-                 Quando(Of fInstrutorEdita)(Sub(f)
-                                                Quando(Of fInstrutorDados)(Sub(dd)
+                 UI.OnShown(Of fInstrutorEdita)(Sub(f)
+                                                UI.OnShown(Of fInstrutorDados)(Sub(dd)
                                                                                dd.txEMail.Text = "novo@a"
                                                                                Programa.Clica(dd, "SALVA")
                                                                                Programa.Clica(dd, "SAI")
@@ -407,10 +407,10 @@ Public Class CadastrosCursosTests
                  ' An instructor of a discipline is kept; the other one goes.
                  Banco.Executa("INSERT INTO TRN_DISC_INSTRUTOR VALUES ('001','A1','AI1')")
                  ClicaCelula(g.Grid1, Coluna(g.Grid1).IndexOf("AI1") + 1)
-                 Responde(DialogResult.OK)
+                 UI.AnswerMsgBox(DialogResult.OK)
                  Programa.Clica(g, "EXCLUI")
                  ClicaCelula(g.Grid1, Coluna(g.Grid1).IndexOf("AI2") + 1)
-                 Responde(DialogResult.Yes)
+                 UI.AnswerMsgBox(DialogResult.Yes)
                  Programa.Clica(g, "EXCLUI")
                  Assert.Equal({"AI1"}, Coluna(g.Grid1).Where(Function(c) c.StartsWith("A")))
                  Assert.Equal({"AI1"}, Texto("SELECT itrCodInstrutor FROM TRN_INSTRUTOR WHERE itrCodInstrutor LIKE 'A%'"))
@@ -421,24 +421,24 @@ Public Class CadastrosCursosTests
     <Fact>
     Public Sub InstrutorSemPessoaOuComCodigoRepetidoNaoSeGrava()
         Dim antes As Integer
-        Roda(Sub()
+        UI.Run(Sub()
                  Programa.Principal()
                  antes = UI.Messages.Count
                  LimpaInstrutores()
                  Banco.Executa("INSERT INTO TRN_INSTRUTOR (itrCodEmpresa, itrCodInstrutor, itrNome, itrOrigem) VALUES ('001','AI2','Beto',1)")
                  Dim g As fInstrutorGuia = Programa.Menu("mnuCadOpc", 2)
-                 Quando(Of fInstrutorEdita)(Sub(f)
+                 UI.OnShown(Of fInstrutorEdita)(Sub(f)
                                                 f.txCdInstr.Text = "AI1"
                                                 Matricula(f, "7101")
                                                 Matricula(f, "7199")
-                                                Responde(DialogResult.OK)
+                                                UI.AnswerMsgBox(DialogResult.OK)
                                                 Programa.Clica(f, "SALVA")
                                                 f.txCdInstr.Text = "AI2"
                                                 f.optOrigInstr(1).Value = True
                                                 f.txNome.Text = "Outro"
-                                                Responde(DialogResult.OK)
+                                                UI.AnswerMsgBox(DialogResult.OK)
                                                 Programa.Clica(f, "SALVA")
-                                                Responde(DialogResult.No)
+                                                UI.AnswerMsgBox(DialogResult.No)
                                                 Programa.Clica(f, "SAI")
                                             End Sub)
                  Programa.Clica(g, "INCLUI")
@@ -533,65 +533,9 @@ Public Class CadastrosCursosTests
 
     ''' <summary>Chooses the row with this code in the next pick list.</summary>
     Private Shared Sub Escolhe(ByVal codigo As String)
-        Quando(Of CRPLst80.PLLista)(Sub(d)
+        UI.OnShown(Of CRPLst80.PLLista)(Sub(d)
                                         d.Lista.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = codigo).Selected = True
                                         d.Seleciona.PerformClick()
                                     End Sub)
-    End Sub
-
-    ' ---- answers to modal screens and message boxes ----
-    ' As UI.OnShown and UI.AnswerMsgBox, in queue order, but each answer from a timer of its own: an
-    ' answer may open further modal screens and have them answered too (a timer does not tick again
-    ' while its own tick runs). A failure inside an answer closes that screen and is thrown by Roda.
-
-    Private Shared ReadOnly Fila As New List(Of Func(Of Form, Action))
-    Private Shared Falha As Exception
-
-    ''' <summary>Runs body inside UI.Run and throws what failed inside an answer.</summary>
-    Private Shared Sub Roda(ByVal body As Action)
-        Fila.Clear()
-        Falha = Nothing
-        Try
-            UI.Run(body)
-        Catch ex As Exception When Falha IsNot Nothing
-        End Try
-        If Falha IsNot Nothing Then Throw New Exception(Falha.Message, Falha)
-    End Sub
-
-    ''' <summary>When a form of type T is shown, runs act on it once.</summary>
-    Private Shared Sub Quando(Of T As Form)(ByVal act As Action(Of T))
-        Fila.Add(Function(f) If(TypeOf f Is T, Sub() act(CType(f, T)), Nothing))
-        Vigia()
-    End Sub
-
-    ''' <summary>Answers the next message box with result; its text goes to UI.Messages.</summary>
-    Private Shared Sub Responde(ByVal result As DialogResult)
-        Fila.Add(Function(f) If(f.GetType().Name <> "MessageBoxForm", Nothing,
-                               Sub()
-                                   UI.Messages.Add(f.Text & " | " & UI.MessageText(f))
-                                   f.DialogResult = result
-                               End Sub))
-        Vigia()
-    End Sub
-
-    Private Shared Sub Vigia()
-        Dim relogio As New Timer With {.Interval = 50}
-        AddHandler relogio.Tick, Sub()
-                                     If Fila.Count = 0 Then relogio.Dispose() : Return
-                                     For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList()
-                                         Dim act = Fila(0)(f)
-                                         If act Is Nothing Then Continue For
-                                         Fila.RemoveAt(0)
-                                         If Fila.Count > 0 Then Vigia()
-                                         Try
-                                             act()
-                                         Catch ex As Exception
-                                             If Falha Is Nothing Then Falha = ex
-                                             f.Dispose()
-                                         End Try
-                                         Return
-                                     Next
-                                 End Sub
-        relogio.Start()
     End Sub
 End Class

@@ -47,6 +47,7 @@ Public Module UI
                                                    End Sub))
             If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI work did not end")
         End Using
+        If Falha IsNot Nothing Then failure = Falha : Falha = Nothing
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
@@ -60,6 +61,7 @@ Public Module UI
     ' --- answering modal screens and message boxes ---
     ' Each answer: which open form it is for, and what to do with it.
     Private ReadOnly Handlers As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+    Private Falha As Exception
     Private WithEvents Ticker As New Windows.Forms.Timer With {.Interval = 50}
     ''' <summary>The texts of the message boxes answered so far (caption | text).</summary>
     Public ReadOnly Messages As New List(Of String)
@@ -109,6 +111,14 @@ Public Module UI
         If f Is Nothing Then Return
         Handlers.RemoveAt(0)
         Dim act = h.Value
-        Marshal.BeginInvoke(New MethodInvoker(Sub() act(f)))
+        Marshal.BeginInvoke(New MethodInvoker(Sub()
+                                                   Try
+                                                       act(f)
+                                                   Catch ex As Exception
+                                                       ' The failure is thrown by Run; the screen it was in is closed.
+                                                       If Falha Is Nothing Then Falha = ex
+                                                       f.Dispose()
+                                                   End Try
+                                               End Sub))
     End Sub
 End Module
