@@ -39,12 +39,6 @@ Public Class AvaliacaoReacaoTests
                                         End Sub)
     End Sub
 
-    ''' <summary>Works in a modal screen once it shows, from its own message loop (so that the
-    ''' screens and messages it opens are answered in turn).</summary>
-    Private Shared Sub NaTela(Of T As Form)(ByVal acao As Action(Of T))
-        UI.OnShown(Of T)(Sub(f) f.BeginInvoke(New MethodInvoker(Sub() acao(f))))
-    End Sub
-
     Private Shared Function Conta(ByVal sql As String, ByVal ParamArray valores() As Object) As Integer
         Return CInt(Banco.Valor("SELECT COUNT(*) FROM " & sql, valores))
     End Function
@@ -291,7 +285,7 @@ Public Class AvaliacaoReacaoTests
 
                    ClicaNo(tela.TWFicha, "FRF1")
                    Dim arvore As String = Nothing
-                   NaTela(Of fARFichaDetalhe)(Sub(d)
+                   UI.OnShown(Of fARFichaDetalhe)(Sub(d)
                                                  For Each q In {"9201", "9202"}
                                                      Programa.Clica(d, "INCLUI")
                                                      Escolhe(q, 1) : d.cmdPlist.PerformClick()
@@ -388,7 +382,7 @@ Public Class AvaliacaoReacaoTests
                    Assert.Equal(2, Conta("TRN_AVALREACAO_INDIV WHERE ariCodCurso = 'RC1' AND ariNroFicha = 1"))
 
                    Dim painel As String = Nothing
-                   NaTela(Of fARFichaComents)(Sub(c)
+                   UI.OnShown(Of fARFichaComents)(Sub(c)
                                                   painel = c.stBar.Panels(1).Text & " " & c.stBar.Panels(2).Text & " " & c.stBar.Panels(3).Text
                                                   For Each t In {"Bom curso", "Sala fria"}
                                                       Programa.Clica(c, "INCLUI")

@@ -24,12 +24,6 @@ Public Class BibliotecaTests
         IO.File.Delete(IO.Path.ChangeExtension(CR77Lib.CR_f76MontaNomeExterno(nome), ".txt"))
     End Sub
 
-    ''' <summary>Runs act once the running handler has returned (a modal screen opened inside a
-    ''' handler is answered only then).</summary>
-    Friend Shared Sub Depois(ByVal f As Form, ByVal act As Action)
-        f.BeginInvoke(New MethodInvoker(Sub() act()))
-    End Sub
-
     ''' <summary>A user's click on a row of a grid.</summary>
     Private Shared Sub ClicaLinha(ByVal g As VBLibrary.VB6MSFlexGrid, ByVal codigo As String)
         Dim linha = Enumerable.Range(1, g.Rows - 1).First(Function(r) Celula(g, r) = codigo)
@@ -58,7 +52,7 @@ Public Class BibliotecaTests
                                                                                                     Programa.Clica(f2, "SALVA")
                                                                                                     Programa.Clica(f2, "SAI")
                                                                                                 End Sub)
-                                                      Depois(f, Sub() f.cmdPlist(1).PerformClick())
+                                                      f.cmdPlist(1).PerformClick()
                                                   End Sub)
         Programa.Clica(tela, "INCLUI")
     End Sub
@@ -82,9 +76,9 @@ Public Class BibliotecaTests
                                                                  UI.AnswerMsgBox(DialogResult.OK)
                                                                  UI.OnShown(Of f77BibliotecaAcervoEdita)(Sub(f2)
                                                                                                                UI.AnswerMsgBox(DialogResult.No)
-                                                                                                               Depois(f2, Sub() Programa.Clica(f2, "SAI"))
+                                                                                                               Programa.Clica(f2, "SAI")
                                                                                                            End Sub)
-                                                                 Depois(f, Sub() Programa.Clica(f, "SALVA"))
+                                                                 Programa.Clica(f, "SALVA")
                                                              End Sub)
                    Dim antes = UI.Messages.Count
                    Programa.Clica(tela, "INCLUI")
@@ -121,7 +115,7 @@ Public Class BibliotecaTests
                    UI.OnShown(Of f77BibliotecaAcervoPesquisa)(Sub(f)
                                                                     f.txArgPesquisa.Text = "Revisada"
                                                                     Escolhe("9102")
-                                                                    Depois(f, Sub() f.cmdPesquisa.PerformClick())
+                                                                    f.cmdPesquisa.PerformClick()
                                                                 End Sub)
                    tela.cmdPesquisa.PerformClick()
                    UI.Pump()
