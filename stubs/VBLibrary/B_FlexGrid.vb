@@ -59,7 +59,7 @@ End Namespace
 Namespace VBLibrary
     Public Class VB6MSFlexGrid
         Inherits Control
-        Implements VB6Control
+        Implements VB6Control, System.ComponentModel.ISupportInitialize
 
         Private Class Cell
             Public Text As String = ""
@@ -396,6 +396,12 @@ Namespace VBLibrary
                 Changed()
             End Set
         End Property
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Public Sub SetFocus()
             Focus()
