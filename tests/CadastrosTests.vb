@@ -1,0 +1,186 @@
+Imports System.Windows.Forms
+Imports Xunit
+Imports NorlaVia
+
+''' <summary>
+''' Cadastros: concepts, resources, places, factors, training accounts, skills and suppliers, driven
+''' from MDITrein's Cadastros menu through their screens, against MariaDB and the report stand-in.
+''' </summary>
+Public Class CadastrosTests
+    ''' <summary>A user's click on a grid row: the cell becomes current, then Click (or DblClick).</summary>
+    Private Shared Sub Clique(ByVal grid As Control, ByVal linha As Integer, Optional ByVal duplo As Boolean = False)
+        CallByName(grid, "Row", CallType.Let, linha)
+        CallByName(grid, "Col", CallType.Let, 0)
+        Dim m = GetType(Control).GetMethod(If(duplo, "OnDoubleClick", "OnClick"), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        m.Invoke(grid, {EventArgs.Empty})
+        UI.Pump()
+    End Sub
+
+    ''' <summary>Runs act once the running answer has returned (a message box or screen opened
+    ''' inside an answer is answered only then).</summary>
+    Private Shared Sub Depois(ByVal f As Form, ByVal act As Action)
+        f.BeginInvoke(New MethodInvoker(Sub() act()))
+    End Sub
+
+    ''' <summary>The grid's rows from row 0, cells joined by "|", up to the first empty row.</summary>
+    Private Shared Function Linhas(ByVal grid As VBLibrary.VB6MSFlexGrid) As List(Of String)
+        Dim r As New List(Of String)
+        For i = 0 To grid.Rows - 1
+            grid.Row = i
+            Dim celulas As New List(Of String)
+            For c = 0 To grid.Cols - 1
+                grid.Col = c : celulas.Add(grid.Text)
+            Next
+            If celulas.All(Function(s) s = "") Then Exit For
+            r.Add(String.Join("|", celulas))
+        Next
+        Return r
+    End Function
+
+    ''' <summary>The grid row whose first cell is codigo (-1 when none).</summary>
+    Private Shared Function LinhaDe(ByVal grid As VBLibrary.VB6MSFlexGrid, ByVal codigo As String) As Integer
+        Return Linhas(grid).FindIndex(Function(l) l.StartsWith(codigo & "|"))
+    End Function
+
+    Private Shared Function Texto(ByVal sql As String, ParamArray valores() As Object) As String()
+        Return Banco.Linhas(sql, valores).Select(Function(r) String.Join("|", r.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))).ToArray()
+    End Function
+
+    ''' <summary>Fills the concept dialog when it opens and clicks its button (codigo Nothing: editing).</summary>
+    Private Shared Sub Conceito(ByVal codigo As String, ByVal categoria As Integer, ByVal nome As String, ByVal minimo As String, ByVal maximo As String)
+        UI.OnShown(Of fConceitoEdita)(Sub(f)
+                                          If codigo IsNot Nothing Then f.txCdConc.Text = codigo : f.cbConc.ListIndex = categoria
+                                          f.txDesc.Text = nome : f.txNMin.Text = minimo : f.txNMax.Text = maximo
+                                          Programa.Clica(f, "SALVA")
+                                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConceitosIncluiEditaExcluiEImprime()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   UI.Messages.Clear()
+                   Banco.Executa("DELETE FROM TRN_CONCEITO WHERE conCodConceito LIKE 'B%'")
+                   Dim tela As f76Conceitos = Programa.Menu("mnuCadOpc", 4)
+                   Conceito("B1", 1, "Bom", "5", "10")
+                   Programa.Clica(tela, "INCLUI")
+                   Conceito("B2", 0, "Apto", "0", "5")
+                   Programa.Clica(tela, "INCLUI")
+                   ' A duplicate code and an empty name are refused with the screens' messages.
+                   Conceito("B1", 2, "Outro", "1", "2")
+                   UI.AnswerMsgBox(DialogResult.OK)
+                   Programa.Clica(tela, "INCLUI")
+                   UI.OnShown(Of fConceitoEdita)(Sub(f)
+                                                     f.txCdConc.Text = "B3"
+                                                     UI.AnswerMsgBox(DialogResult.OK)
+                                                     Depois(f, Sub()
+                                                                   Programa.Clica(f, "SALVA")
+                                                                   Programa.Clica(f, "CANCELA")
+                                                               End Sub)
+                                                 End Sub)
+                   Programa.Clica(tela, "INCLUI")
+                   Assert.Equal({"Salva | Registro já cadastrado.", "Crítica | Conteúdo inválido ou não informado."}, UI.Messages)
+
+                   Clique(tela.Grid1, LinhaDe(tela.Grid1, "B1"))
+                   Conceito(Nothing, 0, "Muito bom", "6", "10")
+                   Programa.Clica(tela, "EDITA")
+                   Clique(tela.Grid1, LinhaDe(tela.Grid1, "B2"))
+                   UI.AnswerMsgBox(DialogResult.Yes)
+                   Programa.Clica(tela, "EXCLUI")
+                   Assert.Equal({"B1|1|Muito bom|>= 6 e < 10|6|10"}, Texto("SELECT * FROM TRN_CONCEITO WHERE conCodConceito LIKE 'B%'"))
+                   Assert.Equal(-1, LinhaDe(tela.Grid1, "B2"))
+
+                   ' A concept deleted meanwhile is not updated: the screen says so.
+                   Clique(tela.Grid1, LinhaDe(tela.Grid1, "B1"))
+                   Banco.Executa("DELETE FROM TRN_CONCEITO WHERE conCodConceito = 'B1'")
+                   Conceito(Nothing, 0, "Ótimo", "6", "10")
+                   UI.AnswerMsgBox(DialogResult.OK)
+                   Programa.Clica(tela, "EDITA")
+                   Assert.Equal("Salva | Registro não cadastrado.", UI.Messages.Last())
+
+                   Programa.Clica(tela, "IMPRIME")
+                   Assert.Contains("Fórmula 0: NomEmpr= 'Empresa Exemplo'", Programa.Relatorio("rtconc"))
+               End Sub)
+    End Sub
+
+    ''' <summary>Fills the resource dialog when it opens and clicks SALVA (codigo Nothing: editing).</summary>
+    Private Shared Sub Recurso(ByVal codigo As String, ByVal reutilizavel As Boolean, ByVal nome As String, ByVal qtd As String, ByVal valor As String)
+        UI.OnShown(Of fRecursoEdita)(Sub(f)
+                                         If codigo IsNot Nothing Then f.txCdRec.Text = codigo : f.optTipo(If(reutilizavel, 1, 0)).Value = True
+                                         f.txDescRec.Text = nome : f.txQtd.Text = qtd : f.txVlrUnit.Text = valor
+                                         If codigo Is Nothing OrElse codigo.Length > 0 Then Programa.Clica(f, "SALVA") : Return
+                                         UI.AnswerMsgBox(DialogResult.OK)
+                                         Depois(f, Sub()
+                                                       Programa.Clica(f, "SALVA")
+                                                       Programa.Clica(f, "CANCELA")
+                                                   End Sub)
+                                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RecursosComMovimentacaoEImpressao()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   UI.Messages.Clear()
+                   Banco.Executa("DELETE FROM TRN_RECURSO WHERE recCodRecurso LIKE 'B%'")
+                   Banco.Executa("DELETE FROM TRN_MOVIM_RECURSO WHERE tmrCodRecurso LIKE 'B%'")
+                   Dim tela As fRecursos = Programa.Menu("mnuCadOpc", 6)
+                   Recurso("B1", False, "Apostila", "10", "2,5")
+                   Programa.Clica(tela, "INCLUI")
+                   Recurso("B2", True, "Projetor", "1", "900")
+                   Programa.Clica(tela, "INCLUI")
+                   Recurso("", False, "Sem código", "1", "1")
+                   Programa.Clica(tela, "INCLUI")
+                   Assert.Equal({"Crítica | Informe o código do recurso."}, UI.Messages)
+                   Clique(tela.Grid1, LinhaDe(tela.Grid1, "B2"))
+                   Recurso(Nothing, True, "Projetor multimídia", "2", "950")
+                   Programa.Clica(tela, "EDITA")
+                   Clique(tela.Grid1, LinhaDe(tela.Grid1, "B2"))
+                   Assert.False(tela.cmdMovimento.Enabled)
+                   UI.AnswerMsgBox(DialogResult.Yes)
+                   Programa.Clica(tela, "EXCLUI")
+                   Assert.Equal(-1, LinhaDe(tela.Grid1, "B2"))
+
+                   ' A consumable's entries and exits change its stock; an entry sets its price.
+                   Clique(tela.Grid1, LinhaDe(tela.Grid1, "B1"))
+                   tela.cmdMovimento.PerformClick()
+                   UI.Pump()
+
+                   Dim mov = Application.OpenForms.OfType(Of fRecursosMovimento).First()
+                   UI.OnShown(Of fRecursoMovimEdita)(Sub(f)
+                                                         f.txeDataMov.Text = "10/03/2024"
+                                                         f.txQtd.Text = "5" : f.txPreco.Text = "3" : f.txDocum.Text = "NF 1"
+                                                         Programa.Clica(f, "SALVA")
+                                                     End Sub)
+                   Programa.Clica(mov, "INCLUI")
+                   UI.OnShown(Of fRecursoMovimEdita)(Sub(f)
+                                                         f.optTpMov(1).Value = True
+                                                         f.txeDataMov.Text = "12/03/2024"
+                                                         f.txQtd.Text = "4" : f.txDocum.Text = "Req 7"
+                                                         Programa.Clica(f, "SALVA")
+                                                     End Sub)
+                   Programa.Clica(mov, "INCLUI")
+                   UI.OnShown(Of fRecursoMovimEdita)(Sub(f)
+                                                         f.txDocum.Text = "NF 1/A"
+                                                         Programa.Clica(f, "SALVA")
+                                                     End Sub)
+                   Clique(mov.Grid1, Linhas(mov.Grid1).FindIndex(Function(l) l.Contains("Entrada")), True)
+                   Assert.Equal({"001|B1|2024-03-10 00:00:00|0|1|5|3|NF 1/A|ADMIN", "001|B1|2024-03-12 00:00:00|1|1|4|3|Req 7|ADMIN"},
+                                Texto("SELECT tmrCodEmpresa, tmrCodRecurso, DATE_FORMAT(tmrDataMovimento, '%Y-%m-%d %T'), tmrTipoMovimento, tmrNroLancamento, tmrQuantidade, tmrPreco, tmrDocumento, tmrResponsavel FROM TRN_MOVIM_RECURSO WHERE tmrCodRecurso LIKE 'B%' ORDER BY tmrDataMovimento"))
+                   Assert.Equal({"001|B1|Apostila|11|3|C"}, Texto("SELECT * FROM TRN_RECURSO WHERE recCodRecurso LIKE 'B%'"))
+                   Programa.Clica(mov, "SAI")
+
+                   ' Movements of the resource last selected, from a date (a selected row disables
+                   ' printing until it is released).
+                   Clique(tela.Grid1, LinhaDe(tela.Grid1, "B1"))
+                   Programa.Clica(tela, "CANCELA")
+                   Programa.Clica(tela, "IMPRIME")
+                   Dim imp = Application.OpenForms.OfType(Of f76RecursosImprime).First()
+                   imp.opRecMov(2).Value = True
+                   imp.txeDataInicio.Text = "01/03/2024"
+                   imp.optOpc(1).Value = True
+                   Programa.Clica(imp, "IMPRIME")
+                   Assert.Contains("Seleção: {TRN_RECURSO.recCodEmpresa} = '001' AND {TRN_MOVIM_RECURSO.tmrDataMovimento} >= Date(2024,3,1) AND {TRN_RECURSO.recCodRecurso} = 'B1'", Programa.Relatorio("rtrcmv"))
+               End Sub)
+    End Sub
+End Class
