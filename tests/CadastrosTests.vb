@@ -183,4 +183,115 @@ Public Class CadastrosTests
                    Assert.Contains("Seleção: {TRN_RECURSO.recCodEmpresa} = '001' AND {TRN_MOVIM_RECURSO.tmrDataMovimento} >= Date(2024,3,1) AND {TRN_RECURSO.recCodRecurso} = 'B1'", Programa.Relatorio("rtrcmv"))
                End Sub)
     End Sub
+
+    ''' <summary>A user's click on the label of a tree's node.</summary>
+    Private Shared Sub CliqueNo(ByVal tree As VBLibrary.VB6TreeView, ByVal chave As String)
+        Dim no As TreeNode = tree.Nodes(chave)
+        tree.SelectedNode = no
+        Dim p = New Drawing.Point(no.Bounds.Left + 2, no.Bounds.Top + no.Bounds.Height \ 2)
+        GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(tree, {New TreeNodeMouseClickEventArgs(no, MouseButtons.Left, 1, p.X, p.Y)})
+        UI.Pump()
+    End Sub
+
+    ''' <summary>Fills the place dialog (codigo Nothing: editing) and saves; then, for an outside
+    ''' place, its data through Dados do Local; then closes it.</summary>
+    Private Shared Sub Local(ByVal codigo As String, ByVal nome As String, ByVal externo As Boolean, Optional ByVal rua As String = Nothing)
+        UI.OnShown(Of fLocalEdita)(Sub(f)
+                                       If codigo IsNot Nothing Then f.txCdLocal.Text = codigo : f.optLocal(If(externo, 1, 0)).Value = True
+                                       f.txDenom.Text = nome : f.txArea.Text = "30" : f.txCapacid.Text = "20" : f.txCusto.Text = "150,5"
+                                       Programa.Clica(f, "SALVA")
+                                       If rua IsNot Nothing Then
+                                           UI.OnShown(Of fLocalDados)(Sub(d)
+                                                                          d.txProp.Text = "Hotel B" : d.txRua.Text = rua : d.txNro.Text = "10"
+                                                                          d.txMunic.Text = "Campinas" : d.txTel.Text = "1234"
+                                                                          UI.OnShown(Of CRPLst80.PLLista)(Sub(pl)
+                                                                                                              pl.Lista.Items(0).Selected = True
+                                                                                                              pl.Seleciona.PerformClick()
+                                                                                                          End Sub)
+                                                                          Depois(d, Sub()
+                                                                                        d.cmdPlist.PerformClick()
+                                                                                        Programa.Clica(d, "SALVA")
+                                                                                        Programa.Clica(d, "SAI")
+                                                                                    End Sub)
+                                                                      End Sub)
+                                           Depois(f, Sub()
+                                                         f.cmdDadosLocal.PerformClick()
+                                                         Programa.Clica(f, "SAI")
+                                                     End Sub)
+                                       Else
+                                           Programa.Clica(f, "SAI")
+                                       End If
+                                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LocaisComDadosDoLocalEImpressao()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   UI.Messages.Clear()
+                   Banco.Executa("DELETE FROM TRN_LOCAL WHERE locCodLocal LIKE 'B%'")
+                   Banco.Executa("DELETE FROM TRN_DADO_LOCAL WHERE tdlCodLocal LIKE 'B%'")
+                   Banco.Executa("DELETE FROM ESTADO WHERE cadCodDetAssunto = 'SP'")
+                   Banco.Executa("INSERT INTO ESTADO (cadCodDetAssunto, cadDenominacao) VALUES ('SP', 'São Paulo')")
+                   Dim tela As fLocalGuia = Programa.Menu("mnuCadOpc", 7)
+                   Local("B1", "Sala 1", False)
+                   Programa.Clica(tela, "INCLUI")
+                   Local("B2", "Hotel", True, "Rua A")
+                   Programa.Clica(tela, "INCLUI")
+                   ' A code already kept is refused (the dialog stays in include mode and is cancelled).
+                   UI.OnShown(Of fLocalEdita)(Sub(f)
+                                                  f.txCdLocal.Text = "B1" : f.txDenom.Text = "Outra"
+                                                  UI.AnswerMsgBox(DialogResult.OK)
+                                                  Depois(f, Sub()
+                                                                Programa.Clica(f, "SALVA")
+                                                                Programa.Clica(f, "CANCELA")
+                                                            End Sub)
+                                              End Sub)
+                   Programa.Clica(tela, "INCLUI")
+                   Assert.Equal({"Salva | Registro já cadastrado."}, UI.Messages)
+                   Assert.Equal({"B1|Sala 1|30|20|150.5|0|", "B2|Hotel|30|20|150.5|1|"}, Texto("SELECT * FROM TRN_LOCAL WHERE locCodLocal LIKE 'B%' ORDER BY 1"))
+                   Assert.Equal({"B2|Hotel B|Rua A|10|||Campinas|SP||1234|"}, Texto("SELECT * FROM TRN_DADO_LOCAL WHERE tdlCodLocal LIKE 'B%'"))
+
+                   ' The tree lists the places by code, or by name.
+                   Dim nos = Function() tela.TWLocais.Nodes("Root").Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).Where(Function(t) t.StartsWith("B")).ToArray()
+                   Assert.Equal({"B1 - Sala 1", "B2 - Hotel"}, nos())
+                   tela.optOrdem(1).Value = True
+                   UI.Pump()
+                   Assert.Equal({"B2 - Hotel", "B1 - Sala 1"}, nos())
+
+                   CliqueNo(tela.TWLocais, "LB1")
+                   Local(Nothing, "Sala 1 (térreo)", False)
+                   Programa.Clica(tela, "EDITA")
+                   CliqueNo(tela.TWLocais, "LB2")
+                   UI.AnswerMsgBox(DialogResult.Yes)
+                   Programa.Clica(tela, "EXCLUI")
+                   Assert.Equal({"B1|Sala 1 (térreo)|30|20|150.5|0|"}, Texto("SELECT * FROM TRN_LOCAL WHERE locCodLocal LIKE 'B%'"))
+                   Assert.Empty(Texto("SELECT * FROM TRN_DADO_LOCAL WHERE tdlCodLocal LIKE 'B%'"))
+
+                   ' A place deleted by someone else while it is being edited is not saved.
+                   CliqueNo(tela.TWLocais, "LB1")
+                   UI.OnShown(Of fLocalEdita)(Sub(f)
+                                                  Banco.Executa("DELETE FROM TRN_LOCAL WHERE locCodLocal = 'B1'")
+                                                  f.txDenom.Text = "Sala 2"
+                                                  UI.AnswerMsgBox(DialogResult.OK)
+                                                  Depois(f, Sub()
+                                                                Programa.Clica(f, "SALVA")
+                                                                Programa.Clica(f, "CANCELA")
+                                                                Programa.Clica(f, "SAI")
+                                                            End Sub)
+                                              End Sub)
+                   Programa.Clica(tela, "EDITA")
+                   Assert.Equal("Salva | Registro não cadastrado.", UI.Messages.Last())
+
+                   ' The use of the place last chosen, in a date range.
+                   Programa.Clica(tela, "IMPRIME")
+                   Dim imp = Application.OpenForms.OfType(Of f76LocalImprime).First()
+                   imp.optTipoEmissao(1).Value = True
+                   imp.optOpc2(1).Value = True
+                   imp.mskdtIniCorrente.Text = "01/03/2024" : imp.mskdtFimCorrente.Text = "31/03/2024"
+                   Programa.Clica(imp, "IMPRIME")
+                   Assert.Contains("Seleção: {TRN_LOCAL.locCodLocal} = 'B1' AND  {TRN_EVENTO.EVEDATAINICIO} in Date(2024,3,1) to  Date(2024,3,31)", Programa.Relatorio("rtuloc"))
+               End Sub)
+    End Sub
 End Class
