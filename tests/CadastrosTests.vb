@@ -294,4 +294,39 @@ Public Class CadastrosTests
                    Assert.Contains("Seleção: {TRN_LOCAL.locCodLocal} = 'B1' AND  {TRN_EVENTO.EVEDATAINICIO} in Date(2024,3,1) to  Date(2024,3,31)", Programa.Relatorio("rtuloc"))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub FatoresEGrausNoGerenciadorDeFatores()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   UI.Messages.Clear()
+                   Banco.Executa("DELETE FROM CAD_FATOR_GRAU WHERE CodFator LIKE 'B%'")
+                   Banco.Executa("DELETE FROM CAD_FATOR WHERE CodFator LIKE 'B%'")
+                   Banco.Executa("DELETE FROM CAD_GRUPO_FATOR WHERE CodGrupoFator LIKE 'B%'")
+                   Banco.Executa("INSERT INTO CAD_GRUPO_FATOR (CodGrupoFator, DenominacaoGrupo) VALUES ('B1', 'Comportamento')")
+                   UI.OnShown(Of CRFatorMgr80.FatoresDialogo)(
+                       Sub(d)
+                           d.cbGrupo.SelectedIndex = d.cbGrupo.Items.Cast(Of String)().ToList().FindIndex(Function(g) g.StartsWith("B1 "))
+                           d.txCodFator.Text = "BF1" : d.txDenominacao.Text = "Liderança" : d.cmdSalvaFator.PerformClick()
+                           d.txCodFator.Text = "BF2" : d.txDenominacao.Text = "Comunicação" : d.cmdSalvaFator.PerformClick()
+                           d.lvFatores.Items(0).Selected = True
+                           d.txDenominacao.Text = "Liderança de equipe" : d.cmdSalvaFator.PerformClick()
+                           d.txOrdem.Text = "1" : d.txDescricao.Text = "Básico" : d.cmdSalvaGrau.PerformClick()
+                           d.txOrdem.Text = "2" : d.txDescricao.Text = "Pleno" : d.cmdSalvaGrau.PerformClick()
+                           d.txOrdem.Text = "3" : d.txDescricao.Text = "Sênior" : d.cmdSalvaGrau.PerformClick()
+                           d.lvGraus.Items(2).Selected = True
+                           d.cmdExcluiGrau.PerformClick()
+                           d.lvFatores.Items(1).Selected = True
+                           UI.AnswerMsgBox(DialogResult.Yes)
+                           Depois(d, Sub()
+                                         d.cmdExcluiFator.PerformClick()
+                                         d.cmdFecha.PerformClick()
+                                     End Sub)
+                       End Sub)
+                   Programa.Menu("mnuCadOpc", 9)
+                   Assert.Equal({"Confirmação | Exclui o fator BF2 e seus graus?"}, UI.Messages)
+                   Assert.Equal({"BF1|B1|Liderança de equipe"}, Texto("SELECT CodFator, CodGrupoFator, DenominacaoFator FROM CAD_FATOR WHERE CodFator LIKE 'B%'"))
+                   Assert.Equal({"BF1|1|Básico", "BF1|2|Pleno"}, Texto("SELECT CodFator, OrdemGrau, DescricaoGrau FROM CAD_FATOR_GRAU WHERE CodFator LIKE 'B%' ORDER BY OrdemGrau"))
+               End Sub)
+    End Sub
 End Class
