@@ -329,4 +329,48 @@ Public Class CadastrosTests
                    Assert.Equal({"BF1|1|Básico", "BF1|2|Pleno"}, Texto("SELECT CodFator, OrdemGrau, DescricaoGrau FROM CAD_FATOR_GRAU WHERE CodFator LIKE 'B%' ORDER BY OrdemGrau"))
                End Sub)
     End Sub
+
+    ''' <summary>Fills the account dialog (numero Nothing: editing), saves and closes it; a refused
+    ''' number is answered and the dialog cancelled.</summary>
+    Private Shared Sub Conta(ByVal numero As String, ByVal nome As String, ByVal despesa As Boolean, Optional ByVal recusada As Boolean = False)
+        UI.OnShown(Of fContaTreinamEdita)(Sub(f)
+                                              If numero IsNot Nothing Then f.txNroLancamento.Text = numero
+                                              f.txDescricao.Text = nome : f.opTipo(If(despesa, 1, 0)).Value = True : f.txContaContabil.Text = "3.1." & numero
+                                              If Not recusada Then Programa.Clica(f, "SALVA") : Programa.Clica(f, "SAI") : Return
+                                              UI.AnswerMsgBox(DialogResult.OK)
+                                              Depois(f, Sub()
+                                                            Programa.Clica(f, "SALVA")
+                                                            Programa.Clica(f, "CANCELA")
+                                                        End Sub)
+                                          End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ContasTreinamento()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   UI.Messages.Clear()
+                   Banco.Executa("DELETE FROM TRN_CONTA_TREINAMENTO WHERE tctNroLancamento BETWEEN 9200 AND 9299")
+                   Dim tela As f76ContaTreinamento = Programa.Menu("mnuCadOpc", 11)
+                   Conta("9201", "B Passagens", True)
+                   Programa.Clica(tela, "INCLUI")
+                   Conta("9202", "B Inscrições", False)
+                   Programa.Clica(tela, "INCLUI")
+                   Conta("2", "B Reservada", False, True)
+                   Programa.Clica(tela, "INCLUI")
+                   Assert.Equal({"Crítica | Nro. Conta Reservado!"}, UI.Messages)
+                   Assert.Equal({"9201|B Passagens|D|Despesa|3.1.9201", "9202|B Inscrições|R|Receita|3.1.9202"}, Linhas(tela.Grid1).Where(Function(l) l.StartsWith("92")))
+
+                   Clique(tela.Grid1, LinhaDe(tela.Grid1, "9201"))
+                   Conta(Nothing, "B Passagens aéreas", True)
+                   Programa.Clica(tela, "EDITA")
+                   Clique(tela.Grid1, LinhaDe(tela.Grid1, "9202"))
+                   UI.AnswerMsgBox(DialogResult.Yes)
+                   Programa.Clica(tela, "EXCLUI")
+                   Assert.Equal({"9201|B Passagens aéreas|2|3.1."}, Texto("SELECT * FROM TRN_CONTA_TREINAMENTO WHERE tctNroLancamento BETWEEN 9200 AND 9299"))
+
+                   Programa.Clica(tela, "IMPRIME")
+                   Assert.Contains("Fórmula 0: NomEmpr= 'Empresa Exemplo'", Programa.Relatorio("rtcttr"))
+               End Sub)
+    End Sub
 End Class
