@@ -373,4 +373,62 @@ Public Class CadastrosTests
                    Assert.Contains("Fórmula 0: NomEmpr= 'Empresa Exemplo'", Programa.Relatorio("rtcttr"))
                End Sub)
     End Sub
+
+    ''' <summary>Picks the row of code codigo in the pick list when it opens.</summary>
+    Private Shared Sub Escolhe(ByVal codigo As String)
+        UI.OnShown(Of CRPLst80.PLLista)(Sub(pl)
+                                            pl.Lista.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = codigo).Selected = True
+                                            pl.Seleciona.PerformClick()
+                                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HabilidadesDeGrupoDeFatoresELocais()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   UI.Messages.Clear()
+                   Banco.Executa("DELETE FROM HABILID WHERE cadCodDetAssunto LIKE 'B%'")
+                   Banco.Executa("DELETE FROM CAD_FATOR WHERE CodFator LIKE 'B%'")
+                   Banco.Executa("DELETE FROM CAD_GRUPO_FATOR WHERE CodGrupoFator LIKE 'B%'")
+                   Banco.Executa("DELETE FROM NIVELCUR WHERE cadCodDetAssunto LIKE 'B%'")
+                   Banco.Executa("INSERT INTO CAD_GRUPO_FATOR (CodGrupoFator, DenominacaoGrupo) VALUES ('B1', 'Comportamento')")
+                   Banco.Executa("INSERT INTO CAD_FATOR (CodGrupoFator, CodFator, DenominacaoFator) VALUES ('B1', 'BF1', 'Liderança')")
+                   Banco.Executa("INSERT INTO NIVELCUR (cadCodDetAssunto, cadDenominacao) VALUES ('BN', 'Avançado')")
+                   Dim tela As f76Habilidades = Programa.Menu("mnuCadOpc", 13)
+
+                   ' A skill from a factor group: the group, then its factor in the factors manager, and a level.
+                   Programa.Clica(tela, "INCLUI")
+                   Escolhe("B1")
+                   UI.OnShown(Of CRFatorMgr80.FatoresDialogo)(Sub(d)
+                                                                  d.lvFatores.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "BF1").Selected = True
+                                                                  d.cmdSeleciona.PerformClick()
+                                                              End Sub)
+                   tela.cmdPLst(0).PerformClick()
+                   Escolhe("BN")
+                   tela.cmdPLst(1).PerformClick()
+                   Programa.Clica(tela, "SALVA")
+                   ' A local skill; one without a name is refused.
+                   Programa.Clica(tela, "INCLUI")
+                   tela.txCodHabil.Text = "BH2" : tela.txDenom.Text = "Planilhas"
+                   Programa.Clica(tela, "SALVA")
+                   Programa.Clica(tela, "INCLUI")
+                   tela.txCodHabil.Text = "BH3" : tela.txDenom.Text = "X" : tela.txDenom.Text = ""
+                   UI.AnswerMsgBox(DialogResult.OK)
+                   Programa.Clica(tela, "SALVA")
+                   Programa.Clica(tela, "CANCELA")
+                   Assert.Equal({"Crítica | Informe a descrição."}, UI.Messages)
+                   Assert.Equal({"BF1|Liderança|BN|1|B1|Comportamento", "BH2|Planilhas||0||"}, Texto("SELECT * FROM HABILID WHERE cadCodDetAssunto LIKE 'B%' ORDER BY 1"))
+                   ' The tree holds the skills under their groups, the local ones under "Local".
+                   Assert.Equal("BF1 - Liderança", tela.TWHabil.Nodes("%B1*BF1").Text)
+                   Assert.Equal("Local - Cadastrada via Módulo de Treinamento", tela.TWHabil.Nodes("%Local*BH2").Parent.Text)
+
+                   CliqueNo(tela.TWHabil, "%Local*BH2")
+                   tela.txDenom.Text = "Planilhas eletrônicas"
+                   Programa.Clica(tela, "SALVA")
+                   CliqueNo(tela.TWHabil, "%B1*BF1")
+                   UI.AnswerMsgBox(DialogResult.Yes)
+                   Programa.Clica(tela, "EXCLUI")
+                   Assert.Equal({"BH2|Planilhas eletrônicas||0||"}, Texto("SELECT * FROM HABILID WHERE cadCodDetAssunto LIKE 'B%'"))
+               End Sub)
+    End Sub
 End Class
