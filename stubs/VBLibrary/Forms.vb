@@ -21,6 +21,7 @@ Namespace VBLibrary
         Private initializingMe As Boolean
         Private loaded As Boolean
         Private unloaded As Boolean
+        Private unloading As Boolean   ' while its Unload event runs
         Private closeMode As QueryUnloadConstants = QueryUnloadConstants.vbFormControlMenu
         Private pointer As MousePointerConstants
         Private Const WM_CLOSE As Integer = &H10
@@ -154,6 +155,8 @@ Namespace VBLibrary
         ''' <summary>VB6 Unload: QueryUnload (vbFormCode), Unload, then the form is closed and gone.
         ''' A form never loaded only goes.</summary>
         Friend Sub DoUnload()
+            ' As in VB6, unloading a form from its own Unload event does nothing more.
+            If unloading Then Return
             If Not loaded Then
                 Dispose()
                 Return
@@ -180,7 +183,9 @@ Namespace VBLibrary
 
         Private Function RunUnload() As Boolean
             Dim cancel As Short = 0
+            unloading = True
             RaiseEvent Unload(cancel)
+            unloading = False
             unloaded = (cancel = 0)
             Return unloaded
         End Function
