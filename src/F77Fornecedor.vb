@@ -147,7 +147,7 @@ L1:
         txCodigo.Enabled = (lfModoEdicao = 1)
         SSTab1.set_TabEnabled(1, True)
         SSTab1.Tab = 1
-        CRTBAR1.CR_SetBarra("2222102")
+        CRTBAR1.CR_SetBarra("2221102")
     End Sub
     Private Sub sVoltaLista()
         SSTab1.Tab = 0
