@@ -219,7 +219,7 @@ L7:
 
         VB6Methods.Unload6(Me)
 
-        fRecursos = Nothing
+        My.Forms.f77FornecedorPortfolio = Nothing
     End Sub
 
     Private Sub Grid1_Click() Handles Grid1.Click
