@@ -431,4 +431,97 @@ Public Class CadastrosTests
                    Assert.Equal({"BH2|Planilhas eletrônicas||0||"}, Texto("SELECT * FROM HABILID WHERE cadCodDetAssunto LIKE 'B%'"))
                End Sub)
     End Sub
+
+    ''' <summary>Leaves the program through its main window and starts it again with the settings
+    ''' file ini (Nothing: the usual one), as a customer's start would.</summary>
+    Private Shared Sub Reinicia(ByVal ini As String)
+        Programa.FechaTelas()
+        UI.AnswerMsgBox(DialogResult.Yes)
+        Programa.Telas.MDITrein.Close()
+        UI.Pump()
+        ' What the closing main window released, a new process holds again.
+        T_TRN.oOpcMgr = New CROpcMgr80.CRGerenciadorOpcoes
+        Environment.SetEnvironmentVariable("NORLAVIA_INI", ini)
+        Programa.Principal()
+    End Sub
+
+    <Fact>
+    Public Sub FornecedoresComPortfolioDoClienteCST0139()
+        Dim ini = Environment.GetEnvironmentVariable("NORLAVIA_INI")
+        Dim cliente = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(cliente, IO.File.ReadAllText(If(ini, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NorlaVia.ini"))) & vbLf & "[Sistema]" & vbLf & "CustomID=CST0139" & vbLf)
+        UI.Run(Sub()
+                   Programa.Principal()
+                   UI.Messages.Clear()
+                   Banco.Executa("DELETE FROM TRN_FORNECEDOR WHERE frnCodPrestador LIKE 'B%'")
+                   Banco.Executa("DELETE FROM TRN_FORNECEDOR_PORTFOLIO WHERE prtCodPrestador LIKE 'B%'")
+                   Banco.Executa("DELETE FROM ESTADO WHERE cadCodDetAssunto = 'SP'")
+                   Banco.Executa("INSERT INTO ESTADO (cadCodDetAssunto, cadDenominacao) VALUES ('SP', 'São Paulo')")
+                   ' The menu offers suppliers only when the program starts for the customer CST0139.
+                   Assert.False(Programa.Telas.MDITrein.mnuCadOpc(14).Available)
+                   Try
+                       Reinicia(cliente)
+                       Assert.True(Programa.Telas.MDITrein.mnuCadOpc(14).Available)
+                       UI.Messages.Clear()
+                       Dim tela As f77Fornecedor = Programa.Menu("mnuCadOpc", 14)
+                       Programa.Clica(tela, "INCLUI")
+                       tela.txCodigo.Text = "BF1" : tela.txNome.Text = "Treina Ltda" : tela.txCNPJ.Text = "12.345.678/0001-90" : tela.txMunicipio.Text = "Campinas"
+                       Escolhe("SP")
+                       tela.cmdPL(0).PerformClick()
+                       Programa.Clica(tela, "SALVA")
+                       Programa.Clica(tela, "INCLUI")
+                       tela.txCodigo.Text = "BF2" : tela.txNome.Text = "Cursos SA"
+                       Programa.Clica(tela, "SALVA")
+                       Programa.Clica(tela, "INCLUI")
+                       tela.txCodigo.Text = "BF3"
+                       UI.AnswerMsgBox(DialogResult.OK)
+                       Programa.Clica(tela, "SALVA")
+                       Programa.Clica(tela, "CANCELA")
+                       Clique(tela.Grid1, LinhaDe(tela.Grid1, "BF1"))
+                       Programa.Clica(tela, "EDITA")
+                       tela.txNome.Text = "Treina Consultoria Ltda"
+                       Programa.Clica(tela, "SALVA")
+                       Clique(tela.Grid1, LinhaDe(tela.Grid1, "BF2"))
+                       UI.AnswerMsgBox(DialogResult.Yes)
+                       Programa.Clica(tela, "EXCLUI")
+                       Assert.Equal({"Crítica | Informe a denominação.", "Confirmação | Confirma a exclusão do registro selecionado?"}, UI.Messages)
+                       Assert.Equal({"BF1|Treina Consultoria Ltda"}, Linhas(tela.Grid1).Where(Function(l) l.StartsWith("B")))
+                       Assert.Equal({"BF1|Treina Consultoria Ltda|12.345.678/0001-90|Campinas|SP"},
+                                    Texto("SELECT frnCodPrestador, frnRazaoSocial, frnCGCCompleto, frnEndCidade, frnEndEstado FROM TRN_FORNECEDOR WHERE frnCodPrestador LIKE 'B%'"))
+
+                       ' The supplier's portfolio of courses.
+                       Clique(tela.Grid1, LinhaDe(tela.Grid1, "BF1"))
+                       tela.cmdPortfolio.PerformClick()
+                       UI.Pump()
+                       Dim port = Application.OpenForms.OfType(Of f77FornecedorPortfolio).First()
+                       For Each c In {"BC1", "BC2"}
+                           Programa.Clica(port, "INCLUI")
+                           port.txCodigo.Text = c : port.txNome.Text = "Curso " & c : port.txCH.Text = "40" : port.txDescricao.Text = "Sobre " & c
+                           Programa.Clica(port, "SALVA")
+                       Next
+                       Clique(port.Grid1, LinhaDe(port.Grid1, "BC2"))
+                       Programa.Clica(port, "EDITA")
+                       port.txNome.Text = "Curso avançado"
+                       Programa.Clica(port, "SALVA")
+                       Clique(port.Grid1, LinhaDe(port.Grid1, "BC1"))
+                       Programa.Clica(port, "EXCLUI")
+                       Assert.Equal({"BC2|Curso avançado"}, Linhas(port.Grid1).Skip(1))
+                       Assert.Equal({"BF1|BC2|Curso avançado|40|Sobre BC2"},
+                                    Texto("SELECT prtCodPrestador, prtCodCurso, prtTituloCurso, prtCargaHoraria, prtDescricao FROM TRN_FORNECEDOR_PORTFOLIO WHERE prtCodPrestador LIKE 'B%'"))
+                       Programa.Clica(port, "SAI")
+
+                       Clique(tela.Grid1, LinhaDe(tela.Grid1, "BF1"))
+                       Programa.Clica(tela, "IMPRIME")
+                       Dim imp = Application.OpenForms.OfType(Of f77FornecedorImprime).First()
+                       imp.optOpc(1).Value = True
+                       imp.cmdImprime.PerformClick()
+                       Assert.Contains("Seleção: {TRN_FORNECEDOR.frnCodEmpresa} = '001' AND {TRN_FORNECEDOR.frnCodPrestador} = 'BF1'", Programa.Relatorio("rtcfrn"))
+                       imp.cmdTelaOK.PerformClick()
+                       Programa.Clica(tela, "SAI")
+                       Assert.Empty(Application.OpenForms.OfType(Of f77Fornecedor))
+                   Finally
+                       Reinicia(ini)
+                   End Try
+               End Sub)
+    End Sub
 End Class
