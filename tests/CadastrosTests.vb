@@ -42,6 +42,7 @@ Public Class CadastrosTests
         Return Linhas(grid).FindIndex(Function(l) l.StartsWith(codigo & "|"))
     End Function
 
+    ''' <summary>The rows of a query, values joined by "|".</summary>
     Private Shared Function Texto(ByVal sql As String, ParamArray valores() As Object) As String()
         Return Banco.Linhas(sql, valores).Select(Function(r) String.Join("|", r.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))).ToArray()
     End Function
@@ -103,7 +104,27 @@ Public Class CadastrosTests
                End Sub)
     End Sub
 
-    ''' <summary>Fills the resource dialog when it opens and clicks SALVA (codigo Nothing: editing).</summary>
+    <Fact>
+    Public Sub ConceitosMostraAsLinhasDoBancoPorCategoriaECodigo()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Banco.Executa("DELETE FROM TRN_CONCEITO WHERE conCodConceito LIKE 'B%'")
+                   Banco.Executa("INSERT INTO TRN_CONCEITO VALUES ('B3', 5, 'Apto', '< 5,00', 0, 5), ('B2', 4, 'Regular', '>= 5,00 e < 7,00', 5, 7), ('B1', 4, 'Bom', '>= 7,00 e < 10,00', 7, 10)")
+                   Dim tela As f76Conceitos = Programa.Menu("mnuCadOpc", 4)
+                   Dim todas = Linhas(tela.Grid1)
+                   Assert.Equal("Código|Escala|Conceito|Mínimo|Máximo|Interpretação", todas(0))
+                   ' Between categories the grid draws a line of dashes (other rows may stand between).
+                   Dim separador = String.Join("|", Enumerable.Repeat(New String("-"c, 50), 6))
+                   Dim nossas As New List(Of String)
+                   For Each l In todas.Skip(1)
+                       If l.StartsWith("B") OrElse (l = separador AndAlso nossas.Count > 0 AndAlso nossas.Last() <> separador) Then nossas.Add(l)
+                   Next
+                   Assert.Equal({"B1|AVL3|Bom|7,00|10,00|>= 7,00 e < 10,00", "B2|AVL3|Regular|5,00|7,00|>= 5,00 e < 7,00", separador, "B3|DIAG|Apto|0,00|5,00|< 5,00"}, nossas)
+               End Sub)
+    End Sub
+
+    ''' <summary>Fills the resource dialog when it opens and clicks SALVA (codigo Nothing: editing;
+    ''' "": the refusal is answered and the dialog cancelled).</summary>
     Private Shared Sub Recurso(ByVal codigo As String, ByVal reutilizavel As Boolean, ByVal nome As String, ByVal qtd As String, ByVal valor As String)
         UI.OnShown(Of fRecursoEdita)(Sub(f)
                                          If codigo IsNot Nothing Then f.txCdRec.Text = codigo : f.optTipo(If(reutilizavel, 1, 0)).Value = True
@@ -205,10 +226,7 @@ Public Class CadastrosTests
                                            UI.OnShown(Of fLocalDados)(Sub(d)
                                                                           d.txProp.Text = "Hotel B" : d.txRua.Text = rua : d.txNro.Text = "10"
                                                                           d.txMunic.Text = "Campinas" : d.txTel.Text = "1234"
-                                                                          UI.OnShown(Of CRPLst80.PLLista)(Sub(pl)
-                                                                                                              pl.Lista.Items(0).Selected = True
-                                                                                                              pl.Seleciona.PerformClick()
-                                                                                                          End Sub)
+                                                                          Escolhe("SP")
                                                                           Depois(d, Sub()
                                                                                         d.cmdPlist.PerformClick()
                                                                                         Programa.Clica(d, "SALVA")
