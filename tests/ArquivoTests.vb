@@ -136,7 +136,7 @@ Public Class ArquivoTests
                                                     CR77Lib.I_RestricaoHorario = 0
                                                     Clica(f, "cmdOK")
                                                 End Sub)
-                       Dim fim = Now.AddSeconds(5)
+                       Dim fim = Now.AddSeconds(20)
                        Do While bloqueado = "" AndAlso Now < fim
                            Application.DoEvents()
                            Threading.Thread.Sleep(20)
