@@ -15,7 +15,7 @@ Namespace CR77Lib
         End Function
 
         ''' <summary>A number typed or shown in the user's format, as a SQL numeric literal ("1.234,5" in
-        ''' pt-BR gives "1234.5"); empty or not a number gives "0".</summary>
+        ''' pt-BR gives "1234.5"); empty gives "0", other text is kept (f77Selecao passes codes).</summary>
         Public Function CR_DesformatVlr(ByVal Valor As Object) As String
             If TypeOf Valor Is Double OrElse TypeOf Valor Is Decimal OrElse TypeOf Valor Is Single OrElse TypeOf Valor Is Integer OrElse TypeOf Valor Is Short OrElse TypeOf Valor Is Long Then
                 Return Convert.ToDouble(Valor).ToString("R", CultureInfo.InvariantCulture)
@@ -23,7 +23,8 @@ Namespace CR77Lib
             Dim nf = CultureInfo.CurrentCulture.NumberFormat
             Dim s = (Valor & "").Trim().Replace(nf.NumberGroupSeparator, "").Replace(nf.NumberDecimalSeparator, ".")
             Dim d As Double
-            If Not Double.TryParse(s, NumberStyles.Float, CultureInfo.InvariantCulture, d) Then Return "0"
+            If s = "" Then Return "0"
+            If Not Double.TryParse(s, NumberStyles.Float, CultureInfo.InvariantCulture, d) Then Return (Valor & "").Trim()
             Return d.ToString("R", CultureInfo.InvariantCulture)
         End Function
 
