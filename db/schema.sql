@@ -499,7 +499,7 @@ CREATE TABLE TRN_IDENT_ATR (
 CREATE TABLE TRN_IDENT_FAT (
   idfCodEmpresa VARCHAR(50) NOT NULL,
   idfCodIdent VARCHAR(50) NOT NULL,
-  idfCodGrupoFator VARCHAR(50) NOT NULL,
+  idfCodGrupoFator VARCHAR(50) NOT NULL DEFAULT '',
   idfCodFator VARCHAR(50) NOT NULL,
   idfCodGrau INT NOT NULL,
   idfAbreParentese INT,
