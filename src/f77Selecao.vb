@@ -601,6 +601,7 @@ L2:
 						If lfModoEdicao = lINCLUI And liOrigem = 0 Then
 							Call sBuscaFichaCurso()
 						End If
+						lfModoEdicao = lVAZIA
 						Me.CRTBAR1.CR_SetBarra("10122")
 					End If
 				End With
@@ -1281,6 +1282,7 @@ L1:
 			Else
 				lfLoading = True
 				Me.txCdIdent.Text = .CodIdent
+				P_pflIdentif = .CodIdent
 				Me.txDescr.Text = .Descricao
 				Me.txeDataIdent.Text = .DataIdent
 				Me.txCdCurso.Text = .CodCurso
