@@ -322,7 +322,7 @@ Tratar_erro:
                 fImportaMov = 1
                 Exit Function
             Else
-                sCodEmpresa = Mid(pLinha, 30, 3)
+                If opEmpOrigem(0).Value Then sCodEmpresa = Mid(pLinha, 30, 3)
                 If opEmpOrigem(0).Value And Trim(sCodEmpresa) = "" Then
                     sMsg = "Cód. Empresa não preenchido! (Reg. Nro.:" & lNroReg & ")"
                     FlagErro = True
