@@ -165,6 +165,7 @@ Trata_Erro:
                         .CodCurso = T_TRN.T_ippCodCurso
                         .CodEvento = T_TRN.T_ippCodEvento
                         .CodPessoa = T_TRN.T_ippCodPessoa
+                        .TotalSet = False
 
                         ''Deleta da tabela de participantes
                         .Exclui()
