@@ -72,7 +72,7 @@ Public Class AvaliacaoReacaoTests
                    Banco.Executa("DELETE FROM MATRICULA_EXTERNA WHERE mteCodAgrupMatr = 'RAG'")
                    Banco.Executa("DELETE FROM TIPO_PESSOA WHERE tppCodTipoPessoa = 'RTP'")
                    Banco.Executa("DELETE FROM TRN_CONCEITO WHERE conCodConceito IN ('RC1', 'RC2')")
-                   Banco.Executa("DELETE FROM FILIAL WHERE filNroFilial = 71")
+                   Banco.Executa("DELETE FROM FILIAL")
                    Banco.Executa("DELETE FROM LOTACAO WHERE lotCodLotacao = 'RL1'")
                    Banco.Executa("INSERT INTO FILIAL (filCodEmpresa, filHabilitado, filNomeFilial, filNroFilial) VALUES ('001', 0, 'RFilial', 71)")
                    Banco.Executa("INSERT INTO LOTACAO (lotCodEmpresa, lotCodLotacao, lotDenominacao, lotHabilitado) VALUES ('001', 'RL1', 'RLotação', 0)")

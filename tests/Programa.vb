@@ -65,8 +65,17 @@ Friend Module Programa
     ''' each test starts from the main window alone.</summary>
     Public Sub FechaTelas()
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-            If f Is Telas.MDITrein OrElse f.Text = "UI" Then Continue For
-            f.Dispose()
+            If f Is Telas.MDITrein OrElse f.Text = "UI" OrElse f.IsDisposed Then Continue For
+            ' A screen goes through its own Unload (which undoes what its Load set up); a question
+            ' it asks on the way is answered No, and what still stays is closed.
+            Dim tela = TryCast(f, VBLibrary.VB6Form)
+            If tela IsNot Nothing Then
+                UI.AnswerMsgBox(DialogResult.No)
+                UI.AnswerMsgBox(DialogResult.No)
+                VBLibrary.VB6Methods.Unload6(tela)
+                UI.DescartaRespostas()
+            End If
+            If Not f.IsDisposed Then f.Dispose()
         Next
         UI.Pump()
     End Sub

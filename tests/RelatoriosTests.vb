@@ -372,7 +372,7 @@ Public Class RelatoriosTests
     Private Shared Sub Pessoas()
         Banco.Executa("DELETE FROM TIPO_PESSOA WHERE tppCodTipoPessoa LIKE 'L%'")
         Banco.Executa("DELETE FROM MATRICULA_EXTERNA WHERE mteNomeExtenso LIKE 'L %'")
-        Banco.Executa("DELETE FROM FILIAL WHERE filNomeFilial LIKE 'L %'")
+        Banco.Executa("DELETE FROM FILIAL")
         Banco.Executa("DELETE FROM CES_CARGO WHERE CodCargo LIKE 'L%'")
         Banco.Executa("INSERT INTO TIPO_PESSOA (tppCodTipoPessoa, tppDenominacao, tppPesFisCadastro, tppCodAgrupMatr) VALUES ('LF', 'Funcionário L', 1, 'LG')")
         Banco.Executa("INSERT INTO FILIAL (filCodEmpresa, filNroFilial, filNomeFilial, filHabilitado) VALUES ('001', 1, 'L Matriz', 0)")

@@ -18,7 +18,7 @@ Public Class SelecaoTests
                        "TRN_IDENT_ATR WHERE idaCodIdent LIKE 'S%' OR idaCodIdent = ''", "TRN_IDENT_FAT WHERE idfCodIdent LIKE 'S%'", "TRN_PREREQ_ATR WHERE praCodCurso LIKE 'S%'",
                        "TRN_PREREQ_FAT WHERE prfCodCurso LIKE 'S%'", "TRN_ATRIBUTO WHERE atrCodAtributo IN (1, 2)", "CAD_GRUPO_FATOR WHERE CodGrupoFator = 'SG'",
                        "CAD_FATOR WHERE CodGrupoFator = 'SG'", "CAD_FATOR_GRAU WHERE CodFator = 'SF'", "TRN_EVENTO_PARTICIP WHERE evpCodCurso LIKE 'S%'",
-                       "CRL_TREINAMENTO WHERE CodCurso LIKE 'S%'", "TIPO_PESSOA WHERE tppCodTipoPessoa = 'S1'", "FILIAL WHERE filCodEmpresa = '001' AND filNroFilial = 91",
+                       "CRL_TREINAMENTO WHERE CodCurso LIKE 'S%'", "TIPO_PESSOA WHERE tppCodTipoPessoa = 'S1'", "FILIAL",
                        "MATRICULA_EXTERNA WHERE mteCodPessoa BETWEEN 9101 AND 9109", "PESSOA_PESS WHERE pesCodPessoa BETWEEN 9101 AND 9109",
                        "PESSOA_FIS_FUNC WHERE pffCodPessoa BETWEEN 9101 AND 9109", "PESSOA_FUNC WHERE pfuCodPessoa BETWEEN 9101 AND 9109",
                        "CRL_PESSOA_PERFIL WHERE CodPessoa BETWEEN 9101 AND 9109"}
