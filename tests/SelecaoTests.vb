@@ -19,7 +19,7 @@ Public Class SelecaoTests
                        "TRN_PREREQ_FAT WHERE prfCodCurso LIKE 'S%'", "TRN_ATRIBUTO WHERE atrCodAtributo IN (1, 2)", "CAD_GRUPO_FATOR WHERE CodGrupoFator = 'SG'",
                        "CAD_FATOR WHERE CodGrupoFator = 'SG'", "CAD_FATOR_GRAU WHERE CodFator = 'SF'", "TRN_EVENTO_PARTICIP WHERE evpCodCurso LIKE 'S%'",
                        "CRL_TREINAMENTO WHERE CodCurso LIKE 'S%'", "TIPO_PESSOA WHERE tppCodTipoPessoa = 'S1'", "FILIAL",
-                       "MATRICULA_EXTERNA WHERE mteCodPessoa BETWEEN 9101 AND 9109", "PESSOA_PESS WHERE pesCodPessoa BETWEEN 9101 AND 9109",
+                       "MATRICULA_EXTERNA", "PESSOA_PESS WHERE pesCodPessoa BETWEEN 9101 AND 9109",
                        "PESSOA_FIS_FUNC WHERE pffCodPessoa BETWEEN 9101 AND 9109", "PESSOA_FUNC WHERE pfuCodPessoa BETWEEN 9101 AND 9109",
                        "CRL_PESSOA_PERFIL WHERE CodPessoa BETWEEN 9101 AND 9109"}
             Banco.Executa("DELETE FROM " & t)
@@ -385,10 +385,7 @@ Public Class SelecaoTests
                    EscolheArquivo(arquivo)
                    tela.cmdAbre.PerformClick()
                    Assert.Equal(arquivo, tela.txArqMov.Text)
-                   ' The summary lists the log; without Courier New fResumo says a font must be chosen.
-                   Using fontes As New Drawing.Text.InstalledFontCollection
-                       If Not fontes.Families.Any(Function(f) f.Name = "Courier New") Then UI.AnswerMsgBox(DialogResult.OK)
-                   End Using
+                   ' The summary lists the log.
                    UI.OnShown(Of fResumo)(Sub(f) Depois(f, Sub() Programa.Clica(f, "SAI")))
                    tela.cmdProcessa.PerformClick()
                    Assert.Equal("S01|SE1|9101|1;S01|SE1|9102|0", Tabela("SELECT ippCodCurso, ippCodEvento, ippCodPessoa, ippSituacao FROM TRN_IMPORT_PARTICIP ORDER BY ippCodPessoa"))

@@ -45,7 +45,19 @@ Public Module UI
                                                            done.Set()
                                                        End Try
                                                    End Sub))
-            If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI work did not end")
+            If Not done.Wait(TimeSpan.FromMinutes(3)) Then
+                ' A screen or message left waiting for an answer is closed, so that the UI thread
+                ' leaves its modal loop and the next test does not run inside it.
+                For i = 1 To 20
+                    Marshal.BeginInvoke(New MethodInvoker(Sub()
+                                                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                                                   f.Close()
+                                                               Next
+                                                           End Sub))
+                    If done.Wait(TimeSpan.FromSeconds(3)) Then Exit For
+                Next
+                Throw New TimeoutException("UI work did not end")
+            End If
         End Using
         If Falha IsNot Nothing Then failure = Falha : Falha = Nothing
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)

@@ -11,6 +11,6 @@ export MONO_IOMAP=all
 export LANG=pt_BR.UTF-8
 # The stand-in for the Windows calculator that the main toolbar starts (stubs/calc).
 export PATH="$PWD/stubs/calc:$PATH"
-# One app domain (none is unloaded at the end) and a bound on the whole run.
+# A bound on the whole run.
 timeout -k 30 75m xvfb-run -a -s "-screen 0 1280x1024x24" mono --debug "$runner" tests/bin/Debug/net48/NorlaVia.Tests.dll \
-  -noshadow -parallel none -appdomains denied "$@"
+  -noshadow -parallel none "$@"
