@@ -40,6 +40,20 @@ Namespace VBLibrary
             End Set
         End Property
 
+        ''' <summary>Setting the mask keeps the text that fits it, as VB6 does (the screens set it again
+        ''' each time the box gets the focus; Mono's box would empty itself).</summary>
+        Public Shadows Property Mask As String
+            Get
+                Return MyBase.Mask
+            End Get
+            Set(ByVal value As String)
+                If value = MyBase.Mask Then Return
+                Dim texto As String = Text
+                MyBase.Mask = value
+                Text = texto
+            End Set
+        End Property
+
         ''' <summary>VB6's display format; the mask already shows the text the way it names.</summary>
         Public Property Format As String
 
