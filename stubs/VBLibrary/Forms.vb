@@ -21,6 +21,7 @@ Namespace VBLibrary
         Private initializingMe As Boolean
         Private loaded As Boolean
         Private unloaded As Boolean
+        Private activated As Boolean
         Private closeMode As QueryUnloadConstants = QueryUnloadConstants.vbFormControlMenu
         Private pointer As MousePointerConstants
         Private Const WM_CLOSE As Integer = &H10
@@ -141,8 +142,16 @@ Namespace VBLibrary
         End Sub
 
         Protected Overrides Sub OnActivated(ByVal e As EventArgs)
+            activated = True
             MyBase.OnActivated(e)
             RaiseEvent Activate()
+        End Sub
+
+        ''' <summary>A modal form that no window manager activates (Mono under Xvfb) still gets VB6's
+        ''' Activate once it shows.</summary>
+        Protected Overrides Sub OnShown(ByVal e As EventArgs)
+            MyBase.OnShown(e)
+            If Modal AndAlso Not activated Then RaiseEvent Activate()
         End Sub
 
         ''' <summary>Closing by the user or by Unload6 asks QueryUnload first; Cancel keeps the form.</summary>
