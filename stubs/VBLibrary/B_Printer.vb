@@ -36,12 +36,13 @@ Namespace VBLibrary
             End Set
         End Property
 
-        ''' <summary>Names of the fonts the printer can use (the machine's fonts).</summary>
+        ''' <summary>Names of the fonts the printer can use: the machine's fonts and its own Courier
+        ''' New, the fixed-pitch font it prints its text in.</summary>
         Public ReadOnly Property Fonts As String()
             Get
                 If mFonts Is Nothing Then
                     Using installed As New InstalledFontCollection
-                        mFonts = installed.Families.Select(Function(f) f.Name).ToArray()
+                        mFonts = installed.Families.Select(Function(f) f.Name).Union({"Courier New"}).ToArray()
                     End Using
                 End If
                 Return mFonts
