@@ -153,6 +153,13 @@ Namespace VBLibrary
 
         Private clearing As Boolean
 
+        ''' <summary>Mono scrolls a list too short to show a row past its items when one is selected,
+        ''' then fails repainting the focused row as the focus leaves: the list goes back to its top.</summary>
+        Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
+            If Items.Count > 0 AndAlso TopIndex >= Items.Count Then TopIndex = 0
+            MyBase.OnLostFocus(e)
+        End Sub
+
         Public ReadOnly Property NewIndex As Integer
 
         Public Sub AddItem(ByVal Item As Object, Optional ByVal Index As Integer = -1)
