@@ -534,6 +534,7 @@ VB_ErrorHandler:
 
                 Case 12 'Evento
                     txCodEvento.Text = CStr(PL1.Retorno1)
+                    cmdRegistra.Enabled = True
 
                 Case 13 'Curso
                     txCodCurso.Text = CStr(PL1.Retorno1)
