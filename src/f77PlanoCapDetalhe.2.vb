@@ -248,7 +248,7 @@ L0:
         End If
 
         Me.MousePointer = vbHourglass
-        Call sLimpaDemitidos(Me.txeDataVerif)
+        Call sLimpaDemitidos(Me.txeDataVerif.Text)
         Me.MousePointer = vbDefault
 
     End Sub
