@@ -720,8 +720,9 @@ TrataErro:
             End If
         ElseIf pModo = 1 Then
             'Por lotacao
-            vLcSql = vLcSql & " FROM MATRICULA_EXTERNA,PESSOA_FUNC"
-            vLcSql = vLcSql & " WHERE mteCodPessoa=pfuCodPessoa"
+            vLcSql = vLcSql & " FROM MATRICULA_EXTERNA,PESSOA_FIS_FUNC,PESSOA_FUNC"
+            vLcSql = vLcSql & " WHERE mteCodPessoa=pffCodPessoa"
+            vLcSql = vLcSql & " AND mteCodPessoa=pfuCodPessoa"
             vLcSql = vLcSql & " AND pfuCodLotacao BETWEEN '" & fSqlTexto(mvarCodLotInicial) & "' AND '" & fSqlTexto(mvarCodLotFinal) & "'"
         ElseIf pModo = 3 Then
             vLcSql = vLcSql & " FROM MATRICULA_EXTERNA,PESSOA_FIS_FUNC,PESSOA_FUNC, TRN_CARGO_CURSO"
