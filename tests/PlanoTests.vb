@@ -208,6 +208,12 @@ Public Class PlanoTests
                                     Select(Function(r) String.Join("|", r)))
                    Assert.Equal({"P1|*** Inclusão - abertura inaugural da Versão 1.01"},
                                 Banco.Linhas("SELECT pchCodPlanoCapacitacao, pchHistorico FROM TRN_PLANOCAP_HISTORICO WHERE pchCodPlanoCapacitacao LIKE 'P%'").Select(Function(r) String.Join("|", r)))
+                   Programa.Clica(tela, "INCLUI")
+                   tela.txCodPlano.Text = "P3"
+                   tela.txDenom.Text = "Plano P3"
+                   Programa.Clica(tela, "CANCELA")
+                   Assert.Equal("", tela.txCodPlano.Text)
+                   Assert.False(Programa.Botao(tela, "SALVA").Enabled)
                    Assert.DoesNotContain("VP211", Enumerable.Range(1, tela.TWPlanos.Nodes.Count).Select(Function(i) tela.TWPlanos.Nodes(i).Key))
                End Sub)
     End Sub
@@ -558,6 +564,17 @@ Public Class PlanoTests
                    Assert.Equal({"7701|PH1|PL1|0|1", "7702|PH1|PL2|0|0"}, Detalhes())
                    Assert.Equal({"7701|1|A", "7702|1|B"}, Banco.Linhas("SELECT CodPessoa, Situacao, Conceito FROM CRL_TREINAMENTO WHERE CodCurso = 'PC1' ORDER BY 1").Select(Function(r) String.Join("|", r)))
                    Assert.Equal({"7701|PG|3|PC1"}, Banco.Linhas("SELECT p.CodPessoa, p.CodGrupoFator, p.OrdemGrau, h.CodCurso FROM CRL_PESSOA_PERFIL p JOIN CRL_PESSOA_PERFIL_HIST h ON h.CodPessoa = p.CodPessoa AND h.CodFator = p.CodFator WHERE p.CodFator LIKE 'P%'").Select(Function(r) String.Join("|", r)))
+
+                   ' the plan's follow-up shows what the update realized
+                   Detalhe(Sub(d)
+                               Digita(d.txMatric, "7701")
+                               Assert.Equal("MODO CONSULTA", d.lblMODO.Caption)
+                               d.chkPlanoAcomp.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
+                               Assert.Equal("PC1/PE1-", d.TVPlanos.Nodes("EVE7701PH1PC1PE1").Text)
+                               d.SSTab1.Tab = 3
+                               ' only the skill in the plan (PH1) counts as the plan's investment
+                               Assert.Equal({"225,00", "1", "1", "8"}, {d.lblInvest.Caption, d.lblAtivRealizada.Caption, d.lblColabTreinados.Caption, d.lblQHRealizada.Caption})
+                           End Sub)
                End Sub)
     End Sub
 
