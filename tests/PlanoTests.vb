@@ -84,6 +84,21 @@ Public Class PlanoTests
         Return String.Join(vbLf, UI.Messages)
     End Function
 
+    ''' <summary>Runs a test on the UI thread and leaves the plan screen with Sai, as a user does: its
+    ''' Unload gives back the count of running processes (I_ProcGeracaoAtivo) the main window's
+    ''' timer reads.</summary>
+    Private Shared Sub Teste(ByVal corpo As Action)
+        UI.Run(Sub()
+                   Try
+                       corpo()
+                   Finally
+                       For Each f In Application.OpenForms.OfType(Of f77PlanoCapacitacao)().ToList()
+                           Programa.Clica(f, "SAI")
+                       Next
+                   End Try
+               End Sub)
+    End Sub
+
     ' ---- the test rows ----
 
     ''' <summary>Deletes this class's rows, then runs the inserts given.</summary>
@@ -165,7 +180,7 @@ Public Class PlanoTests
 
     <Fact>
     Public Sub PlanoIncluiAlteraEExcluiComCritica()
-        UI.Run(Sub()
+        Teste(Sub()
                    Dados()
                    Dim tela = CType(Programa.Menu("mnuTrnOpc", 0), f77PlanoCapacitacao)
                    Programa.Clica(tela, "INCLUI")
@@ -222,7 +237,7 @@ Public Class PlanoTests
 
     <Fact>
     Public Sub StatusFechaReabreECriaNovaVersaoCopiandoODetalhe()
-        UI.Run(Sub()
+        Teste(Sub()
                    Dados("INSERT INTO TRN_PLANOCAP_HEADER VALUES ('001','P1',1,1,'Plano P1','2024-01-01','2024-12-31',0,1000)",
                          "INSERT INTO TRN_PLANOCAP_DETALHE VALUES ('001','P1',1,1,7701,'PH1',0,'PL1',1)",
                          "INSERT INTO TRN_PLANOCAP_VALORES VALUES ('001','P1',1,1,'PH1',8,250)",
@@ -265,7 +280,7 @@ Public Class PlanoTests
 
     <Fact>
     Public Sub ImprimeOPlanoPorColaboradorESuplementacao()
-        UI.Run(Sub()
+        Teste(Sub()
                    Pessoas(1, "INSERT INTO TRN_PLANOCAP_SUPLVERSAO VALUES ('001','P1',1,1,1,1)")
                    Dim tela = Plano()
                    Programa.Clica(tela, "IMPRIME")
@@ -302,7 +317,7 @@ Public Class PlanoTests
 
     <Fact>
     Public Sub DetalheGeraPorCargoLotacaoVerificacaoECurso()
-        UI.Run(Sub()
+        Teste(Sub()
                    Pessoas(0, "INSERT INTO TRN_CURSO (crsCodEmpresa, crsCodCurso, crsTituloCurso) VALUES ('001','PC1','Curso P1')",
                            "INSERT INTO TRN_EVENTO (eveCodEmpresa, eveCodCurso, eveCodEvento, eveDataInicio, eveDataTermino) VALUES ('001','PC1','PE1','2024-03-01','2024-03-10')",
                            "INSERT INTO CRL_TREINAMENTO VALUES (7701,'001','PE1','PC1',1,'A',0)",
@@ -371,7 +386,7 @@ Public Class PlanoTests
 
     <Fact>
     Public Sub DetalheIncluiEExcluiColaboradoresEHabilidades()
-        UI.Run(Sub()
+        Teste(Sub()
                    Pessoas(0, "INSERT INTO TRN_PLANOCAP_DETALHE VALUES ('001','P1',1,1,7701,'PH1',0,'PL1',0),('001','P1',1,1,7701,'PH2',0,'PL1',0),('001','P1',1,1,7702,'PH1',0,'PL2',0)")
                    Dim dados = ""
                    Detalhe(Sub(d)
@@ -429,7 +444,7 @@ Public Class PlanoTests
 
     <Fact>
     Public Sub DetalheRegistraNoEventoRemoveDemitidosELimpa()
-        UI.Run(Sub()
+        Teste(Sub()
                    Pessoas(0, "INSERT INTO TRN_PLANOCAP_DETALHE VALUES ('001','P1',1,1,7701,'PH1',0,'PL1',0),('001','P1',1,1,7702,'PH1',0,'PL2',0),('001','P1',1,1,7702,'PH2',0,'PL2',0),('001','P1',1,1,7703,'PH3',0,'PL1',0)",
                            "INSERT INTO TRN_CURSO (crsCodEmpresa, crsCodCurso, crsTituloCurso) VALUES ('001','PC1','Curso P1')",
                            "INSERT INTO TRN_EVENTO (eveCodEmpresa, eveCodCurso, eveCodEvento, eveDataInicio, eveDataTermino) VALUES ('001','PC1','PE1','2024-03-01','2024-03-10')")
@@ -474,7 +489,7 @@ Public Class PlanoTests
 
     <Fact>
     Public Sub CustoPorHabilidadeDaOsTotaisEOOrcamentoDoPlano()
-        UI.Run(Sub()
+        Teste(Sub()
                    Pessoas(0, "INSERT INTO TRN_PLANOCAP_DETALHE VALUES ('001','P1',1,1,7701,'PH1',0,'PL1',0),('001','P1',1,1,7701,'PH2',0,'PL1',0),('001','P1',1,1,7702,'PH2',0,'PL2',0)")
                    Dim papel = ""
                    Dim tela = Detalhe(Sub(d)
@@ -531,7 +546,7 @@ Public Class PlanoTests
 
     <Fact>
     Public Sub AtualizaPlanoGravaHistoricoPerfilEResumo()
-        UI.Run(Sub()
+        Teste(Sub()
                    Evento77("INSERT INTO PESSOA_HIST_LOTACAO VALUES (7701,'2023-01-01','PL1')")
                    Dim tela = Plano()
                    Dim erro = "", resumo = "", papel = ""
@@ -580,7 +595,7 @@ Public Class PlanoTests
 
     <Fact>
     Public Sub AtualizaPlanoInterrompidoNoErroParaOResto()
-        UI.Run(Sub()
+        Teste(Sub()
                    Evento77("INSERT INTO PESSOA_HIST_LOTACAO VALUES (7702,'2023-01-01','PL2')")
                    Dim tela = Plano()
                    UI.OnShown(Of f77PlanoCapAtualiza)(
@@ -600,7 +615,7 @@ Public Class PlanoTests
 
     <Fact>
     Public Sub HistoricoGuardaNotasDoPlanoAberto()
-        UI.Run(Sub()
+        Teste(Sub()
                    Dados("INSERT INTO TRN_PLANOCAP_HEADER VALUES ('001','P1',1,1,'Plano P1','2024-01-01','2024-12-31',0,1000)")
                    Dim tela = Plano()
                    Dim nota = ""
@@ -627,7 +642,7 @@ Public Class PlanoTests
 
     <Fact>
     Public Sub SuplementacaoAtualizaFechaCriaVersaoEImprime()
-        UI.Run(Sub()
+        Teste(Sub()
                    Dados("INSERT INTO TRN_PLANOCAP_HEADER VALUES ('001','P1',1,1,'Plano P1','2024-01-01','2024-12-31',1,1000)",
                          "INSERT INTO LOTACAO VALUES ('001','PL1','Lotacao P1',0),('001','PL2','Lotacao P2',0)")
                    Dim tela = Plano()
@@ -669,7 +684,7 @@ Public Class PlanoTests
 
     <Fact>
     Public Sub TransfereHistoricosParaOutroPlanoEDesfaz()
-        UI.Run(Sub()
+        Teste(Sub()
                    Dados("INSERT INTO TRN_PLANOCAP_HEADER VALUES ('001','P1',1,1,'Plano P1','2024-01-01','2024-12-31',1,1000),('001','P2',1,1,'Plano P2','2025-01-01','2025-12-31',1,1000)",
                          "INSERT INTO TRN_HIST_TREINAMENTO (htrCodPessoa, htrCodCurso, htrCodEvento, htrCodHabilConhecim, htrCodLotacao, htrCodEmpresa, htrCodPlanoCapacitacao, htrVersaoPlano, htrRevisaoPlano, htrCusto, htrCargaHoraria) VALUES (7701,'PC1','PE1','PH1','PL1','001','P1',1,1,225,8)")
                    Dim tela = Plano()
