@@ -59,7 +59,7 @@ End Namespace
 Namespace VBLibrary
     Public Class VB6MSFlexGrid
         Inherits Control
-        Implements VB6Control
+        Implements VB6Control, System.ComponentModel.ISupportInitialize
 
         Private Class Cell
             Public Text As String = ""
@@ -85,6 +85,13 @@ Namespace VBLibrary
         Private resizing As Integer = -1   ' the column whose edge is being dragged
 
         Public Event DblClick()
+
+        ' The designers bracket the grid's settings with BeginInit/EndInit; nothing waits for them.
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
         Public Shadows Event KeyPress(ByRef KeyAscii As Short)
 
         Public Sub New()
