@@ -9,7 +9,9 @@ Imports VBLibrary.VB6Methods
 Namespace CR2080
     ''' <summary>Toolbar buttons (position in the bar) and their states, for CRTBAR.CR_SetBotao.</summary>
     Public Module CR2080Globals
-        Public Const crtbIncluir As Integer = CRToolBar80.crEnumTBBotoes.crTBInclui
+        ' The one screen that names it (f77AvalEficFichaHeader) turns it on with a sheet chosen and
+        ' off once none is, and nothing else there turns its Exclui on: it acts as the delete button.
+        Public Const crtbIncluir As Integer = CRToolBar80.crEnumTBBotoes.crTBExclui
         Public Const crtbSalvarItem As Integer = CRToolBar80.crEnumTBBotoes.crTBSalva
         Public Const crtbDesfazer As Integer = CRToolBar80.crEnumTBBotoes.crTBCancela
         Public Const crtbBotaoStatusDisabled As Integer = CRToolBar80.crEnumTBBotaoStatus.crTBDesabilitado
