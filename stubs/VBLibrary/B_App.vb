@@ -33,18 +33,20 @@ Namespace VBLibrary
         Public ReadOnly Property PrevInstance As Boolean
             Get
                 Dim mine = Process.GetCurrentProcess()
-                If Process.GetProcessesByName(mine.ProcessName).Any(Function(p) p.Id <> mine.Id) Then Return True
-                ' Under Mono other processes go by the runtime's name: their command line tells
-                ' which program they run.
-                If Not Directory.Exists("/proc") Then Return False
                 Dim exe = Path.GetFileName(program.Location)
-                Return Process.GetProcesses().Any(Function(p) p.Id <> mine.Id AndAlso p.ProcessName.StartsWith("mono") AndAlso Runs(p.Id, exe))
+                Return Process.GetProcesses().Any(Function(p) p.Id <> mine.Id AndAlso Runs(p, mine.ProcessName, exe))
             End Get
         End Property
 
-        Private Shared Function Runs(ByVal processId As Integer, ByVal exe As String) As Boolean
+        ''' <summary>Whether p runs the program: by its name or, under Mono, where other processes go by
+        ''' the runtime's name, by its command line. A process that ends meanwhile runs nothing.</summary>
+        Private Shared Function Runs(ByVal p As Process, ByVal name As String, ByVal exe As String) As Boolean
             Try
-                Return File.ReadAllText("/proc/" & processId & "/cmdline").Split(ChrW(0)).Any(Function(arg) String.Equals(Path.GetFileName(arg), exe, StringComparison.OrdinalIgnoreCase))
+                If String.Equals(p.ProcessName, name, StringComparison.OrdinalIgnoreCase) Then Return True
+                If Not p.ProcessName.StartsWith("mono") OrElse Not Directory.Exists("/proc") Then Return False
+                Return File.ReadAllText("/proc/" & p.Id & "/cmdline").Split(ChrW(0)).Any(Function(arg) String.Equals(Path.GetFileName(arg), exe, StringComparison.OrdinalIgnoreCase))
+            Catch ex As InvalidOperationException
+                Return False
             Catch ex As IOException
                 Return False
             Catch ex As UnauthorizedAccessException
