@@ -12,5 +12,5 @@ export LANG=pt_BR.UTF-8
 # The stand-in for the Windows calculator that the main toolbar starts (stubs/calc).
 export PATH="$PWD/stubs/calc:$PATH"
 # A bound on the whole run.
-timeout -k 30 75m xvfb-run -a -s "-screen 0 1280x1024x24" mono --debug "$runner" tests/bin/Debug/net48/NorlaVia.Tests.dll \
+timeout -k 30 30m xvfb-run -a -s "-screen 0 1280x1024x24" mono --debug "$runner" tests/bin/Debug/net48/NorlaVia.Tests.dll \
   -noshadow -parallel none "$@"
