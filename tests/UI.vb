@@ -26,8 +26,6 @@ Public Module UI
                                         Application.Run(New ApplicationContext())
                                     End Sub)
                 t.IsBackground = True
-                ' The runner unloads the tests' domain at the end: the UI thread leaves its loops first.
-                AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Marshal.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
                 t.SetApartmentState(ApartmentState.STA)
                 t.Start()
                 ready.Wait()

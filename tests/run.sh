@@ -11,6 +11,10 @@ export MONO_IOMAP=all
 export LANG=pt_BR.UTF-8
 # The stand-in for the Windows calculator that the main toolbar starts (stubs/calc).
 export PATH="$PWD/stubs/calc:$PATH"
-# A bound on the whole run.
-timeout -k 30 30m xvfb-run -a -s "-screen 0 1280x1024x24" mono --debug "$runner" tests/bin/Debug/net48/NorlaVia.Tests.dll \
-  -noshadow -parallel none "$@"
+# The runner goes next to the tests and runs them in its own domain: the program's folder is theirs,
+# and no domain is unloaded at the end (a screen left open there made the unload hang). The whole
+# run is bounded.
+bin=tests/bin/Debug/net48
+cp -n "$(dirname "$runner")"/xunit.console.exe* "$(dirname "$runner")"/xunit.runner.*.dll "$bin"/
+timeout -k 30 30m xvfb-run -a -s "-screen 0 1280x1024x24" mono --debug "$bin/xunit.console.exe" "$bin/NorlaVia.Tests.dll" \
+  -noshadow -parallel none -appdomains denied "$@"
