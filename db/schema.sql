@@ -871,9 +871,19 @@ CREATE TABLE CURSO (
   PRIMARY KEY (curCodPessoa, curCodCurso, curData)
 );
 CREATE TABLE DOCUMENTO_DETALHE (
+  CodGrupo VARCHAR(50),
+  CodDocumento VARCHAR(50),
   CodIdentificacao VARCHAR(50),
   Denominacao VARCHAR(255),
   Localizacao VARCHAR(255)
+);
+CREATE TABLE DOCUMENTO_GRUPO (
+  CodGrupo VARCHAR(50),
+  Denominacao VARCHAR(255)
+);
+CREATE TABLE DOCUMENTO_PARAMETROS (
+  TipoArquivo VARCHAR(50),
+  ProgramaVisualizador VARCHAR(255)
 );
 CREATE TABLE EMPRESA (
   empCodEmpresa VARCHAR(50),
