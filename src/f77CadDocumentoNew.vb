@@ -23,12 +23,7 @@ Partial Friend Class f77CadDocumentoNew
     Private vtTpArq() As String
     Private vtPrgVis() As String
 
-    ' Opens a file with the program the system associates with it (Windows' shell32 is not to be
-    ' had here).
-    Public Function ShellExecute(ByVal hWnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
-        Process.Start(New ProcessStartInfo(lpFile) With {.UseShellExecute = True})
-        Return 33
-    End Function
+    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hWnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
@@ -117,8 +112,7 @@ Err_Renamed:
             ' The destination name was built in lstDenomDocumento_Click. If no type was clicked
             ' since the last category change, the label is empty and the copy fails into the error
             ' handler.
-            ' The chosen file as named: file names keep their case outside Windows.
-            FileCopy(.FileName, vArqDestino)
+            FileCopy(vArqOrigem, vArqDestino)
             MsgBox6("Arquivo gerado com sucesso!", vbInformation, Nothing)
             'PEGA OS DOCUMENTOS VINCULADOS AO COLABORADOR, EMPRESA DE DOCUMENTO SELECIONADO
             vPesq = mCodCurso & "_" & mCodEvento
@@ -171,8 +165,7 @@ Err_cmdVincula_Click:
                     vDir = Space(8) & vArqDestino
                     'COMPLETA O PARAMETRO LOCALIZAÇÃO PARA O PROGRAMA
                     vDir = vDir & (Space(200 - Len6(vDir)) & rdoDocColab.Fields("Localizacao").Value)
-                    ' Listed as named, since the viewer is handed this path.
-                    lstDocsColab.AddItem(vDir, -1)
+                    lstDocsColab.AddItem(StrConv6(vDir, VBLibrary.VBA.VbStrConv.vbProperCase, 0), -1)
                     i = i + 1
                     'PEGA O PROXIMO ARQUIVO
                     vArqDestino = Dir6()
