@@ -112,7 +112,8 @@ Err_Renamed:
             ' The destination name was built in lstDenomDocumento_Click. If no type was clicked
             ' since the last category change, the label is empty and the copy fails into the error
             ' handler.
-            FileCopy(vArqOrigem, vArqDestino)
+            ' The chosen file as named: file names keep their case outside Windows.
+            FileCopy(.FileName, vArqDestino)
             MsgBox6("Arquivo gerado com sucesso!", vbInformation, Nothing)
             'PEGA OS DOCUMENTOS VINCULADOS AO COLABORADOR, EMPRESA DE DOCUMENTO SELECIONADO
             vPesq = mCodCurso & "_" & mCodEvento
@@ -165,7 +166,8 @@ Err_cmdVincula_Click:
                     vDir = Space(8) & vArqDestino
                     'COMPLETA O PARAMETRO LOCALIZAÇÃO PARA O PROGRAMA
                     vDir = vDir & (Space(200 - Len6(vDir)) & rdoDocColab.Fields("Localizacao").Value)
-                    lstDocsColab.AddItem(StrConv6(vDir, VBLibrary.VBA.VbStrConv.vbProperCase, 0), -1)
+                    ' Listed as named, since the viewer is handed this path.
+                    lstDocsColab.AddItem(vDir, -1)
                     i = i + 1
                     'PEGA O PROXIMO ARQUIVO
                     vArqDestino = Dir6()
