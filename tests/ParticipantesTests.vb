@@ -172,6 +172,9 @@ Public Class ParticipantesTests
                    Matricula(tela.CRMATR1, 9501)
                    Assert.Contains("Inclusão", UI.Messages.Last())
                    Assert.Equal("1", Banco.Valor("SELECT COUNT(*) FROM TRN_EVENTO_PARTICIP WHERE evpCodCurso = 'P91'"))
+                   Programa.Clica(tela, "CANCELA")
+                   Assert.False(tela.frEdicao.Enabled)
+                   Assert.Equal("Paulo P", Coluna(tela.grPart, 1))
                End Sub)
     End Sub
 
@@ -316,6 +319,144 @@ Public Class ParticipantesTests
                    Finally
                        CR77LibLogin.HSIS.CustomID = ""
                    End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImprimeListaConviteFichaEDocumento()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Dados()
+                   Inscrito(9501)
+                   Banco.Executa("INSERT INTO RELDOC_DETAL (rldCodIdent, rldCodDetal, rldDenominacao, rldNomeExt) VALUES ('DOCPARTI', 'P9R', 'Certificado P', 'rtp9cert')")
+                   IO.File.Delete(IO.Path.ChangeExtension(CR77Lib.CR_f76MontaNomeExterno("rtp9cert"), ".txt"))
+                   Dim tela = AbreTurma()
+                   Clique(tela.grPart, 1)
+                   Programa.Clica(tela, "IMPRIME")
+                   Dim imp = Programa.Telas.f76ParticipanteImp
+                   Dim turma = "{TRN_CURSO.crsCodEmpresa} = '001' AND {TRN_CURSO.crsCodCurso} = 'P91' AND {TRN_EVENTO.eveCodEvento} = 'P9E1'"
+                   ' The attendance list of the participant chosen, the invitation and the reaction form of the class.
+                   imp.optAbrang(1).Value = True
+                   Programa.Clica(imp, "IMPRIME")
+                   Assert.Contains("Seleção: " & turma & " AND {TRN_EVENTO_PARTICIP.evpCodPessoa} = 9501" & vbLf, Programa.Relatorio("rtlpre").Replace(vbCr, ""))
+                   imp.optAbrang(0).Value = True
+                   imp.optImp(1).Value = True
+                   Programa.Clica(imp, "IMPRIME")
+                   Dim convite = Programa.Relatorio("rtconv")
+                   Assert.Contains("Seleção: " & turma & vbLf, convite.Replace(vbCr, ""))
+                   Assert.Contains("IdConvite= 1", convite)
+                   imp.optImp(3).Value = True
+                   Programa.Clica(imp, "IMPRIME")
+                   Assert.Contains("Seleção: " & turma, Programa.Relatorio("rtfavr"))
+                   ' The user's document: none chosen is refused; once chosen, it is printed.
+                   imp.optImp(2).Value = True
+                   UI.AnswerMsgBox(DialogResult.OK)
+                   Programa.Clica(imp, "IMPRIME")
+                   Assert.EndsWith("Escolha o relatório ou documento.", UI.Messages.Last())
+                   Assert.False(IO.File.Exists(IO.Path.ChangeExtension(CR77Lib.CR_f76MontaNomeExterno("rtp9cert"), ".txt")))
+                   Escolhe("P9R")
+                   imp.cmdPLst(0).PerformClick()
+                   Assert.Equal("Certificado P", imp.txNmRel.Text)
+                   Programa.Clica(imp, "IMPRIME")
+                   Assert.Contains("Seleção: " & turma, Programa.Relatorio("rtp9cert"))
+                   Programa.Clica(imp, "SAI")
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HistoricoDeTreinamentosDaPessoa()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Dados()
+                   Banco.Executa("UPDATE TRN_EVENTO SET eveDataInicio = '2025-04-10', eveDataTermino = '2025-04-11' WHERE eveCodCurso = 'P91' AND eveCodEvento = 'P9E2'")
+                   Banco.Executa("INSERT INTO TRN_HIST_TREINAMENTO (htrCodPessoa, htrCodCurso, htrCodEvento, htrCodHabilConhecim, htrCodLotacao, htrCodEmpresa, htrCodPlanoCapacitacao, htrVersaoPlano, htrRevisaoPlano, htrCusto, htrCargaHoraria)" &
+                                 " VALUES (9501, 'P91', 'P9E1', 'H1', 'P9L', '001', '', 0, 0, 150, 8), (9501, 'P91', 'P9E2', 'H1', 'P9L', '001', '', 0, 0, 50, 4)")
+                   Dim tela = CType(Programa.Menu("mnuTrnOpc", 4), fHistTreinam)
+                   Matricula(tela.CRMATR1, 9501)
+                   Dim nos As New List(Of String)
+                   For k = 1 To tela.TVTrein.Nodes.Count : nos.Add(tela.TVTrein.Nodes(k).Text) : Next
+                   Assert.Equal("Treinamentos para Paulo P|P91-Curso P|P9E1-Turma P|P9E2-Turma sem datas", String.Join("|", nos))
+                   Assert.Equal("200,00", tela.lblCustoTot.Caption)
+                   Assert.Equal("12", tela.lblCHTot.Caption)
+                   ' A click on a class lists its dates, lotação and cost.
+                   Dim no = tela.TVTrein.Nodes("EVEP91P9E1")
+                   Dim args As New TreeNodeMouseClickEventArgs(no, MouseButtons.Left, 1, no.Bounds.Left + 3, no.Bounds.Top + 3)
+                   tela.TVTrein.GetType().GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela.TVTrein, {args})
+                   UI.Pump()
+                   Dim linhas As New List(Of String)
+                   For i = 0 To tela.List1.ListCount - 1 : linhas.Add(tela.List1.List(i).Trim()) : Next
+                   Assert.Contains("Data   : 10/03/2025 a 11/03/2025", linhas)
+                   Assert.Contains("Lotação:P9L-Lotação P", linhas)
+                   Assert.Contains("Custo: 150,00  CH: 8  (PL.: 0.0) - Suplemento", linhas)
+                   ' A registration nobody has empties the tree.
+                   Matricula(tela.CRMATR1, 9509)
+                   Assert.Equal(0, tela.TVTrein.Nodes.Count)
+                   Programa.Clica(tela, "SAI")
+               End Sub)
+    End Sub
+
+    ' --- rules and error paths ---
+
+    <Fact>
+    Public Sub TurmaSemDatasNaoRecebeInscricao()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Dados()
+                   Dim tela = CType(Programa.Menu("mnuTrnOpc", 3), f76Participantes)
+                   Escolhe("P91")
+                   tela.cmdPlist(2).PerformClick()
+                   Escolhe("P9E2")
+                   UI.AnswerMsgBox(DialogResult.OK)
+                   tela.cmdPlist(0).PerformClick()
+                   UI.Pump()
+                   Assert.EndsWith("Evento não possui data!", UI.Messages.Last())
+                   ' Enrolling all the same is refused, and nothing is saved.
+                   Programa.Clica(tela, "INCLUI")
+                   UI.AnswerMsgBox(DialogResult.OK)
+                   Matricula(tela.CRMATR1, 9501)
+                   Assert.EndsWith("Evento não possui datas de realização! Inclusão no evento não efetuada", UI.Messages.Last())
+                   Assert.Equal("0", Banco.Valor("SELECT COUNT(*) FROM TRN_EVENTO_PARTICIP WHERE evpCodCurso = 'P91'"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ResultadoSalvoParaTodosOsParticipantes()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Dados()
+                   Inscrito(9501) : Inscrito(9502)
+                   Dim tela = AbreTurma()
+                   Clique(tela.grPart, 2)
+                   tela.cbSituacao.ListIndex = 2
+                   tela.chkDadosTodos.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
+                   UI.AnswerMsgBox(DialogResult.Yes)
+                   Programa.Clica(tela, "SALVA")
+                   Assert.Equal("Abandonado,Abandonado", Coluna(tela.grPart, 2))
+                   Assert.Equal("9501|2;9502|2", Tabela("SELECT CodPessoa, Situacao FROM CRL_TREINAMENTO WHERE CodCurso = 'P91' ORDER BY 1"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SelecaoColetivaSemColaboradorNadaInclui()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Dados()
+                   Dim tela = AbreTurma()
+                   Dim lista = -1
+                   Na(Of f77SelPartTreinColetiva)(Sub(c)
+                                                      ' A lotação with nobody, then Inclusão with the empty list.
+                                                      c.txLotacI.Text = "P9X"
+                                                      c.cmdExecSelec.PerformClick()
+                                                      lista = c.List1.ListCount
+                                                      UI.AnswerMsgBox(DialogResult.OK)
+                                                      c.cmdPrograma.PerformClick()
+                                                      Programa.Clica(c, "SAI")
+                                                  End Sub)
+                   Programa.Clica(tela, "INCLUI")
+                   tela.cmdSelColetiva.PerformClick()
+                   Assert.Equal(0, lista)
+                   Assert.EndsWith("Nenhum Colaborador foi selecionado!", UI.Messages.Last())
+                   Assert.Equal("0", Banco.Valor("SELECT COUNT(*) FROM TRN_EVENTO_PARTICIP WHERE evpCodCurso = 'P91'"))
                End Sub)
     End Sub
 End Class
