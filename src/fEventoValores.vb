@@ -362,6 +362,8 @@ L6:
                 Else
                     CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crToolBarbtnEdita, CRToolBar80.crEnumTBBotaoStatus.crToolBarbtnStatus_Desabilitado)
                 End If
+                ' Any entry picked can be deleted (nothing else enables Delete).
+                CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crToolBarbtnExclui, CRToolBar80.crEnumTBBotaoStatus.crToolBarbtnStatus_Habilitado)
             End If
         End With
     End Sub
