@@ -18,10 +18,13 @@ Public Class AgendaTests
     ' When a form of type T is shown, runs act on it once its Load is over (so act may open
     ' further modal screens).
     Private Shared Sub Na(Of T As Form)(ByVal act As Action(Of T))
+        Dim feito = False
         UI.OnShown(Of T)(Sub(f)
                              Dim tm As New Timer With {.Interval = 20}
                              AddHandler tm.Tick, Sub()
-                                                     If New Diagnostics.StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnLoad") Then Return
+                                                     ' (A tick may come again inside a modal loop act opens.)
+                                                     If feito OrElse New Diagnostics.StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnLoad") Then Return
+                                                     feito = True
                                                      tm.Dispose()
                                                      act(f)
                                                  End Sub
@@ -31,6 +34,7 @@ Public Class AgendaTests
 
     ' A user's click (or double click) on row linha of a grid.
     Private Shared Sub Clique(ByVal grade As VBLibrary.VB6MSFlexGrid, ByVal linha As Integer, Optional ByVal duplo As Boolean = False)
+        grade.FindForm().ActiveControl = grade
         grade.Row = linha : grade.Col = 0
         grade.GetType().GetMethod(If(duplo, "OnDoubleClick", "OnClick"), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grade, {EventArgs.Empty})
         UI.Pump()
@@ -69,6 +73,8 @@ Public Class AgendaTests
         Escolhe("G1")
         CallByName(tela, "cmdPlist", CallType.Get)(2).PerformClick()
         UI.Pump()
+        ' The code field's focus left the toolbar disabled; a click on a blank row gives it back.
+        Clique(CallByName(tela, "grEvento", CallType.Get), 5)
         Return tela
     End Function
 
@@ -371,4 +377,74 @@ Public Class AgendaTests
         Programa.Principal()
     End Sub
 
+    <Fact>
+    Public Sub AgendaDoClienteCST0139()
+        Dim ini = Environment.GetEnvironmentVariable("NORLAVIA_INI")
+        Dim cliente = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(cliente, IO.File.ReadAllText(If(ini, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NorlaVia.ini"))) & vbLf & "[Sistema]" & vbLf & "CustomID=CST0139" & vbLf)
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Curso()
+                   ' One day of eight hours makes the course.
+                   Banco.Executa("UPDATE TRN_CURSO SET crsCargaHoraria = 8 WHERE crsCodCurso = 'G1'")
+                   Try
+                       Reinicia(cliente)
+                       UI.Messages.Clear()
+                       Dim tela = CType(Agenda(), f76EventoDP)
+                       For Each ev In {"GE1", "GE2", "GE3"}
+                           Na(Of f76EventoEditaDP)(Sub(f)
+                                                       f.txCdEvento.Text = ev
+                                                       f.txTitulo.Text = "Turma " & ev
+                                                       Escolhe("GL1")
+                                                       f.cmdPlist(1).PerformClick()
+                                                       Programa.Clica(f, "SALVA")
+                                                       If ev <> "GE3" Then
+                                                           Na(Of fEventoDatasDP)(Sub(d)
+                                                                                     For Each dia In {"10/03/2025", "11/03/2025"}
+                                                                                         Programa.Clica(d, "INCLUI")
+                                                                                         d.txeDataInicio.Text = dia
+                                                                                         d.txeHoraIni.Text = "0800" : d.txeHoraFim.Text = "1200"
+                                                                                         d.txeHoraIniT.Text = "1300" : d.txeHoraFimT.Text = "1700"
+                                                                                         ' The place is taken that day by GE1: the message, and nothing saved.
+                                                                                         If ev = "GE2" AndAlso dia = "10/03/2025" Then UI.AnswerMsgBox(DialogResult.OK)
+                                                                                         Programa.Clica(d, "SALVA")
+                                                                                         If d.cbDatas.ListCount = 1 Then Exit For
+                                                                                         Programa.Clica(d, "CANCELA")
+                                                                                     Next
+                                                                                     Assert.Equal(1, d.cbDatas.ListCount)
+                                                                                     Programa.Clica(d, "SAI")
+                                                                                 End Sub)
+                                                           f.cmdDatas.PerformClick()
+                                                       End If
+                                                       Programa.Clica(f, "SAI")
+                                                   End Sub)
+                           Programa.Clica(tela, "INCLUI")
+                           Clique(tela.grEvento, 5)
+                       Next
+                       Assert.Equal({"GE1|Turma GE1|10/03/2025|10/03/2025", "GE2|Turma GE2|11/03/2025|11/03/2025", "GE3|Turma GE3||"}, Linhas(tela.grEvento, 0, 1, 2, 3))
+                       Assert.Equal({"GE1|10/03/2025 00:00:00", "GE2|11/03/2025 00:00:00"}, Texto("SELECT edtCodEvento, edtData FROM TRN_EVENTO_DATA WHERE edtCodCurso = 'G1' ORDER BY 1"))
+                       Clique(tela.grEvento, 3)
+                       UI.AnswerMsgBox(DialogResult.Yes)
+                       UI.AnswerMsgBox(DialogResult.Yes)
+                       Programa.Clica(tela, "EXCLUI")
+                       Assert.Equal({"Aviso | Local sendo utilizado para esta Data e horário!", "Aviso | Todas as referências a este Evento serão excluídas! Continua?",
+                                     "Confirmação | Confirma a exclusão do registro selecionado?"}, UI.Messages)
+                       Assert.Equal({"GE1", "GE2"}, Texto("SELECT eveCodEvento FROM TRN_EVENTO WHERE eveCodCurso = 'G1' ORDER BY 1"))
+                       ' A click marks an event for print, a second one unmarks it.
+                       Clique(tela.grEvento, 1)
+                       Clique(tela.grEvento, 2)
+                       Clique(tela.grEvento, 2)
+                       Clique(tela.grEvento, 2)
+                       Programa.Clica(tela, "IMPRIME")
+                       Dim imp = Programa.Telas.f76EventoImprimeDP
+                       imp.optOpc(1).Value = True
+                       Programa.Clica(imp, "IMPRIME")
+                       Assert.Contains("Seleção: {TRN_EVENTO.eveCodEmpresa} = '001' AND {TRN_EVENTO.eveCodCurso} = 'G1' AND {TRN_EVENTO.eveCodEvento} IN ['GE1','GE2']", Programa.Relatorio("rtevnt"))
+                       Programa.Clica(imp, "SAI")
+                       Programa.Clica(tela, "SAI")
+                   Finally
+                       Reinicia(ini)
+                   End Try
+               End Sub)
+    End Sub
 End Class
