@@ -366,6 +366,64 @@ Public Class AgendaTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub EventoSemCursoOuComMaisVagasQueOLocal()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   UI.Messages.Clear()
+                   Curso()
+                   ' No course chosen: the agenda's message, and no editor.
+                   Dim tela = CType(Programa.Menu("mnuTrnOpc", 2), f76Evento)
+                   UI.AnswerMsgBox(DialogResult.OK)
+                   Programa.Clica(tela, "INCLUI")
+                   Assert.Empty(Application.OpenForms.OfType(Of f76EventoEdita))
+                   Escolhe("G1")
+                   tela.cmdPlist(2).PerformClick()
+                   UI.Pump()
+                   Clique(tela.grEvento, 5)
+                   ' More seats than the place holds: asked, and not saved when the user says no.
+                   Na(Of f76EventoEdita)(Sub(f)
+                                             f.txCdEvento.Text = "GE1"
+                                             Escolhe("GL1")
+                                             f.cmdPlist(1).PerformClick()
+                                             f.txNroVagas.Text = "30"
+                                             UI.AnswerMsgBox(DialogResult.No)
+                                             Programa.Clica(f, "SALVA")
+                                             UI.AnswerMsgBox(DialogResult.No)
+                                             Programa.Clica(f, "SAI")
+                                         End Sub)
+                   Programa.Clica(tela, "INCLUI")
+                   Assert.Empty(Texto("SELECT eveCodEvento FROM TRN_EVENTO WHERE eveCodCurso = 'G1'"))
+                   Assert.Equal({"Crítica | Informe o curso.", "Confirmação | Número de Vagas no evento > que capacidade do Local! Continua?",
+                                 "Saída | Há alterações que ainda não foram salvas. Deseja voltar à tela para concluí-las?"}, UI.Messages)
+                   Programa.Clica(tela, "SAI")
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DatasForaDaCargaHorariaDoCurso()
+        UI.Run(Sub()
+                   NoEvento(Sub(f)
+                                Na(Of fEventoDatas)(Sub(d)
+                                                        Programa.Clica(d, "INCLUI")
+                                                        d.txeDataInicio.Text = "10/03/2025"
+                                                        d.txeHoraIni.Text = "0800" : d.txeHoraFim.Text = "1200"
+                                                        Programa.Clica(d, "SALVA")
+                                                        ' Four hours of sixteen: asked on leaving; no keeps the dates open.
+                                                        UI.AnswerMsgBox(DialogResult.No)
+                                                        Programa.Clica(d, "SAI")
+                                                        Assert.True(d.Visible)
+                                                        UI.AnswerMsgBox(DialogResult.Yes)
+                                                        Programa.Clica(d, "SAI")
+                                                    End Sub)
+                                f.cmdDatas.PerformClick()
+                                Assert.Equal(1, f.cbDatas.ListCount)
+                            End Sub)
+                   Assert.Equal(2, UI.Messages.Count)
+                   Assert.All(UI.Messages, Sub(m) Assert.Equal("Confirmação | Carga Horária do curso incompatível com datas/horários definidos! Prossegue assim mesmo?", m))
+               End Sub)
+    End Sub
+
     ' Leaves the program through its main window and starts it again with the settings file ini.
     Private Shared Sub Reinicia(ByVal ini As String)
         Programa.FechaTelas()
@@ -423,12 +481,17 @@ Public Class AgendaTests
                        Next
                        Assert.Equal({"GE1|Turma GE1|10/03/2025|10/03/2025", "GE2|Turma GE2|11/03/2025|11/03/2025", "GE3|Turma GE3||"}, Linhas(tela.grEvento, 0, 1, 2, 3))
                        Assert.Equal({"GE1|10/03/2025 00:00:00", "GE2|11/03/2025 00:00:00"}, Texto("SELECT edtCodEvento, edtData FROM TRN_EVENTO_DATA WHERE edtCodCurso = 'G1' ORDER BY 1"))
+                       ' An event with a participant: one more warning, and the participant goes with it.
+                       Banco.Executa("INSERT INTO TRN_EVENTO_PARTICIP (evpCodEmpresa, evpCodCurso, evpCodEvento, evpCodPessoa, evpSituacao, evpHabilitado, evpValorPago, evpConceito) VALUES ('001','G1','GE3',91799,0,0,0,'')")
                        Clique(tela.grEvento, 3)
+                       UI.AnswerMsgBox(DialogResult.Yes)
                        UI.AnswerMsgBox(DialogResult.Yes)
                        UI.AnswerMsgBox(DialogResult.Yes)
                        Programa.Clica(tela, "EXCLUI")
                        Assert.Equal({"Aviso | Local sendo utilizado para esta Data e horário!", "Aviso | Todas as referências a este Evento serão excluídas! Continua?",
+                                     "Aviso | Os participantes vinculados a este evento também serão excluídos! Continua?",
                                      "Confirmação | Confirma a exclusão do registro selecionado?"}, UI.Messages)
+                       Assert.Empty(Texto("SELECT evpCodPessoa FROM TRN_EVENTO_PARTICIP WHERE evpCodCurso = 'G1'"))
                        Assert.Equal({"GE1", "GE2"}, Texto("SELECT eveCodEvento FROM TRN_EVENTO WHERE eveCodCurso = 'G1' ORDER BY 1"))
                        ' A click marks an event for print, a second one unmarks it.
                        Clique(tela.grEvento, 1)
