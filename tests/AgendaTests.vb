@@ -481,6 +481,14 @@ Public Class AgendaTests
                        Next
                        Assert.Equal({"GE1|Turma GE1|10/03/2025|10/03/2025", "GE2|Turma GE2|11/03/2025|11/03/2025", "GE3|Turma GE3||"}, Linhas(tela.grEvento, 0, 1, 2, 3))
                        Assert.Equal({"GE1|10/03/2025 00:00:00", "GE2|11/03/2025 00:00:00"}, Texto("SELECT edtCodEvento, edtData FROM TRN_EVENTO_DATA WHERE edtCodCurso = 'G1' ORDER BY 1"))
+                       ' A double click opens the event to change it.
+                       Na(Of f76EventoEditaDP)(Sub(f)
+                                                   f.txTitulo.Text = "Turma da tarde"
+                                                   Programa.Clica(f, "SALVA")
+                                                   Programa.Clica(f, "SAI")
+                                               End Sub)
+                       Clique(tela.grEvento, 2, True)
+                       Assert.Equal({"GE1|Turma GE1", "GE2|Turma da tarde", "GE3|Turma GE3"}, Linhas(tela.grEvento, 0, 1))
                        ' An event with a participant: one more warning, and the participant goes with it.
                        Banco.Executa("INSERT INTO TRN_EVENTO_PARTICIP (evpCodEmpresa, evpCodCurso, evpCodEvento, evpCodPessoa, evpSituacao, evpHabilitado, evpValorPago, evpConceito) VALUES ('001','G1','GE3',91799,0,0,0,'')")
                        Clique(tela.grEvento, 3)
@@ -492,7 +500,7 @@ Public Class AgendaTests
                                      "Aviso | Os participantes vinculados a este evento também serão excluídos! Continua?",
                                      "Confirmação | Confirma a exclusão do registro selecionado?"}, UI.Messages)
                        Assert.Empty(Texto("SELECT evpCodPessoa FROM TRN_EVENTO_PARTICIP WHERE evpCodCurso = 'G1'"))
-                       Assert.Equal({"GE1", "GE2"}, Texto("SELECT eveCodEvento FROM TRN_EVENTO WHERE eveCodCurso = 'G1' ORDER BY 1"))
+                       Assert.Equal({"GE1|Turma GE1", "GE2|Turma da tarde"}, Texto("SELECT eveCodEvento, eveTituloEvento FROM TRN_EVENTO WHERE eveCodCurso = 'G1' ORDER BY 1"))
                        ' A click marks an event for print, a second one unmarks it.
                        Clique(tela.grEvento, 1)
                        Clique(tela.grEvento, 2)
