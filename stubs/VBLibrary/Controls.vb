@@ -234,9 +234,10 @@ Namespace VBLibrary
     Public Class VB6PictureBox
         Inherits PictureBox
 
+        ' VB6 has one picture: the designers write it as BackgroundImage, the code reads Picture.
         Public Property Picture As Image
             Get
-                Return Image
+                Return If(Image, BackgroundImage)
             End Get
             Set(ByVal value As Image)
                 Image = value
