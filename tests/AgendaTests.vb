@@ -5,16 +5,6 @@ Imports NorlaVia
 ''' <summary>Treinamentos › Agenda de Treinamentos: the events of a course with their dates,
 ''' resources, values and instructors, and the agenda's print.</summary>
 Public Class AgendaTests
-    ' Queues the choice of the pick-list row whose code is codigo.
-    Private Shared Sub Escolhe(ByVal codigo As String)
-        UI.OnShown(Of CRPLst80.PLLista)(Sub(f)
-                                            For Each it As ListViewItem In f.Lista.Items
-                                                it.Selected = (it.Text = codigo)
-                                            Next
-                                            f.Seleciona.PerformClick()
-                                        End Sub)
-    End Sub
-
     ' When a form of type T is shown, runs act on it once its Load is over (so act may open
     ' further modal screens).
     Private Shared Sub Na(Of T As Form)(ByVal act As Action(Of T))

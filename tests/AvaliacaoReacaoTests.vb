@@ -24,21 +24,6 @@ Public Class AvaliacaoReacaoTests
         UI.Pump()
     End Sub
 
-    Private Shared Function Celula(ByVal grade As VBLibrary.VB6MSFlexGrid, ByVal linha As Integer, ByVal coluna As Integer) As String
-        grade.Row = linha : grade.Col = coluna
-        Return grade.Text
-    End Function
-
-    ''' <summary>Answers the next pick list with the row whose column holds valor.</summary>
-    Private Shared Sub Escolhe(ByVal valor As String, Optional ByVal coluna As Integer = 0)
-        UI.OnShown(Of CRPLst80.PLLista)(Sub(f)
-                                            For Each it As ListViewItem In f.Lista.Items
-                                                it.Selected = (it.SubItems(coluna).Text = valor)
-                                            Next
-                                            f.Seleciona.PerformClick()
-                                        End Sub)
-    End Sub
-
     Private Shared Function Conta(ByVal sql As String, ByVal ParamArray valores() As Object) As Integer
         Return CInt(Banco.Valor("SELECT COUNT(*) FROM " & sql, valores))
     End Function

@@ -9,16 +9,6 @@ Public Class BibliotecaTests
         Banco.Executa("DELETE FROM TRN_BIB_EDITOR WHERE edtCodEditor LIKE 'L%'")
     End Sub
 
-    ''' <summary>Queues the answer of the next pick list: the row whose code is codigo.</summary>
-    Friend Shared Sub Escolhe(ByVal codigo As String)
-        UI.OnShown(Of CRPLst80.PLLista)(Sub(p)
-                                             For Each it As ListViewItem In p.Lista.Items
-                                                 it.Selected = (it.Text = codigo)
-                                             Next
-                                             p.Seleciona.PerformClick()
-                                         End Sub)
-    End Sub
-
     ''' <summary>Removes what the report stand-in wrote earlier for that report.</summary>
     Friend Shared Sub ApagaRelatorio(ByVal nome As String)
         IO.File.Delete(IO.Path.ChangeExtension(CR77Lib.CR_f76MontaNomeExterno(nome), ".txt"))
@@ -32,12 +22,6 @@ Public Class BibliotecaTests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {EventArgs.Empty})
         UI.Pump()
     End Sub
-
-    Friend Shared Function Celula(ByVal g As VBLibrary.VB6MSFlexGrid, ByVal r As Integer, Optional ByVal c As Integer = 0) As String
-        g.Row = r
-        g.Col = c
-        Return g.Text
-    End Function
 
     ''' <summary>Includes a work through Inclui and the edit screen, its editor picked from the list.</summary>
     Private Shared Sub IncluiObra(ByVal tela As f77BibliotecaAcervo, ByVal codigo As String, ByVal titulo As String, ByVal editor As String)

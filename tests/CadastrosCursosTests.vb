@@ -500,13 +500,6 @@ Public Class CadastrosCursosTests
             Select(Function(r) String.Join("|", Enumerable.Range(0, grade.Cols).Select(Function(c) Celula(grade, r, c)))).ToList()
     End Function
 
-    ''' <summary>The text of a grid cell.</summary>
-    Private Shared Function Celula(ByVal grade As VBLibrary.VB6MSFlexGrid, ByVal linha As Integer, ByVal coluna As Integer) As String
-        grade.Row = linha
-        grade.Col = coluna
-        Return grade.Text
-    End Function
-
     ''' <summary>Clicks a grid row's first cell.</summary>
     Private Shared Sub ClicaCelula(ByVal grade As VBLibrary.VB6MSFlexGrid, ByVal linha As Integer)
         grade.Row = linha

@@ -25,16 +25,6 @@ Public Class EficaciaTests
         UI.Pump()
     End Sub
 
-    ''' <summary>Answers the next pick list with the row whose column coluna holds valor.</summary>
-    Private Shared Sub Escolhe(ByVal valor As String, Optional ByVal coluna As Integer = 0)
-        UI.OnShown(Of CRPLst80.PLLista)(Sub(d)
-                                            For Each it As ListViewItem In d.Lista.Items
-                                                it.Selected = (it.SubItems(coluna).Text = valor)
-                                            Next
-                                            d.Seleciona.PerformClick()
-                                        End Sub)
-    End Sub
-
     ''' <summary>Runs abre, which opens the modal screen T, and works that screen from its own message
     ''' loop (so that what it opens in turn is answered too); a failure there closes it and fails here.</summary>
     Private Shared Sub NaTela(Of T As Form)(ByVal abre As Action, ByVal acao As Action(Of T))
@@ -50,11 +40,6 @@ Public Class EficaciaTests
         abre()
         If falha IsNot Nothing Then Throw New Exception(falha.Message, falha)
     End Sub
-
-    Private Shared Function Celula(ByVal g As VBLibrary.VB6MSFlexGrid, ByVal r As Integer, ByVal c As Integer) As String
-        g.Row = r : g.Col = c
-        Return g.Text
-    End Function
 
     Private Shared Function Nos(ByVal arvore As TreeView) As List(Of TreeNode)
         Dim todos As New List(Of TreeNode)

@@ -49,16 +49,6 @@ Public Class ParticipantesTests
 
     ' --- a user's gestures ---
 
-    ''' <summary>Answers the next pick list by choosing the row whose code is codigo.</summary>
-    Private Shared Sub Escolhe(ByVal codigo As String)
-        UI.OnShown(Of CRPLst80.PLLista)(Sub(d)
-                                             For Each it As ListViewItem In d.Lista.Items
-                                                 it.Selected = (it.Text = codigo)
-                                             Next
-                                             d.Seleciona.PerformClick()
-                                         End Sub)
-    End Sub
-
     ''' <summary>When a screen of type T shows, runs act on it once its Load has ended (Mono shows a
     ''' form before its Load ends), so that act may open further modal screens.</summary>
     Private Shared Sub Na(Of T As Form)(ByVal act As Action(Of T))

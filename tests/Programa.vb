@@ -106,6 +106,22 @@ Friend Module Programa
         Return IO.File.ReadAllText(IO.Path.ChangeExtension(CR77Lib.CR_f76MontaNomeExterno(nome), ".txt"))
     End Function
 
+    ''' <summary>Answers the next pick list with the row whose column coluna holds valor.</summary>
+    Public Sub Escolhe(ByVal valor As String, Optional ByVal coluna As Integer = 0)
+        UI.OnShown(Of CRPLst80.PLLista)(Sub(d)
+                                             For Each it As ListViewItem In d.Lista.Items
+                                                 it.Selected = (it.SubItems(coluna).Text = valor)
+                                             Next
+                                             d.Seleciona.PerformClick()
+                                         End Sub)
+    End Sub
+
+    ''' <summary>The text of a grid cell.</summary>
+    Public Function Celula(ByVal grade As VBLibrary.VB6MSFlexGrid, ByVal linha As Integer, Optional ByVal coluna As Integer = 0) As String
+        grade.Row = linha : grade.Col = coluna
+        Return grade.Text
+    End Function
+
     Private Sub Assert(ByVal ok As Boolean, ByVal passo As String)
         If Not ok Then Throw New Exception("start failed at: " & passo & " " & String.Join(" / ", UI.Messages))
     End Sub

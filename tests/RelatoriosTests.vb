@@ -20,7 +20,7 @@ Public Class RelatoriosTests
 
     ''' <summary>Picks the row whose code is codigo in the list a pick button opens.</summary>
     Private Shared Sub Escolhe(ByVal botao As Button, ByVal codigo As String)
-        BibliotecaTests.Escolhe(codigo)
+        Programa.Escolhe(codigo)
         botao.PerformClick()
         UI.Pump()
     End Sub

@@ -49,16 +49,6 @@ Public Class SelecaoTests
 
     ' --- a user's gestures ---
 
-    ''' <summary>Answers the next pick list by choosing the row whose code is codigo.</summary>
-    Private Shared Sub Escolhe(ByVal codigo As String)
-        UI.OnShown(Of CRPLst80.PLLista)(Sub(d)
-                                             For Each it As ListViewItem In d.Lista.Items
-                                                 it.Selected = (it.Text = codigo)
-                                             Next
-                                             d.Seleciona.PerformClick()
-                                         End Sub)
-    End Sub
-
     ''' <summary>Runs act once the handler that calls it has returned, from the message loop of the
     ''' modal screen f, so that the screens act opens are answered by the handlers it queues.</summary>
     Private Shared Sub Depois(ByVal f As Form, ByVal act As Action)
@@ -73,11 +63,6 @@ Public Class SelecaoTests
         Next
         UI.Pump()
     End Sub
-
-    Private Shared Function Celula(ByVal g As VBLibrary.VB6MSFlexGrid, ByVal linha As Integer, ByVal coluna As Integer) As String
-        g.Row = linha : g.Col = coluna
-        Return g.Text
-    End Function
 
     ''' <summary>Answers the next file dialog by typing caminho as its file name and pressing Open.</summary>
     Private Shared Sub EscolheArquivo(ByVal caminho As String)
