@@ -414,29 +414,14 @@ Public Class AgendaTests
                End Sub)
     End Sub
 
-    ' Leaves the program through its main window and starts it again with the settings file ini.
-    Private Shared Sub Reinicia(ByVal ini As String)
-        Programa.FechaTelas()
-        UI.AnswerMsgBox(DialogResult.Yes)
-        Programa.Telas.MDITrein.Close()
-        UI.Pump()
-        T_TRN.oOpcMgr = New CROpcMgr80.CRGerenciadorOpcoes
-        Environment.SetEnvironmentVariable("NORLAVIA_INI", ini)
-        Programa.Principal()
-    End Sub
-
     <Fact>
     Public Sub AgendaDoClienteCST0139()
-        Dim ini = Environment.GetEnvironmentVariable("NORLAVIA_INI")
-        Dim cliente = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(cliente, IO.File.ReadAllText(If(ini, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NorlaVia.ini"))) & vbLf & "[Sistema]" & vbLf & "CustomID=CST0139" & vbLf)
         UI.Run(Sub()
                    Programa.Principal()
                    Curso()
                    ' One day of eight hours makes the course.
                    Banco.Executa("UPDATE TRN_CURSO SET crsCargaHoraria = 8 WHERE crsCodCurso = 'G1'")
-                   Try
-                       Reinicia(cliente)
+                   Programa.ComoCliente("CST0139", Sub()
                        UI.Messages.Clear()
                        Dim tela = CType(Agenda(), f76EventoDP)
                        For Each ev In {"GE1", "GE2", "GE3"}
@@ -503,9 +488,7 @@ Public Class AgendaTests
                        Assert.Contains("Seleção: {TRN_EVENTO.eveCodEmpresa} = '001' AND {TRN_EVENTO.eveCodCurso} = 'G1' AND {TRN_EVENTO.eveCodEvento} IN ['GE1','GE2']", Programa.Relatorio("rtevnt"))
                        Programa.Clica(imp, "SAI")
                        Programa.Clica(tela, "SAI")
-                   Finally
-                       Reinicia(ini)
-                   End Try
+                   End Sub)
                End Sub)
     End Sub
 End Class

@@ -450,24 +450,8 @@ Public Class CadastrosTests
                End Sub)
     End Sub
 
-    ''' <summary>Leaves the program through its main window and starts it again with the settings
-    ''' file ini (Nothing: the usual one), as a customer's start would.</summary>
-    Private Shared Sub Reinicia(ByVal ini As String)
-        Programa.FechaTelas()
-        UI.AnswerMsgBox(DialogResult.Yes)
-        Programa.Telas.MDITrein.Close()
-        UI.Pump()
-        ' What the closing main window released, a new process holds again.
-        T_TRN.oOpcMgr = New CROpcMgr80.CRGerenciadorOpcoes
-        Environment.SetEnvironmentVariable("NORLAVIA_INI", ini)
-        Programa.Principal()
-    End Sub
-
     <Fact>
     Public Sub FornecedoresComPortfolioDoClienteCST0139()
-        Dim ini = Environment.GetEnvironmentVariable("NORLAVIA_INI")
-        Dim cliente = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(cliente, IO.File.ReadAllText(If(ini, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NorlaVia.ini"))) & vbLf & "[Sistema]" & vbLf & "CustomID=CST0139" & vbLf)
         UI.Run(Sub()
                    Programa.Principal()
                    UI.Messages.Clear()
@@ -477,8 +461,7 @@ Public Class CadastrosTests
                    Banco.Executa("INSERT INTO ESTADO (cadCodDetAssunto, cadDenominacao) VALUES ('SP', 'São Paulo')")
                    ' The menu offers suppliers only when the program starts for the customer CST0139.
                    Assert.False(Programa.Telas.MDITrein.mnuCadOpc(14).Available)
-                   Try
-                       Reinicia(cliente)
+                   Programa.ComoCliente("CST0139", Sub()
                        Assert.True(Programa.Telas.MDITrein.mnuCadOpc(14).Available)
                        UI.Messages.Clear()
                        Dim tela As f77Fornecedor = Programa.Menu("mnuCadOpc", 14)
@@ -537,9 +520,7 @@ Public Class CadastrosTests
                        imp.cmdTelaOK.PerformClick()
                        Programa.Clica(tela, "SAI")
                        Assert.Empty(Application.OpenForms.OfType(Of f77Fornecedor))
-                   Finally
-                       Reinicia(ini)
-                   End Try
+                   End Sub)
                End Sub)
     End Sub
 End Class

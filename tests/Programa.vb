@@ -122,6 +122,32 @@ Friend Module Programa
         Return grade.Text
     End Function
 
+    ''' <summary>Runs corpo in the program started again for the customer customId (named by its
+    ''' settings file), then starts it again with the settings it had.</summary>
+    Public Sub ComoCliente(ByVal customId As String, ByVal corpo As Action)
+        Dim ini = Environment.GetEnvironmentVariable("NORLAVIA_INI")
+        Dim cliente = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(cliente, IO.File.ReadAllText(If(ini, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NorlaVia.ini"))) & vbLf & "[Sistema]" & vbLf & "CustomID=" & customId & vbLf)
+        Try
+            Reinicia(cliente)
+            corpo()
+        Finally
+            Reinicia(ini)
+        End Try
+    End Sub
+
+    ''' <summary>Leaves the program through its main window and starts it again with the settings file ini.</summary>
+    Private Sub Reinicia(ByVal ini As String)
+        FechaTelas()
+        UI.AnswerMsgBox(DialogResult.Yes)
+        Telas.MDITrein.Close()
+        UI.Pump()
+        ' What the closing main window released, a new process holds again.
+        T_TRN.oOpcMgr = New CROpcMgr80.CRGerenciadorOpcoes
+        Environment.SetEnvironmentVariable("NORLAVIA_INI", ini)
+        Principal()
+    End Sub
+
     Private Sub Assert(ByVal ok As Boolean, ByVal passo As String)
         If Not ok Then Throw New Exception("start failed at: " & passo & " " & String.Join(" / ", UI.Messages))
     End Sub
