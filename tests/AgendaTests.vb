@@ -5,23 +5,6 @@ Imports NorlaVia
 ''' <summary>Treinamentos › Agenda de Treinamentos: the events of a course with their dates,
 ''' resources, values and instructors, and the agenda's print.</summary>
 Public Class AgendaTests
-    ' When a form of type T is shown, runs act on it once its Load is over (so act may open
-    ' further modal screens).
-    Private Shared Sub Na(Of T As Form)(ByVal act As Action(Of T))
-        Dim feito = False
-        UI.OnShown(Of T)(Sub(f)
-                             Dim tm As New Timer With {.Interval = 20}
-                             AddHandler tm.Tick, Sub()
-                                                     ' (A tick may come again inside a modal loop act opens.)
-                                                     If feito OrElse New Diagnostics.StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnLoad") Then Return
-                                                     feito = True
-                                                     tm.Dispose()
-                                                     act(f)
-                                                 End Sub
-                             tm.Start()
-                         End Sub)
-    End Sub
-
     ' A user's click (or double click) on row linha of a grid.
     Private Shared Sub Clique(ByVal grade As VBLibrary.VB6MSFlexGrid, ByVal linha As Integer, Optional ByVal duplo As Boolean = False)
         grade.FindForm().ActiveControl = grade

@@ -49,20 +49,6 @@ Public Class ParticipantesTests
 
     ' --- a user's gestures ---
 
-    ''' <summary>When a screen of type T shows, runs act on it once its Load has ended (Mono shows a
-    ''' form before its Load ends), so that act may open further modal screens.</summary>
-    Private Shared Sub Na(Of T As Form)(ByVal act As Action(Of T))
-        UI.OnShown(Of T)(Sub(f)
-                             Dim tm As New Timer With {.Interval = 20}
-                             AddHandler tm.Tick, Sub()
-                                                     If New Diagnostics.StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnLoad") Then Return
-                                                     tm.Dispose()
-                                                     act(f)
-                                                 End Sub
-                             tm.Start()
-                         End Sub)
-    End Sub
-
     ''' <summary>A click on row linha of a grid.</summary>
     Private Shared Sub Clique(ByVal g As VBLibrary.VB6MSFlexGrid, ByVal linha As Integer)
         g.Row = linha : g.Col = 0

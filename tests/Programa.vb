@@ -116,6 +116,23 @@ Friend Module Programa
                                          End Sub)
     End Sub
 
+    ''' <summary>When a screen of type T shows, runs act on it once its Load has ended (Mono shows a
+    ''' form before its Load ends), so that act may open further modal screens.</summary>
+    Public Sub Na(Of T As Form)(ByVal act As Action(Of T))
+        Dim feito = False
+        UI.OnShown(Of T)(Sub(f)
+                             Dim tm As New Timer With {.Interval = 20}
+                             AddHandler tm.Tick, Sub()
+                                                     ' (A tick may come again inside a modal loop act opens.)
+                                                     If feito OrElse New Diagnostics.StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnLoad") Then Return
+                                                     feito = True
+                                                     tm.Dispose()
+                                                     act(f)
+                                                 End Sub
+                             tm.Start()
+                         End Sub)
+    End Sub
+
     ''' <summary>The text of a grid cell.</summary>
     Public Function Celula(ByVal grade As VBLibrary.VB6MSFlexGrid, ByVal linha As Integer, Optional ByVal coluna As Integer = 0) As String
         grade.Row = linha : grade.Col = coluna
