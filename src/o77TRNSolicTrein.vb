@@ -457,8 +457,8 @@ Private Sub sMoveDados()
     mTipoSemNecessidade = 0 & mvarDset.Fields("TipoSemNecessidade").Value
     mPrazoAval = 0 & mvarDset.Fields("PrazoAval").Value
     mTipoPrazoAval = 0 & mvarDset.Fields("TipoPrazoAval").Value
-    ' Val reads only the leading numeric part of the text (Null as "") and returns 0 when there is none.
-    mValorTreinamento = CR77Lib.oLib.CR_fFormataValor(Val("" & mvarDset.Fields("ValorTreinamento").Value))
+    ' "0" & value turns a Null into 0 and keeps the decimals, which CR_fFormataValor reads in the machine's number format.
+    mValorTreinamento = CR77Lib.oLib.CR_fFormataValor(0 & mvarDset.Fields("ValorTreinamento").Value)
     mCentrosCustosDescontados = "" & mvarDset.Fields("CentrosCustosDescontados").Value
     mReservaSala = 0 & mvarDset.Fields("ReservaSala").Value
     mCoffeBreak = 0 & mvarDset.Fields("CoffeBreak").Value

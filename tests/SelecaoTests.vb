@@ -440,8 +440,8 @@ Public Class SelecaoTests
                    Programa.Principal()
                    Dados()
                    Banco.Executa("DELETE FROM TRN_SOLIC_TREIN WHERE NroSolicitacao BETWEEN 9101 AND 9109")
-                   Banco.Executa("INSERT INTO TRN_SOLIC_TREIN (CodEmpresa, NroSolicitacao, NomeTreinamento, CodSolicitante, CodPessoasSel1, Status, DataEnvio)" &
-                                 " VALUES ('001', 9101, 'Excel S', 9101, '9102,9103', 0, '01/02/2024'), ('001', 9102, 'Word S', 9102, '9101', 0, '02/02/2024')")
+                   Banco.Executa("INSERT INTO TRN_SOLIC_TREIN (CodEmpresa, NroSolicitacao, NomeTreinamento, CodSolicitante, CodPessoasSel1, Status, DataEnvio, ValorTreinamento)" &
+                                 " VALUES ('001', 9101, 'Excel S', 9101, '9102,9103', 0, '01/02/2024', 1500.5), ('001', 9102, 'Word S', 9102, '9101', 0, '02/02/2024', NULL)")
                    Assert.True(Programa.Telas.MDITrein.mnuTrnOpc(11).Available)
                    Dim tela = CType(Programa.Menu("mnuTrnOpc", 11), f77SolicTreinamento)
                    Dim linha = Enumerable.Range(1, tela.grTreinamentos.Rows - 1).First(Function(r) Celula(tela.grTreinamentos, r, 0) = "9101")
@@ -449,6 +449,7 @@ Public Class SelecaoTests
                    Clique(tela.grTreinamentos, linha, 0)
                    Programa.Clica(tela, "EDITA")
                    Assert.Equal("101 - S Ana", tela.txRequisitante.Text)
+                   Assert.Equal("1500,5", tela.txValTrein.Text)
                    Assert.Equal({"102 - S Bia", "103 - S Caio"}, Enumerable.Range(0, tela.lstColaboradores.ListCount).Select(Function(i) tela.lstColaboradores.List(i)))
                    tela.cbStatus.ListIndex = 1
                    Programa.Clica(tela, "SALVA")
