@@ -175,6 +175,7 @@ Partial Friend Class f76RelatColabNaoTreinadosDP
         Call sCarregaTpPess(LstTpPes)
 
         lstSitCurso.Clear()
+        lstLocais.Clear()
         lstSitCurso.AddItem("Em Andamento")
         lstSitCurso.AddItem("Concluído")
         lstSitCurso.AddItem("Abandonado")

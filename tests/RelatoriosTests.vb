@@ -256,6 +256,28 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub ColaboradoresTreinadosDoClienteCST0139PorLocal()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Banco.Executa("DELETE FROM TRN_LOCAL WHERE locCodLocal LIKE 'L%'")
+                   Banco.Executa("INSERT INTO TRN_LOCAL (locCodLocal, locDenominacao) VALUES ('LS1', 'Sala L1'), ('LS2', 'Sala L2')")
+                   Programa.ComoCliente("CST0139", Sub()
+                       Dim t = CType(Programa.Menu("mnuRelOpc", 6), f76RelatColabNaoTreinadosDP)
+                       t.opColNTrein(5).Value = True
+                       UI.Pump()
+                       t.SSTabFiltros.Tab = 3
+                       UI.Pump()
+                       Dim locais = Enumerable.Range(0, t.lstLocais.ListCount).Select(Function(i) t.lstLocais.List(i)).ToList()
+                       Assert.Equal({"LS1-Sala L1", "LS2-Sala L2"}, locais.Where(Function(l) l.StartsWith("L")))
+                       t.lstLocais.Selected(locais.IndexOf("LS2-Sala L2")) = True
+                       Dim rel = Imprime(t, "rtctre")
+                       Assert.Contains("Seleção: {MATRICULA_EXTERNA.mteCodEmpresa} = '001' AND {TRN_LOCAL.locCodLocal} In ['LS2']" & vbLf, rel)
+                       Assert.Contains("Fórmula 0: TitRelat = 'Treinamentos por Local'", rel)
+                   End Sub)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CursosPorAreaEGerenciamentoDeParticipacoesDoClienteCST0139()
         UI.Run(Sub()
                    Dim mdi = Programa.Principal()
