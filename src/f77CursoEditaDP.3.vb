@@ -321,6 +321,7 @@ L1:
 
         If Status = False Then
             MousePointer = MousePointerConstants.vbDefault
+            Exit Sub
         End If
 
         Select Case Indice
@@ -424,6 +425,8 @@ L1:
                 lblFornecedor.Caption = CStr(PL1.Retorno2)
             Case 9
                 txDenom.Text = CStr(PL1.Retorno2)
+                ' The save stores the picked code as the course's external code in TRN_CURSO_EXTERNO.
+                oCursoExterno.CodCursoExterno = CStr(PL1.Retorno1)
                 ' The portfolio is looked up under the supplier now in txFornecedor, so the
                 ' supplier pick (Indice 8) has to come first.
                 With oCursoExtPortFolio

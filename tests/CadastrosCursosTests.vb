@@ -204,8 +204,32 @@ Public Class CadastrosCursosTests
                      CR77LibLogin.HSIS.CustomID = ""
                  End Try
                  Assert.Equal({"Do portfolio|1|12"}, Texto("SELECT crsTituloCurso, crsInterno, crsCargaHoraria FROM TRN_CURSO WHERE crsCodCurso = 'A03'"))
-                 Assert.Equal({"AF1"}, Texto("SELECT creCodPrestador FROM TRN_CURSO_EXTERNO WHERE creCodCurso = 'A03'"))
+                 Assert.Equal({"AF1|AP1"}, Texto("SELECT creCodPrestador, creCodCursoExterno FROM TRN_CURSO_EXTERNO WHERE creCodCurso = 'A03'"))
              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PickListCanceladoNaoMudaOCursoDP()
+        Dim campos As String() = Nothing
+        UI.Run(Sub()
+                 Programa.Principal()
+                 Banco.Executa("DELETE FROM NIVELCUR WHERE cadCodDetAssunto LIKE 'A%'")
+                 Banco.Executa("INSERT INTO NIVELCUR (cadCodDetAssunto, cadDenominacao) VALUES ('AN1','Nivel A')")
+                 Programa.ComoCliente("CST0139", Sub()
+                                                     Dim guia As f77CursoGuia = Programa.Menu("mnuCadOpc", 0)
+                                                     UI.OnShown(Of f77CursoEditaDP)(Sub(f)
+                                                                                    Escolhe("AN1")
+                                                                                    f.cmdPlist(1).PerformClick()
+                                                                                    UI.OnShown(Of CRPLst80.PLLista)(Sub(d) d.Cancela.PerformClick())
+                                                                                    f.cmdPlist(2).PerformClick()
+                                                                                    campos = {f.txCateg.Text, f.txArea.Text}
+                                                                                    UI.AnswerMsgBox(DialogResult.No)
+                                                                                    Programa.Clica(f, "SAI")
+                                                                                End Sub)
+                                                     Programa.Clica(guia, "INCLUI")
+                                                 End Sub)
+             End Sub)
+        Assert.Equal({"AN1", ""}, campos)
     End Sub
 
     <Fact>
