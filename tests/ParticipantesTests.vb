@@ -69,7 +69,7 @@ Public Class ParticipantesTests
     End Function
 
     ''' <summary>Types a registration number into a person selector and presses Enter.</summary>
-    Private Shared Sub Matricula(ByVal seletor As Control, ByVal nro As Integer)
+    Friend Shared Sub Matricula(ByVal seletor As Control, ByVal nro As String)
         Dim tx = CType(seletor.Controls.Find("txMatricula", True).First(), TextBox)
         tx.Text = CStr(nro)
         tx.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tx, {New KeyEventArgs(Keys.Enter)})

@@ -227,6 +227,20 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub ColaboradorApagadoDoSeletorSaiDoRelatorio()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Pessoas()
+                   Dim t = CType(Programa.Menu("mnuRelOpc", 6), f76RelatColabNaoTreinadosNv)
+                   ParticipantesTests.Matricula(t.CRMATR1, "8841")
+                   Assert.Contains("{MATRICULA_EXTERNA.mteCodPessoa}=8841", Imprime(t, "rtntcr"))
+                   ' Emptying the box leaves no person chosen.
+                   ParticipantesTests.Matricula(t.CRMATR1, "")
+                   Assert.DoesNotContain("mteCodPessoa", Imprime(t, "rtntcr"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ColaboradoresTreinadosDoClienteCST0139PorArea()
         UI.Run(Sub()
                    Programa.Principal()

@@ -23,8 +23,8 @@ Namespace CRSelMat80
     ''' <summary>
     ''' The person selector: a registration number typed (Enter or leaving the box) is looked up
     ''' in company CR_iCodEmpresa (the session's company when empty) among employees or, with
-    ''' CR_iCandidato, candidates. Found: CR_o* are set and Resposta(True) is raised; not found:
-    ''' Resposta(False); a database error: Erro.
+    ''' CR_iCandidato, candidates. Found: CR_o* are set and Resposta(True) is raised; not found or
+    ''' emptied: Resposta(False); a database error: Erro.
     ''' </summary>
     Public Class CRMATR
         Inherits UserControl
@@ -106,9 +106,7 @@ Namespace CRSelMat80
             Dim texto As String = txMatricula.Text.Trim()
             If texto = procurada Then Exit Sub
             procurada = texto
-            If texto = "" Then
-                Limpa()
-            ElseIf Not IsNumeric(texto) Then
+            If texto = "" OrElse Not IsNumeric(texto) Then
                 Limpa()
                 RaiseEvent Resposta(False)
             Else
