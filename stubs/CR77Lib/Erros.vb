@@ -25,8 +25,7 @@ Namespace CR77Lib
         End Function
 
         Private Function Mostra(ByVal CodErro As Integer, ByVal Descricao As String, ByVal Icone As Integer, ByVal Onde As String, ByVal Botoes As MsgStyle) As MsgBoxResult
-            Dim conhecido = Texto(CodErro, "")
-            Dim msg = If(conhecido = "", Descricao, If(Descricao = "", conhecido, conhecido & vbCrLf & Descricao))
+            Dim msg = If(Descricao = "", Texto(CodErro, ""), Descricao)
             Dim icon = Icone And &H70
             If icon = 0 Then icon = MsgStyle.Critical
             Return MsgBox6("Erro " & CodErro & ": " & msg & vbCrLf & "Local: " & Onde, Botoes Or CType(icon, MsgStyle), "Erro")
