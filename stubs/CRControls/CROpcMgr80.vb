@@ -88,7 +88,7 @@ Namespace CROpcMgr80
 
         Friend Sub Adiciona(ByVal nro As Integer, ByVal descricao As String, ByVal valor As String)
             Dim tx As New TextBox With {.Text = valor, .Tag = nro, .Dock = DockStyle.Fill}
-            linhas.Controls.Add(New Label With {.Text = nro & " - " & descricao, .AutoSize = True, .Anchor = AnchorStyles.Left})
+            linhas.Controls.Add(New Label With {.Text = nro & " - " & descricao, .AutoSize = True, .Anchor = AnchorStyles.Left Or AnchorStyles.Top})
             linhas.Controls.Add(tx)
             Valores.Add(tx)
         End Sub
