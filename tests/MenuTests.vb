@@ -107,6 +107,22 @@ Public Class MenuTests
                End Sub)
     End Sub
 
+    ''' <summary>A screen places itself in twips, as VB6 did (Aperfeiçoamento Profissional: Left 2800,
+    ''' Top 250): it opens inside the main window's client area, maximized as its Load asks.</summary>
+    <Fact>
+    Public Sub TelaAbreDentroDaJanelaPrincipal()
+        UI.Run(Sub()
+                   Dim mdi = Programa.Principal()
+                   Dim antes = mdi.Bounds
+                   mdi.Bounds = Screen.PrimaryScreen.WorkingArea
+                   Dim tela = Programa.Menu("mnuRelOpc", 2)
+                   Dim area = mdi.Controls.OfType(Of MdiClient)().First().ClientRectangle
+                   Assert.True(area.Contains(tela.Bounds), tela.Bounds.ToString() & " outside " & area.ToString())
+                   VBLibrary.VB6Methods.Unload6(CType(tela, VBLibrary.VB6Form))
+                   mdi.Bounds = antes
+               End Sub)
+    End Sub
+
     ''' <summary>The toolbar's shortcuts open the same screens as their menu items.</summary>
     <Fact>
     Public Sub BarraDeFerramentas()

@@ -73,17 +73,17 @@ Namespace VBLibrary
             End Set
         End Property
 
-        ''' <summary>Width of the screen in pixels, the unit of the forms' Left, Top, Width and Height
+        ''' <summary>Width of the screen in twips, the unit of the forms' Left, Top, Width and Height
         ''' that the code centres against it.</summary>
         Public ReadOnly Property Width As Integer
             Get
-                Return Screen.PrimaryScreen.Bounds.Width
+                Return BTwips.Twips(Screen.PrimaryScreen.Bounds.Width)
             End Get
         End Property
 
         Public ReadOnly Property Height As Integer
             Get
-                Return Screen.PrimaryScreen.Bounds.Height
+                Return BTwips.Twips(Screen.PrimaryScreen.Bounds.Height)
             End Get
         End Property
     End Class

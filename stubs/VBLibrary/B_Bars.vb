@@ -13,20 +13,47 @@ Namespace VBLibrary
 
         Public Sub New()
             Visible = False
-            Panels = New VB6IndexedProperty(Of ToolStripItem)(Function(n) StatusStrip.Items(n - 1))
+            Panels = New VB6IndexedProperty(Of VB6Panel)(Function(n) New VB6Panel(StatusStrip.Items(n - 1)))
         End Sub
 
         ''' <summary>The bar that shows the panels.</summary>
         Public Property StatusStrip As StatusStrip
 
         ''' <summary>Panels(n): the n-th panel, from 1.</summary>
-        Public ReadOnly Property Panels As VB6IndexedProperty(Of ToolStripItem)
+        Public ReadOnly Property Panels As VB6IndexedProperty(Of VB6Panel)
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
+    End Class
+
+    ''' <summary>A status bar panel: its text, and its width in twips.</summary>
+    Public NotInheritable Class VB6Panel
+        Private ReadOnly item As ToolStripItem
+
+        Friend Sub New(ByVal item As ToolStripItem)
+            Me.item = item
+        End Sub
+
+        Public Property Text As String
+            Get
+                Return item.Text
+            End Get
+            Set(ByVal value As String)
+                item.Text = value
+            End Set
+        End Property
+
+        Public Property Width As Integer
+            Get
+                Return BTwips.Twips(item.Width)
+            End Get
+            Set(ByVal value As Integer)
+                item.Width = BTwips.Pixels(value)
+            End Set
+        End Property
     End Class
 
     Public Class VB6Toolbar

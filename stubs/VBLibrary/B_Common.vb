@@ -36,8 +36,18 @@ Namespace VBLibrary
         End Property
     End Class
 
-    ''' <summary>VB6 measures controls in twips: 15 to a pixel on a 96 dpi screen.</summary>
+    ''' <summary>VB6 measures forms and controls in twips: 15 to a pixel on a 96 dpi screen. The VB6
+    ''' members (Left, Top, Width, Height, Move, ScaleWidth, ...) convert here; the Windows Forms
+    ''' Location and Size stay in pixels.</summary>
     Friend Module BTwips
         Friend Const PerPixel As Integer = 15
+
+        Friend Function Pixels(ByVal twips As Double) As Integer
+            Return CInt(twips / PerPixel)
+        End Function
+
+        Friend Function Twips(ByVal pixels As Integer) As Integer
+            Return pixels * PerPixel
+        End Function
     End Module
 End Namespace

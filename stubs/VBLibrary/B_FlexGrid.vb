@@ -114,7 +114,7 @@ Namespace VBLibrary
             FixedCols = 1
             ColAlignment = New VB6IndexedProperty(Of Integer)(Function(c) colAligns(c), Sub(c, v) SetFormat(colAligns, c, v))
             FixedAlignment = New VB6IndexedProperty(Of Integer)(Function(c) fixedAligns(c), Sub(c, v) SetFormat(fixedAligns, c, v))
-            ColWidth = New VB6IndexedProperty(Of Integer)(Function(c) widths(c) * BTwips.PerPixel, Sub(c, v) SetFormat(widths, c, v \ BTwips.PerPixel))
+            ColWidth = New VB6IndexedProperty(Of Integer)(Function(c) BTwips.Twips(widths(c)), Sub(c, v) SetFormat(widths, c, BTwips.Pixels(v)))
         End Sub
 
         ' ---- size and content ----
@@ -275,13 +275,13 @@ Namespace VBLibrary
         ''' <summary>Left of the current cell inside the grid, in twips.</summary>
         Public ReadOnly Property CellLeft As Integer
             Get
-                Return CellBounds(mRow, mCol).Left * BTwips.PerPixel
+                Return BTwips.Twips(CellBounds(mRow, mCol).Left)
             End Get
         End Property
 
         Public ReadOnly Property CellTop As Integer
             Get
-                Return CellBounds(mRow, mCol).Top * BTwips.PerPixel
+                Return BTwips.Twips(CellBounds(mRow, mCol).Top)
             End Get
         End Property
 
@@ -328,28 +328,28 @@ Namespace VBLibrary
 
         Public Shadows Property Height As Integer Implements VB6Control.Height
             Get
-                Return MyBase.Height * BTwips.PerPixel
+                Return BTwips.Twips(MyBase.Height)
             End Get
             Set(ByVal value As Integer)
-                MyBase.Height = value \ BTwips.PerPixel
+                MyBase.Height = BTwips.Pixels(value)
             End Set
         End Property
 
         Public Shadows Property Width As Integer
             Get
-                Return MyBase.Width * BTwips.PerPixel
+                Return BTwips.Twips(MyBase.Width)
             End Get
             Set(ByVal value As Integer)
-                MyBase.Width = value \ BTwips.PerPixel
+                MyBase.Width = BTwips.Pixels(value)
             End Set
         End Property
 
         Public Shadows Property Top As Integer
             Get
-                Return MyBase.Top * BTwips.PerPixel
+                Return BTwips.Twips(MyBase.Top)
             End Get
             Set(ByVal value As Integer)
-                MyBase.Top = value \ BTwips.PerPixel
+                MyBase.Top = BTwips.Pixels(value)
             End Set
         End Property
 

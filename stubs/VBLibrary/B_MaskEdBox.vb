@@ -78,10 +78,10 @@ Namespace VBLibrary
         ''' <summary>Top in twips, as the code places the box.</summary>
         Public Shadows Property Top As Integer
             Get
-                Return MyBase.Top * BTwips.PerPixel
+                Return BTwips.Twips(MyBase.Top)
             End Get
             Set(ByVal value As Integer)
-                MyBase.Top = value \ BTwips.PerPixel
+                MyBase.Top = BTwips.Pixels(value)
             End Set
         End Property
 

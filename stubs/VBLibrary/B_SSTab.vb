@@ -81,10 +81,10 @@ Namespace VBLibrary
 
         Public Shadows Property Height As Integer
             Get
-                Return MyBase.Height * BTwips.PerPixel
+                Return BTwips.Twips(MyBase.Height)
             End Get
             Set(ByVal value As Integer)
-                MyBase.Height = value \ BTwips.PerPixel
+                MyBase.Height = BTwips.Pixels(value)
             End Set
         End Property
 

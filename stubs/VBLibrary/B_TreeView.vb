@@ -209,7 +209,7 @@ Namespace VBLibrary
             End Get
             Set(ByVal value As Single)
                 mIndentation = value
-                Indent = Math.Max(CInt(value / BTwips.PerPixel), 19)
+                Indent = Math.Max(BTwips.Pixels(value), 19)
             End Set
         End Property
 

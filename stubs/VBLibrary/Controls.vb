@@ -78,7 +78,44 @@ Namespace VBLibrary
             End Set
         End Property
 
-        ''' <summary>VB6 Move: Single.MinValue leaves a dimension as it is.</summary>
+        ''' <summary>VB6's Left, Top, Width and Height, in twips.</summary>
+        Public Shadows Property Left As Integer
+            Get
+                Return BTwips.Twips(MyBase.Left)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Left = BTwips.Pixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Top As Integer
+            Get
+                Return BTwips.Twips(MyBase.Top)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Top = BTwips.Pixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Width As Integer
+            Get
+                Return BTwips.Twips(MyBase.Width)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Width = BTwips.Pixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Height As Integer
+            Get
+                Return BTwips.Twips(MyBase.Height)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Height = BTwips.Pixels(value)
+            End Set
+        End Property
+
+        ''' <summary>VB6 Move, in twips: Single.MinValue leaves a dimension as it is.</summary>
         Public Shadows Sub Move(ByVal Left As Single, ByVal Top As Single, ByVal Width As Single, ByVal Height As Single)
             Me.Left = CInt(Left)
             Me.Top = CInt(Top)
@@ -137,6 +174,16 @@ Namespace VBLibrary
         End Property
 
         Public Property HelpContextID As Integer
+
+        ''' <summary>VB6's Left, in twips.</summary>
+        Public Shadows Property Left As Integer
+            Get
+                Return BTwips.Twips(MyBase.Left)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Left = BTwips.Pixels(value)
+            End Set
+        End Property
 
         Public Sub SetFocus()
             Focus()
@@ -225,6 +272,25 @@ Namespace VBLibrary
             End Set
         End Property
 
+        ''' <summary>VB6's Left and Top, in twips.</summary>
+        Public Shadows Property Left As Integer
+            Get
+                Return BTwips.Twips(MyBase.Left)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Left = BTwips.Pixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Top As Integer
+            Get
+                Return BTwips.Twips(MyBase.Top)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Top = BTwips.Pixels(value)
+            End Set
+        End Property
+
         ''' <summary>0 brings the frame to the front, 1 sends it to the back.</summary>
         Public Sub ZOrder(ByVal Position As Short)
             If Position = 0 Then BringToFront() Else SendToBack()
@@ -291,8 +357,6 @@ Namespace VBLibrary
         Inherits Control
         Implements ISupportInitialize
 
-        Protected Const TwipsPerPixel As Single = 15
-
         Public Property Name6 As String
         Public Property ParentForm As Form
 
@@ -302,10 +366,6 @@ Namespace VBLibrary
                 SendToBack()
             End Set
         End Property
-
-        Protected Shared Function Pixels(ByVal twips As Single) As Integer
-            Return CInt(twips / TwipsPerPixel)
-        End Function
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -373,15 +433,15 @@ Namespace VBLibrary
 
         Private Sub Place()
             ' The bounds leave the pen's width around the line.
-            SetBounds(Pixels(Math.Min(x1Twips, x2Twips)) - width6, Pixels(Math.Min(y1Twips, y2Twips)) - width6,
-                      Pixels(Math.Abs(x2Twips - x1Twips)) + 2 * width6, Pixels(Math.Abs(y2Twips - y1Twips)) + 2 * width6)
+            SetBounds(BTwips.Pixels(Math.Min(x1Twips, x2Twips)) - width6, BTwips.Pixels(Math.Min(y1Twips, y2Twips)) - width6,
+                      BTwips.Pixels(Math.Abs(x2Twips - x1Twips)) + 2 * width6, BTwips.Pixels(Math.Abs(y2Twips - y1Twips)) + 2 * width6)
             Invalidate()
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             Using pen As New Pen(ForeColor, width6)
-                e.Graphics.DrawLine(pen, Pixels(x1Twips) - Left, Pixels(y1Twips) - Top, Pixels(x2Twips) - Left, Pixels(y2Twips) - Top)
+                e.Graphics.DrawLine(pen, BTwips.Pixels(x1Twips) - Left, BTwips.Pixels(y1Twips) - Top, BTwips.Pixels(x2Twips) - Left, BTwips.Pixels(y2Twips) - Top)
             End Using
         End Sub
     End Class
@@ -393,37 +453,37 @@ Namespace VBLibrary
 
         Public Shadows Property Left As Single
             Get
-                Return MyBase.Left * TwipsPerPixel
+                Return BTwips.Twips(MyBase.Left)
             End Get
             Set(ByVal value As Single)
-                MyBase.Left = Pixels(value)
+                MyBase.Left = BTwips.Pixels(value)
             End Set
         End Property
 
         Public Shadows Property Top As Single
             Get
-                Return MyBase.Top * TwipsPerPixel
+                Return BTwips.Twips(MyBase.Top)
             End Get
             Set(ByVal value As Single)
-                MyBase.Top = Pixels(value)
+                MyBase.Top = BTwips.Pixels(value)
             End Set
         End Property
 
         Public Shadows Property Width As Single
             Get
-                Return MyBase.Width * TwipsPerPixel
+                Return BTwips.Twips(MyBase.Width)
             End Get
             Set(ByVal value As Single)
-                MyBase.Width = Pixels(value)
+                MyBase.Width = BTwips.Pixels(value)
             End Set
         End Property
 
         Public Shadows Property Height As Single
             Get
-                Return MyBase.Height * TwipsPerPixel
+                Return BTwips.Twips(MyBase.Height)
             End Get
             Set(ByVal value As Single)
-                MyBase.Height = Pixels(value)
+                MyBase.Height = BTwips.Pixels(value)
             End Set
         End Property
 

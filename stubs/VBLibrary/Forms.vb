@@ -101,20 +101,58 @@ Namespace VBLibrary
             End Get
         End Property
 
+        ''' <summary>VB6's Left, Top, Width and Height, in twips (the designers' Location and Size stay
+        ''' in pixels).</summary>
+        Public Shadows Property Left As Integer
+            Get
+                Return BTwips.Twips(MyBase.Left)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Left = BTwips.Pixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Top As Integer
+            Get
+                Return BTwips.Twips(MyBase.Top)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Top = BTwips.Pixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Width As Integer
+            Get
+                Return BTwips.Twips(MyBase.Width)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Width = BTwips.Pixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Height As Integer
+            Get
+                Return BTwips.Twips(MyBase.Height)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Height = BTwips.Pixels(value)
+            End Set
+        End Property
+
         Public ReadOnly Property ScaleWidth As Integer
             Get
-                Return ClientSize.Width
+                Return BTwips.Twips(ClientSize.Width)
             End Get
         End Property
 
         Public ReadOnly Property ScaleHeight As Integer
             Get
-                Return ClientSize.Height
+                Return BTwips.Twips(ClientSize.Height)
             End Get
         End Property
 
         Public Function TextWidth(ByVal Text As String) As Integer
-            Return TextRenderer.MeasureText(Text, Font).Width
+            Return BTwips.Twips(TextRenderer.MeasureText(Text, Font).Width)
         End Function
 
         ''' <summary>Shows the form modeless (an MDI child inside the main window) and activates it.</summary>

@@ -162,6 +162,34 @@ Namespace VBLibrary
 
         Public ReadOnly Property NewIndex As Integer
 
+        ''' <summary>VB6's Left, Width and Height, in twips.</summary>
+        Public Shadows Property Left As Integer
+            Get
+                Return BTwips.Twips(MyBase.Left)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Left = BTwips.Pixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Width As Integer
+            Get
+                Return BTwips.Twips(MyBase.Width)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Width = BTwips.Pixels(value)
+            End Set
+        End Property
+
+        Public Shadows Property Height As Integer
+            Get
+                Return BTwips.Twips(MyBase.Height)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Height = BTwips.Pixels(value)
+            End Set
+        End Property
+
         Public Sub AddItem(ByVal Item As Object, Optional ByVal Index As Integer = -1)
             _NewIndex = List6.AddItem(Items, Item, Index)
         End Sub
