@@ -567,7 +567,8 @@ Namespace VBLibrary
                 Dim x = 0
                 For Each c In ShownCols()
                     If x >= areaW Then Exit For
-                    DrawCell(g, r, c, New Rectangle(x, y, widths(c), RowHeight))
+                    ' A column of width 0 is hidden: nothing of it is drawn.
+                    If widths(c) > 0 Then DrawCell(g, r, c, New Rectangle(x, y, widths(c), RowHeight))
                     x += widths(c)
                 Next
                 y += RowHeight
