@@ -105,6 +105,23 @@ Public Class CadastrosTests
     End Sub
 
     <Fact>
+    Public Sub ConceitosIncluiOCliqueNoMinimoChegaAoCampoNaoAMoldura()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Dim tela As f76Conceitos = Programa.Menu("mnuCadOpc", 4)
+                   Dim alcancado As Control = Nothing
+                   UI.OnShown(Of fConceitoEdita)(Sub(f)
+                                                     ' The frame (Shape1) lies under the box, as VB6 drew it.
+                                                     Dim centro = f.txNMin.Location + New Drawing.Size(f.txNMin.Size.Width \ 2, f.txNMin.Size.Height \ 2)
+                                                     alcancado = f.GetChildAtPoint(centro)
+                                                     Programa.Clica(f, "CANCELA")
+                                                 End Sub)
+                   Programa.Clica(tela, "INCLUI")
+                   Assert.Equal("txNMin", alcancado?.Name)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ConceitosMostraAsLinhasDoBancoPorCategoriaECodigo()
         UI.Run(Sub()
                    Programa.Principal()

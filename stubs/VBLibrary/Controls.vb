@@ -363,14 +363,15 @@ Namespace VBLibrary
         Public Shadows WriteOnly Property Container As Control
             Set(ByVal value As Control)
                 value.Controls.Add(Me)
-                SendToBack()
             End Set
         End Property
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
+        ''' <summary>The designer has added the container's controls: the graphic goes behind them.</summary>
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            SendToBack()
         End Sub
     End Class
 
