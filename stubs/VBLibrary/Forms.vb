@@ -151,8 +151,9 @@ Namespace VBLibrary
             End Get
         End Property
 
+        ''' <summary>The width of the text alone (no renderer padding), in twips.</summary>
         Public Function TextWidth(ByVal Text As String) As Integer
-            Return BTwips.Twips(TextRenderer.MeasureText(Text, Font).Width)
+            Return BTwips.Twips(TextRenderer.MeasureText(Text, Font, Size.Empty, TextFormatFlags.NoPadding).Width)
         End Function
 
         ''' <summary>Shows the form modeless (an MDI child inside the main window) and activates it.</summary>
