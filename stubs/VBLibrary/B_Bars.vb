@@ -25,7 +25,18 @@ Namespace VBLibrary
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
+        ''' <summary>The designer fills the bar after handing it over, each panel's VB6 settings in its
+        ''' Tag: MinWidth (twips) is its width; AutoSize 1 gives it the free width, 2 fits it to its text.
+        ''' The bar keeps the StatusStrip's table layout, which a Dock of None turns into a stack that
+        ''' ignores Spring and hides a panel that does not wholly fit (VB6 cuts it at the bar's end).</summary>
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            StatusStrip.LayoutStyle = ToolStripLayoutStyle.Table
+            For Each panel As ToolStripStatusLabel In StatusStrip.Items
+                Dim minWidth = VB6Toolbar.KeyOf(panel, "MinWidth")
+                If minWidth <> "" Then panel.Width = BTwips.Pixels(CInt(minWidth))
+                panel.Spring = VB6Toolbar.KeyOf(panel, "AutoSize") = "1"
+                If VB6Toolbar.KeyOf(panel, "AutoSize") = "2" Then panel.AutoSize = True
+            Next
         End Sub
     End Class
 
@@ -99,10 +110,11 @@ Namespace VBLibrary
             End Using
         End Sub
 
-        Friend Shared Function KeyOf(ByVal item As ToolStripItem) As String
+        ''' <summary>A setting kept in an item's Tag as name CR value LF ("Key" unless named); "" when absent.</summary>
+        Friend Shared Function KeyOf(ByVal item As ToolStripItem, Optional ByVal name As String = "Key") As String
             For Each pair In CStr(If(item.Tag, "")).Split(ChrW(10))
                 Dim nameValue = pair.Split(ChrW(13))
-                If nameValue.Length = 2 AndAlso nameValue(0) = "Key" Then Return nameValue(1)
+                If nameValue.Length = 2 AndAlso nameValue(0) = name Then Return nameValue(1)
             Next
             Return ""
         End Function
