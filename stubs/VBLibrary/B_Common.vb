@@ -49,5 +49,21 @@ Namespace VBLibrary
         Friend Function Twips(ByVal pixels As Integer) As Integer
             Return pixels * PerPixel
         End Function
+
+        ''' <summary>A control's Left (or, top, its Top) in twips: VB6 counts the children of an SSTab
+        ''' from the tab control's top left, tab strip included; the designer puts them on its pages.</summary>
+        Friend Function Twips(ByVal pixels As Integer, ByVal control As Control, ByVal top As Boolean) As Integer
+            Return Twips(pixels + PageOffset(control, top))
+        End Function
+
+        Friend Function Pixels(ByVal twips As Double, ByVal control As Control, ByVal top As Boolean) As Integer
+            Return Pixels(twips) - PageOffset(control, top)
+        End Function
+
+        Private Function PageOffset(ByVal control As Control, ByVal top As Boolean) As Integer
+            Dim page = TryCast(control.Parent, TabPage)
+            If page Is Nothing OrElse Not TypeOf page.Parent Is VB6SSTab Then Return 0
+            Return If(top, page.Top, page.Left)
+        End Function
     End Module
 End Namespace

@@ -346,10 +346,10 @@ Namespace VBLibrary
 
         Public Shadows Property Top As Integer
             Get
-                Return BTwips.Twips(MyBase.Top)
+                Return BTwips.Twips(MyBase.Top, Me, True)
             End Get
             Set(ByVal value As Integer)
-                MyBase.Top = BTwips.Pixels(value)
+                MyBase.Top = BTwips.Pixels(value, Me, True)
             End Set
         End Property
 

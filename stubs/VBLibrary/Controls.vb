@@ -81,19 +81,19 @@ Namespace VBLibrary
         ''' <summary>VB6's Left, Top, Width and Height, in twips.</summary>
         Public Shadows Property Left As Integer
             Get
-                Return BTwips.Twips(MyBase.Left)
+                Return BTwips.Twips(MyBase.Left, Me, False)
             End Get
             Set(ByVal value As Integer)
-                MyBase.Left = BTwips.Pixels(value)
+                MyBase.Left = BTwips.Pixels(value, Me, False)
             End Set
         End Property
 
         Public Shadows Property Top As Integer
             Get
-                Return BTwips.Twips(MyBase.Top)
+                Return BTwips.Twips(MyBase.Top, Me, True)
             End Get
             Set(ByVal value As Integer)
-                MyBase.Top = BTwips.Pixels(value)
+                MyBase.Top = BTwips.Pixels(value, Me, True)
             End Set
         End Property
 
@@ -178,10 +178,10 @@ Namespace VBLibrary
         ''' <summary>VB6's Left, in twips.</summary>
         Public Shadows Property Left As Integer
             Get
-                Return BTwips.Twips(MyBase.Left)
+                Return BTwips.Twips(MyBase.Left, Me, False)
             End Get
             Set(ByVal value As Integer)
-                MyBase.Left = BTwips.Pixels(value)
+                MyBase.Left = BTwips.Pixels(value, Me, False)
             End Set
         End Property
 
@@ -275,19 +275,19 @@ Namespace VBLibrary
         ''' <summary>VB6's Left and Top, in twips.</summary>
         Public Shadows Property Left As Integer
             Get
-                Return BTwips.Twips(MyBase.Left)
+                Return BTwips.Twips(MyBase.Left, Me, False)
             End Get
             Set(ByVal value As Integer)
-                MyBase.Left = BTwips.Pixels(value)
+                MyBase.Left = BTwips.Pixels(value, Me, False)
             End Set
         End Property
 
         Public Shadows Property Top As Integer
             Get
-                Return BTwips.Twips(MyBase.Top)
+                Return BTwips.Twips(MyBase.Top, Me, True)
             End Get
             Set(ByVal value As Integer)
-                MyBase.Top = BTwips.Pixels(value)
+                MyBase.Top = BTwips.Pixels(value, Me, True)
             End Set
         End Property
 

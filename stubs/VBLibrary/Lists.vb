@@ -165,10 +165,10 @@ Namespace VBLibrary
         ''' <summary>VB6's Left, Width and Height, in twips.</summary>
         Public Shadows Property Left As Integer
             Get
-                Return BTwips.Twips(MyBase.Left)
+                Return BTwips.Twips(MyBase.Left, Me, False)
             End Get
             Set(ByVal value As Integer)
-                MyBase.Left = BTwips.Pixels(value)
+                MyBase.Left = BTwips.Pixels(value, Me, False)
             End Set
         End Property
 
