@@ -421,6 +421,8 @@ L1:
                 lblTipoTreinamento.Caption = CStr(PL1.Retorno2)
 
             Case 8
+                ' A portfolio code picked under another supplier is not this supplier's course.
+                If CStr(PL1.Retorno1) <> txFornecedor.Text Then oCursoExterno.CodCursoExterno = ""
                 txFornecedor.Text = CStr(PL1.Retorno1)
                 lblFornecedor.Caption = CStr(PL1.Retorno2)
             Case 9

@@ -181,11 +181,7 @@ Public Class CadastrosCursosTests
     Public Sub CursoExternoVemDoPortfolioDoFornecedor()
         UI.Run(Sub()
                  Programa.Principal()
-                 LimpaCursos()
-                 Banco.Executa("DELETE FROM TRN_FORNECEDOR WHERE frnCodPrestador LIKE 'A%'")
-                 Banco.Executa("DELETE FROM TRN_FORNECEDOR_PORTFOLIO WHERE prtCodPrestador LIKE 'A%'")
-                 Banco.Executa("INSERT INTO TRN_FORNECEDOR (frnCodEmpresa, frnCodPrestador, frnRazaoSocial) VALUES ('001','AF1','Fornecedor A')")
-                 Banco.Executa("INSERT INTO TRN_FORNECEDOR_PORTFOLIO (prtCodEmpresa, prtCodPrestador, prtCodCurso, prtTituloCurso, prtCargaHoraria) VALUES ('001','AF1','AP1','Do portfolio',12)")
+                 Fornecedores()
                  CR77LibLogin.HSIS.CustomID = "CST0139"
                  Try
                      Dim guia As f77CursoGuia = Programa.Menu("mnuCadOpc", 0)
@@ -205,6 +201,32 @@ Public Class CadastrosCursosTests
                  End Try
                  Assert.Equal({"Do portfolio|1|12"}, Texto("SELECT crsTituloCurso, crsInterno, crsCargaHoraria FROM TRN_CURSO WHERE crsCodCurso = 'A03'"))
                  Assert.Equal({"AF1|AP1"}, Texto("SELECT creCodPrestador, creCodCursoExterno FROM TRN_CURSO_EXTERNO WHERE creCodCurso = 'A03'"))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OutroFornecedorDescartaOCursoDoPortfolio()
+        UI.Run(Sub()
+                 Programa.Principal()
+                 Fornecedores()
+                 Programa.ComoCliente("CST0139", Sub()
+                                                     Dim guia As f77CursoGuia = Programa.Menu("mnuCadOpc", 0)
+                                                     UI.OnShown(Of f77CursoEditaDP)(Sub(f)
+                                                                                    f.txCdCurso.Text = "A04"
+                                                                                    f.optTipo(1).Value = True
+                                                                                    Programa.Escolhe("AF1")
+                                                                                    f.cmdPlist(8).PerformClick()
+                                                                                    Programa.Escolhe("AP1")
+                                                                                    f.cmdPlist(9).PerformClick()
+                                                                                    Programa.Escolhe("AF2")
+                                                                                    f.cmdPlist(8).PerformClick()
+                                                                                    f.txDenom.Text = "Digitado"
+                                                                                    Programa.Clica(f, "SALVA")
+                                                                                    Programa.Clica(f, "SAI")
+                                                                                End Sub)
+                                                     Programa.Clica(guia, "INCLUI")
+                                                 End Sub)
+                 Assert.Equal({"AF2|"}, Texto("SELECT creCodPrestador, creCodCursoExterno FROM TRN_CURSO_EXTERNO WHERE creCodCurso = 'A04'"))
              End Sub)
     End Sub
 
@@ -483,6 +505,15 @@ Public Class CadastrosCursosTests
                          "DELETE FROM HABILID WHERE cadCodDetAssunto LIKE 'A%'", "DELETE FROM CAD_FATOR_GRAU WHERE CodFator LIKE 'A%'"}
             Banco.Executa(comando)
         Next
+    End Sub
+
+    ''' <summary>No test courses; suppliers AF1, with course AP1 in its portfolio, and AF2.</summary>
+    Private Shared Sub Fornecedores()
+        LimpaCursos()
+        Banco.Executa("DELETE FROM TRN_FORNECEDOR WHERE frnCodPrestador LIKE 'A%'")
+        Banco.Executa("DELETE FROM TRN_FORNECEDOR_PORTFOLIO WHERE prtCodPrestador LIKE 'A%'")
+        Banco.Executa("INSERT INTO TRN_FORNECEDOR (frnCodEmpresa, frnCodPrestador, frnRazaoSocial) VALUES ('001','AF1','Fornecedor A'),('001','AF2','Fornecedor B')")
+        Banco.Executa("INSERT INTO TRN_FORNECEDOR_PORTFOLIO (prtCodEmpresa, prtCodPrestador, prtCodCurso, prtTituloCurso, prtCargaHoraria) VALUES ('001','AF1','AP1','Do portfolio',12)")
     End Sub
 
     ''' <summary>Instructors and the person 7101 (registration 7101) they may be.</summary>
