@@ -314,6 +314,19 @@ Public Class CadastrosTests
     End Sub
 
     <Fact>
+    Public Sub LocaisMostraCadaBotaoDaBarraDentroDaTela()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Dim tela As fLocalGuia = Programa.Menu("mnuCadOpc", 7)
+                   Assert.True(Programa.Botao(tela, "IMPRIME").Visible)
+                   For Each chave In {"SAI", "INCLUI", "EDITA", "EXCLUI", "SALVA", "CANCELA", "IMPRIME", "ORDCOD", "ORDNOME"}
+                       Dim b = Programa.Botao(tela, chave)
+                       If b.Visible Then Assert.True(tela.ClientRectangle.Contains(tela.RectangleToClient(b.RectangleToScreen(b.ClientRectangle))), chave)
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub FatoresEGrausNoGerenciadorDeFatores()
         UI.Run(Sub()
                    Programa.Principal()

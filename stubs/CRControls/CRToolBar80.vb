@@ -113,8 +113,10 @@ Namespace CRToolBar80
             b.Name = "btn" & chave
             b.Tag = titulo
             b.Text = titulo
+            ' As narrow as its title allows (AutoSize alone keeps the 75 px default), 30 px high.
             b.AutoSize = True
-            b.Height = 30
+            b.AutoSizeMode = AutoSizeMode.GrowAndShrink
+            b.MinimumSize = New Drawing.Size(0, 30)
             ' A gap before each group, where the bar has places 2, 8 and 11.
             If valor = 3 OrElse valor = 10 OrElse valor = 12 Then b.Margin = New Padding(12, 3, 3, 3)
             dicas.SetToolTip(b, titulo)
