@@ -223,6 +223,18 @@ Namespace CRPLst80
             AddHandler OrdNome.Click, Sub() Mostra(recarrega(True), Nothing)
         End Sub
 
+        ''' <summary>
+        ''' Centred over the screen that opens it, yet kept inside the desktop, title bar included
+        ''' (Mono would centre it only after Load, wherever that falls).
+        ''' </summary>
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+            MyBase.OnLoad(e)
+            StartPosition = FormStartPosition.Manual
+            CenterToParent()
+            Dim area As Drawing.Rectangle = Screen.FromControl(Me).WorkingArea
+            Location = New Drawing.Point(Math.Max(area.Left, Math.Min(Left, area.Right - Width)), Math.Max(area.Top, Math.Min(Top, area.Bottom - Height)))
+        End Sub
+
         Private Sub Botao(ByVal b As Button, ByVal texto As String, ByVal x As Integer)
             b.Text = texto
             b.SetBounds(x, 348, 84, 26)
