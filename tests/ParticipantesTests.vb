@@ -374,6 +374,25 @@ Public Class ParticipantesTests
     ' --- rules and error paths ---
 
     <Fact>
+    Public Sub CursoEscolhidoFicaQuandoOFocoVoltaAoBotao()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Dados()
+                   Dim tela = CType(Programa.Menu("mnuTrnOpc", 3), f76Participantes)
+                   Escolhe("P91")
+                   tela.cmdPlist(2).PerformClick()
+                   UI.Pump()
+                   ' The pick list closed and its window gives the focus back to "..." (GotFocus, no Enter).
+                   GetType(Control).GetMethod("OnGotFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela.cmdPlist(2), {EventArgs.Empty})
+                   Assert.Equal("P91|Curso P", tela.txCodCurso.Text & "|" & tela.lblCurso.Caption)
+                   ' Moving to "..." within the screen clears the course for a new pick.
+                   tela.ActiveControl = tela.txCodCurso
+                   tela.ActiveControl = tela.cmdPlist(2)
+                   Assert.Equal("|", tela.txCodCurso.Text & "|" & tela.lblCurso.Caption)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TurmaSemDatasNaoRecebeInscricao()
         UI.Run(Sub()
                    Programa.Principal()

@@ -252,6 +252,10 @@ Namespace VBLibrary
                 If arr Is Nothing Then Continue For
                 For Each handler In methods.Where(Function(m) m.Name.StartsWith(field.Name & "_", StringComparison.OrdinalIgnoreCase))
                     Dim eventName = handler.Name.Substring(field.Name.Length + 1)
+                    ' VB6's GotFocus and LostFocus come when the focus moves within the form, as
+                    ' Enter and Leave do; not again when another window gives the focus back.
+                    If eventName.Equals("GotFocus", StringComparison.OrdinalIgnoreCase) Then eventName = "Enter"
+                    If eventName.Equals("LostFocus", StringComparison.OrdinalIgnoreCase) Then eventName = "Leave"
                     For Each element As DictionaryEntry In arr.Members
                         Dim ev = FindEvent(element.Value.GetType(), eventName)
                         If ev IsNot Nothing Then ev.AddEventHandler(element.Value, New IndexedHandler(Me, handler, CShort(element.Key)).ToDelegate(ev.EventHandlerType))
