@@ -93,6 +93,7 @@ Friend Class o76DisciplinaInstrutor
 
         If Not mvarDset Is Nothing Then
             mvarDset.Close()
+            mvarDset = Nothing
         End If
 
         sSQL = "SELECT * "
@@ -148,12 +149,14 @@ Err_Rotina:
                 'Registro inexistente
                 bObjErr = oErr.CR_ExibeErros(45, "", 16, "Método: Salva", 1)
                 mvarRetorno = 2
+                Reg.Close()
                 Exit Sub
             End If
         Else
             '  Registro já existente
             bObjErr = oErr.CR_ExibeErros(15, "", 16, "Método: Salva", 1)
             mvarRetorno = 2
+            Reg.Close()
             Exit Sub
         End If
 
@@ -177,6 +180,9 @@ Err_Rotina:
         '   Erro do sistema
         bObjErr = oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: Salva", 0)
         mvarRetorno = 2
+        If Not Reg Is Nothing Then
+            If Reg.State <> ADODB.ObjectStateEnum.adStateClosed Then Reg.Close()
+        End If
         Resume Sai_Rotina
     End Sub
 
