@@ -109,7 +109,7 @@ Partial Friend Class f76RelatAperfProfissional
 
         On Error GoTo L1
 
-        If VB.Trim(txMatrI.Text) <> "" And VB.Trim(txMatrF.Text) <> "" Then
+        If VB.Trim(txMatrI.Text) <> "" Or VB.Trim(txMatrF.Text) <> "" Then
             If Not (VB6Methods.IsNumeric6(VB.Trim(txMatrI.Text))) And Not (VB6Methods.IsNumeric6(VB.Trim(txMatrF.Text))) Then
                 oErr.CR_Msg(24, 64, "Crítica")
                 lblMatrI.Caption = ""

@@ -116,6 +116,10 @@ Public Class RelatoriosTests
                                    " AND {PESSOA_FUNC.pfuCodLotacao} >='L10' AND {PESSOA_FUNC.pfuCodLotacao} <='L10'" & vbLf, rel)
                    Assert.Contains("Fórmula 0: NomEmpr= 'Empresa Exemplo'", rel)
                    Assert.Contains("Fórmula 2: MatrF= 8842", rel)
+                   ' A start number typed as text, with no end: refused, not put in the formula.
+                   a.txMatrI.Text = "L1"
+                   a.txMatrF.Text = ""
+                   Assert.Contains("Conteúdo inválido ou não informado", Recusa(a, "rtappr"))
                    Programa.Clica(a, "SAI")
 
                    ' Necessidades: a lotação range of the company chosen in the list.
