@@ -243,9 +243,8 @@ L2:
     End Sub
 
     Private Sub txeDataVerif_GotFocus() Handles txeDataVerif.GotFocus
-        ' Selection starts at position 1 rather than 0, so the first character of the masked date
-        ' is left out of it.
-        txeDataVerif.SelStart = 1
+        ' Selection starts at position 0, so the whole masked date is selected.
+        txeDataVerif.SelStart = 0
         txeDataVerif.SelLength = VBLibrary.VB6Methods.Len6(txeDataVerif.Text)
     End Sub
 
@@ -334,6 +333,7 @@ L2:
         'valida pessoa
         On Error Resume Next
         If KeyAscii = 13 Then
+            llCodPessoa = -1
             ' When P_InsNumMatr is 1, the branch is passed as 0, so the registration number is
             ' looked up without regard to branch.
             llCodPessoa = oModObj.CR_fGetMatrOuPessoa(lsCodEmpresa, If(P_InsNumMatr = 1, 0, liNroFilial), lsCodAgrupMatr, 0, CLng(txMatric.Text), 3, 2)
