@@ -497,6 +497,7 @@ TrataErro:
         ' this division.
         iFatC = 100 / List1.ListCount
         iCont = 0
+        iContin = 0
 
         MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
         ' If FreeFile6 raises, ArqMsg stays -1 and the cleanup below skips closing it.
@@ -528,6 +529,7 @@ TrataErro:
         ' The loop runs from 1 to ListCount, so list positions are iCount - 1.
         For iCount = 1 To List1.ListCount
             If List1.Selected(iCount - 1) Then
+                iContin = iContin + 1
 
                 sPars = List1.List(iCount - 1)
                 i = InStr(sPars, "-")
@@ -556,7 +558,7 @@ TrataErro:
                                           "", iCont * iFatC)
         Next iCount
 
-        If iCount = 0 Then
+        If iContin = 0 Then
             MsgBox6("Nenhum Colaborador foi selecionado!", vbOKOnly + vbCritical, "Crítica")
         End If
 
