@@ -249,7 +249,7 @@ L6:
                     sNoTemp = .CodGrupo
                 End If
 
-                oNo = TWFicha.Nodes.Add(sNoPai, MSComctlLib.TreeRelationshipConstants.tvwChild, "Q" & .CodQuestao & .OrdemQuestao, .CodQuestao & " - " & .Texto & .Texto1, 0, 0)
+                oNo = TWFicha.Nodes.Add(sNoPai, MSComctlLib.TreeRelationshipConstants.tvwChild, "Q" & .CodQuestao & "_" & .OrdemQuestao, .CodQuestao & " - " & .Texto & .Texto1, 0, 0)
                 ' TWFicha_NodeClick reads this tag back, so keep the "@" format in step with that
                 ' parsing.
                 oNo.Tag = .OrdemQuestao & "@" & .CodQuestao

@@ -276,13 +276,13 @@ Public Class AvaliacaoReacaoTests
                                                      Escolhe(q, 1) : d.cmdPlist.PerformClick()
                                                      Programa.Clica(d, "SALVA")
                                                  Next
-                                                 ClicaNo(d.TWFicha, "Q92021")
+                                                 ClicaNo(d.TWFicha, "Q9202_1")
                                                  d.txOrdem.Text = "0"
                                                  UI.AnswerMsgBox(DialogResult.OK)
                                                  Programa.Clica(d, "SALVA")
                                                  d.txOrdem.Text = "2"
                                                  Programa.Clica(d, "SALVA")
-                                                 ClicaNo(d.TWFicha, "Q92011")
+                                                 ClicaNo(d.TWFicha, "Q9201_1")
                                                  UI.AnswerMsgBox(DialogResult.Yes)
                                                  Programa.Clica(d, "EXCLUI")
                                                  arvore = d.stBar.Panels(1).Text & ": " & String.Join(", ", Enumerable.Range(1, d.TWFicha.Nodes.Count).Select(Function(i) d.TWFicha.Nodes(i).Text))
