@@ -163,8 +163,8 @@ Partial Friend Class fTreinVisualizaImportEdita
                 sSetaColabOrigem(CdEmp, liFilial, lsTpPess)
 
 
-                ' Only codes 0 to 2 are shown; any other value keeps the current selection.
-                If .Situacao >= 0 And .Situacao <= 2 Then
+                ' Only codes 0 to 3 are shown; any other value keeps the current selection.
+                If .Situacao >= 0 And .Situacao <= 3 Then
                     cbSituacao.ListIndex = .Situacao
                 End If
 
@@ -373,6 +373,16 @@ Erro_sMostraTela:
                     txMatr.SetFocus()
 
                     Exit Sub
+                End If
+
+                If llCodPess <= 0 Then
+                    llCodPess = oModObj.CR_fGetMatrOuPessoa(CdEmp, If(P_InsNumMatr = 1, 0, liFilial), lsCdAgrMat, 0, txMatr.Text, 3, 2)
+                    If llCodPess = -1 Then
+                        oErr.CR_Msg(45, 16, "Crítica")
+                        lblNomeCol.Caption = ""
+                        txMatr.SetFocus()
+                        Exit Sub
+                    End If
                 End If
 
                 Me.MousePointer = MousePointerConstants.vbHourglass
@@ -599,6 +609,8 @@ Erro_Load:
         If lfLoading Or lfTbVz Then
             Exit Sub
         End If
+
+        llCodPess = 0
 
         If lfModoEdicao <> 1 Then
             lfModoEdicao = 2
