@@ -180,8 +180,9 @@ Friend Class o76Disciplina
 		End If
 		
 		
-		' The previous result is dropped first. If the query fails, LeProximo then finds no
+		' The previous result is closed and dropped first. If the query fails, LeProximo then finds no
 		' recordset and reports BDSemDados instead of reading old rows.
+		If Not mvarDset Is Nothing Then mvarDset.Close()
 		mvarDset = Nothing
 		
 		wSql = "SELECT * FROM TRN_DISCIPLINA "
@@ -233,12 +234,14 @@ LedMonta_Err:
 			If (pModo = eModoManut.eModoInclusao) Then
 				wModo = eModoManut.eModoInclusao
 			Else 
+				wDset.Close()
 				Call CR77Lib.oErr.CR_ExibeErros(45, "", 16, "Método: Salva", 1)
 				mvarRetorno = eRetorno.BDErro
 				Exit Sub
 			End If
 		Else 
 			If (pModo = eModoManut.eModoInclusao) Then
+				wDset.Close()
 				Call CR77Lib.oErr.CR_ExibeErros(15, "", 16, "Método: Salva", 1)
 				mvarRetorno = eRetorno.BDErro
 				Exit Sub
@@ -246,6 +249,7 @@ LedMonta_Err:
 				wModo = eModoManut.eModoAlteracao
 			End If
 		End If
+		wDset.Close()
 		
 		
 		If (wModo = eModoManut.eModoInclusao) Then
@@ -392,8 +396,8 @@ LbMoveDados_Err:
 		mvarCn.Execute(wSql)
 		
 		wSql = "DELETE FROM TRN_DISC_INSTRUTOR"
-		wSql = wSql & " WHERE tidCodEmpresa='" & Replace(P_EmpCurso, "'", "''") & "'"
-		wSql = wSql & " AND tidCodDisciplina='" & Replace(T_TRN.T_dcpCodDiscip, "'", "''") & "'"
+		wSql = wSql & " WHERE tidCodEmpresa='" & Replace(mdcpCodEmpresa, "'", "''") & "'"
+		wSql = wSql & " AND tidCodDisciplina='" & Replace(mdcpCodDisciplina, "'", "''") & "'"
 		mvarCn.Execute(wSql)
 		
 		mvarRetorno = eRetorno.BDSemErro
@@ -430,6 +434,7 @@ LedRem_Err:
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
 		
+		If Not mvarDset Is Nothing Then mvarDset.Close()
 		mvarDset = Nothing
 	End Sub
 	
