@@ -99,6 +99,7 @@ Friend Class o76DisciplinaCurso
 		End If
 		
 		
+		If Not (mvarDset Is Nothing) AndAlso mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
 		mvarDset = Nothing
 		
 		wSql = "SELECT dcpCodDisciplina, dcpTitulo,dcpCargaHoraria"
@@ -164,6 +165,7 @@ LedMonta_Err:
 		End If
 		
 LedSalva_Exit: 
+		If Not (wDset Is Nothing) AndAlso wDset.State = ADODB.ObjectStateEnum.adStateOpen Then wDset.Close()
 		Exit Sub
 LedSalva_Err: 
 		Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Método: Salva", 0)
@@ -251,6 +253,7 @@ LedRem_Err:
 	Private Sub Class_Terminate_VB6()
 		On Error Resume Next
 		
+		If Not (mvarDset Is Nothing) AndAlso mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
 		mvarDset = Nothing
 	End Sub
 	
