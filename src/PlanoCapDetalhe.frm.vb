@@ -141,7 +141,7 @@ Partial Class f77PlanoCapDetalhe
                         End If
 
                         Do While .Retorno = 0
-                            NodoPlano = TVPlanos.Nodes.Add("HAB" & oHstTrn.CodPessoa & oHstTrn.CodHabilConhecim, MSComctlLib.TreeRelationshipConstants.tvwChild, "EVE" & oHstTrn.CodPessoa & oHstTrn.CodHabilConhecim & .CodCurso & .CodEvento,
+                            NodoPlano = TVPlanos.Nodes.Add("HAB" & oHstTrn.CodPessoa & oHstTrn.CodHabilConhecim, MSComctlLib.TreeRelationshipConstants.tvwChild, "EVE" & oHstTrn.CodPessoa & oHstTrn.CodHabilConhecim & .CodCurso & "|" & .CodEvento,
                                                           .CodCurso & "/" & .CodEvento & "-" & .EventoDenominacao, 0, 0)
                             NodoPlano.Tag = .CodEvento
                             NodoPlano.Image = 8
@@ -352,7 +352,7 @@ VB_ErrorHandler:
 
     Private Sub List1_KeyDown(ByRef KeyCode As Short, ByRef Shift As Short) Handles List1.KeyDown
         ' Key code 46 is Delete.
-        If KeyCode = 46 Then
+        If KeyCode = 46 And List1.ListIndex >= 0 Then
             List1.RemoveItem(List1.ListIndex)
         End If
     End Sub

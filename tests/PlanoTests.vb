@@ -440,6 +440,19 @@ Public Class PlanoTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub DetalheDeleteNaListaDeHabilidadesVazia()
+        Teste(Sub()
+                   Pessoas(0)
+                   Detalhe(Sub(d)
+                               d.SSTab1.Tab = 2
+                               d.List1.Clear()
+                               Evento(d.List1, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+                               Assert.Equal(0, d.List1.ListCount)
+                           End Sub)
+               End Sub)
+    End Sub
+
     ' ---- J16.1: registering in an event, removing the dismissed, clearing ----
 
     <Fact>
@@ -585,7 +598,7 @@ Public Class PlanoTests
                                Digita(d.txMatric, "7701")
                                Assert.Equal("MODO CONSULTA", d.lblMODO.Caption)
                                d.chkPlanoAcomp.Value = VBLibrary.VBRUN.CheckBoxConstants.vbChecked
-                               Assert.Equal("PC1/PE1-", d.TVPlanos.Nodes("EVE7701PH1PC1PE1").Text)
+                               Assert.Equal("PC1/PE1-", d.TVPlanos.Nodes("EVE7701PH1PC1|PE1").Text)
                                d.SSTab1.Tab = 3
                                ' only the skill in the plan (PH1) counts as the plan's investment
                                Assert.Equal({"225,00", "1", "1", "8"}, {d.lblInvest.Caption, d.lblAtivRealizada.Caption, d.lblColabTreinados.Caption, d.lblQHRealizada.Caption})
