@@ -403,6 +403,8 @@ L1:
             S = S & " AND tcdCodDisciplina=dcpCodDisciplina"
             S = S & " AND tcdCodEmpresa='" & Replace(CR77Lib.P_EmpCurso, "'", "''") & "'"
             S = S & " AND tcdCodCurso='" & Replace(pCurso, "'", "''") & "'"
+            rs.Close()
+            rs = Nothing
             rs = HSIS.BDConexao.Execute(S, , 0)
             If rs.EOF Then
                 T_RegCurso.CargaHoraria = 0
@@ -421,6 +423,8 @@ L1:
         S = S & " WHERE edtCodEmpresa='" & Replace(CR77Lib.P_EmpCurso, "'", "''") & "'"
         S = S & " AND edtCodCurso='" & Replace(pCurso, "'", "''") & "'"
         S = S & " AND edtCodEvento='" & Replace(pEvento, "'", "''") & "'"
+        rs.Close()
+        rs = Nothing
         rs = HSIS.BDConexao.Execute(S, , 0)
         ' MIN and MAX always return one row, so EOF is not the empty case. An event without dates
         ' yields NULL in both columns, which the check below catches.
@@ -500,6 +504,8 @@ L2:
         CR77LibLogin.HSIS.BDConexao.Execute(S)
         T_f76RegCursoCurriculo = True
 L0:
+        If Not rs Is Nothing Then rs.Close()
+        rs = Nothing
         Exit Function
 L1:
         CR77Lib.oErr.CR_ExibeErros(ERR.Number, ERR.Description, 16, "Registra Curso no Currículo", 0)
