@@ -130,6 +130,7 @@ Partial Class fLocalEdita
                     ' The audit text joins the mode and the code, e.g. "Local/Edita/Local:"
                     ' followed by the code.
                     oAudit.CR_Registra("Local/" & lsModoEdicao & "/Local:" & txCdLocal.Text)
+                    lsModoEdicao = "Edita"
                     sMostraTela(3)
                 Else
                     Call CRTBAR1.CR_ClicaBotao(crEnumTBBotoes.crTBCancela)
@@ -334,6 +335,7 @@ End Sub
         If oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Exibição da Tela") = 5 Then
             Resume Next
         End If
+        lfLoading = False
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
     End Sub
 
