@@ -63,11 +63,11 @@ Partial Friend Class f76ARFichaTabulacao
         Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
 
         '--> 1. Dados do header da primeira pagina
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.SetFormula("PeriodoInic= '" & PeriodoDe & "'", 1)
         Report1.SetFormula("PeriodoFim= '" & PeriodoAte & "'", 2)
         Report1.SetFormula("TotResp= '" & lblTotResp.Caption & "'", 3)
-        Report1.SetFormula("Curso= '" & txCodCurso.Text & " - " & lblCurso.Caption & "'", 4)
+        Report1.SetFormula("Curso= '" & Replace(txCodCurso.Text & " - " & lblCurso.Caption, "'", "''") & "'", 4)
 
 
         Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rttbre", False, 0)
@@ -79,7 +79,7 @@ Partial Friend Class f76ARFichaTabulacao
         ' Both dates are passed as Date(year, month, day) built from the typed text, and "in ...
         ' to ..." includes both ends.
         strSeleS = "{TRN_EVENTO.eveCodEmpresa} = '" & CR77Lib.P_EmpCurso & "'"
-        strSeleS = strSeleS & " AND {TRN_EVENTO.eveCodCurso} = '" & txCodCurso.Text & "'"
+        strSeleS = strSeleS & " AND {TRN_EVENTO.eveCodCurso} = '" & Replace(txCodCurso.Text, "'", "''") & "'"
         strSeleS = strSeleS & " AND {TRN_EVENTO.eveDataInicio} in Date(" & Year(PeriodoDe) & "," & Month(PeriodoDe) & "," & Day(PeriodoDe) & ") to  Date(" & Year(PeriodoAte) & "," & Month(PeriodoAte) & "," & Day(PeriodoAte) & ")"
         objSubRep.SeletionFormula = strSeleS
         objSubRep.Nome = "comentarios"
@@ -100,7 +100,7 @@ Partial Friend Class f76ARFichaTabulacao
             ' comments subreport.
             If NomeSubRel <> "logo" Then
                 strSeleS = "{TRN_EVENTO.eveCodEmpresa} = '" & CR77Lib.P_EmpCurso & "'"
-                strSeleS = strSeleS & " AND {TRN_EVENTO.eveCodCurso} = '" & txCodCurso.Text & "'"
+                strSeleS = strSeleS & " AND {TRN_EVENTO.eveCodCurso} = '" & Replace(txCodCurso.Text, "'", "''") & "'"
                 strSeleS = strSeleS & " AND {TRN_EVENTO.eveDataInicio} in Date(" & Year(PeriodoDe) & "," & Month(PeriodoDe) & "," & Day(PeriodoDe) & ") to  Date(" & Year(PeriodoAte) & "," & Month(PeriodoAte) & "," & Day(PeriodoAte) & ")"
                 Report1.SelectionFormula = strSeleS
 
