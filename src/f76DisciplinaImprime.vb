@@ -20,11 +20,11 @@ Partial Friend Class f76DisciplinaImprime
 		
 		' Index 1 is Seleção Corrente, which limits the company filter to one subject.
 		If optOpc.Item(1).Value Then
-			sParte = sParte & " AND {TRN_DISCIPLINA.dcpCodDisciplina} = '" & sCodDisc & "'"
+			sParte = sParte & " AND {TRN_DISCIPLINA.dcpCodDisciplina} = '" & Replace(sCodDisc, "'", "''") & "'"
 		End If
 		
 		Report1.SelectionFormula = sParte
-		Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rtdisc", False, 0)
 		
 		' A False result reports the manager's own code and message; raised errors go to
