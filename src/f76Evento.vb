@@ -46,6 +46,9 @@ Friend Class f76Evento
         f76EventoInstrutores.Show(1)
         Refresh()
 
+        'Guarda o codigo do evento antes de limpar a toolbar
+        Dim sCodEvento As String = T_TRN.T_eveCodEvento
+
         'Retorna a toolbar pre-padrao
         CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crTBClear)
 
@@ -56,7 +59,7 @@ Friend Class f76Evento
             With oEvento
                 .CodEmpresa = CR77Lib.P_EmpCurso
                 .CodCurso = txCdCurso.Text
-                .CodEvento = T_TRN.T_eveCodEvento
+                .CodEvento = sCodEvento
 
                 'Busca o evento para alterar a situacao
                 Call .AlteraSituacao(T_TRN.T_Opcoes.SitDefaultEvento)
