@@ -12,6 +12,7 @@ Partial Friend Class f76EventoDP
         ' Child forms read the privilege and the result through T_TRN, so these must be set before
         ' Show and read after it.
         T_TRN.T_eveUsrPriv = lsUsrPrivInd
+        T_TRN.T_eveCodEvento = T_TRN.T_eveCodEventoSel
         f76EventoInstrutores.Show(1, Nothing)
         Refresh()
         CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.tbConsulta)
@@ -19,8 +20,8 @@ Partial Friend Class f76EventoDP
             With oEvento
                 .CodEmpresa = CR77Lib.P_EmpCurso
                 .CodCurso = txCdCurso.Text
-                .CodEvento = T_TRN.T_eveCodEvento
-                ' Uses T_eveCodEvento, which is set by a double click and cleared by CANCELA.
+                .CodEvento = T_TRN.T_eveCodEventoSel
+                ' Uses T_eveCodEventoSel, which is set by a single or double click on a row.
                 .AlteraSituacao(T_TRN.T_Opcoes.SitDefaultEvento)
             End With
             sBuscaEventos()
@@ -111,6 +112,7 @@ Partial Friend Class f76EventoDP
                     ' becomes "03", which converts to 3.
                     iConta = 0 & rs.Fields("c").Value
                 End If
+                rs.Close()
                 ' The second warning appears only when participants are linked.
                 If iConta > 0 Then
                     lsSql = "Os participantes vinculados a este evento também serão excluídos! Continua?"
