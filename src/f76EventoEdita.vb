@@ -695,7 +695,7 @@ Trata_Erro:
 
         End Select
         ' Set before filling the controls, so their Change handlers do not enable Save. It is
-        ' reset to False only when the event is found.
+        ' reset to False at Sai, also when the event is not found or the load fails.
         lfLoading = True
         With oEvento
             .CodEmpresa = P_EmpCurso
@@ -791,6 +791,7 @@ Trata_Erro:
         End With
 
 Sai:
+        lfLoading = False
         Me.MousePointer = 0
         Exit Sub
 
