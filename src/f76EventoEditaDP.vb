@@ -855,6 +855,7 @@ TrataErro:
         lfLoading = 0
 
 Saida:
+        lfLoading = 0
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
 
