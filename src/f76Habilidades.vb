@@ -395,6 +395,7 @@ Nivel_Err:
         End Select
 
 Nivel_Sai:
+        lfLoading = False
         Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
         Exit Sub
 
@@ -426,7 +427,7 @@ Nivel_Err:
                 Case 0
                     txGrupoFator.Text = PL1.Retorno1
                     lblGrupofator.Caption = PL1.Retorno2
-                    Me.frHabilidades.Caption = Me.frHabilidades.Caption & Space(30) & "*** Origem Cadastro de Competências"
+                    Me.frHabilidades.Caption = "<Inclusão>" & Space(30) & "*** Origem Cadastro de Competências"
 
                     ' After a group is picked, the code and denomination are filled in from
                     ' T_TRN.oFator for that group.
