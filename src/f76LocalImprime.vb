@@ -44,7 +44,7 @@ Partial Friend Class f76LocalImprime
                 If optOpc(1).Value Then
                     clauFiltro = "{TRN_LOCAL.locCodLocal} = '" & cmdBase & "'"
                 End If
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.ReportFileName = CR_f76MontaNomeExterno("rtlocl", False, 0)
 
             Case Me.optTipoEmissao(1).Value 'Uso de Locais
@@ -56,13 +56,13 @@ Partial Friend Class f76LocalImprime
                     If Not VB6.VB6Methods.IsDate6(mskdtIniCorrente.FormattedText) Then
                         VB6.VB6Methods.MsgBox6("Data inválida ou faltando!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Aviso")
                         mskdtIniCorrente.SetFocus()
-                        Exit Sub
+                        GoTo FIM
                     End If
 
                     If Not VB6.VB6Methods.IsDate6(mskdtFimCorrente.FormattedText) Then
                         VB6.VB6Methods.MsgBox6("Data inválida ou faltando!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Aviso")
                         mskdtFimCorrente.SetFocus()
-                        Exit Sub
+                        GoTo FIM
                     End If
 
                     clauFiltro = "{TRN_LOCAL.locCodLocal} = '" & cmdBase & "'"
@@ -74,13 +74,13 @@ Partial Friend Class f76LocalImprime
                     If Not VB6.VB6Methods.IsDate6(mskdtIniTodos.FormattedText) Then
                         VB6.VB6Methods.MsgBox6("Data inválida ou faltando!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Aviso")
                         mskdtIniTodos.SetFocus()
-                        Exit Sub
+                        GoTo FIM
                     End If
 
                     If Not VB6.VB6Methods.IsDate6(mskdtFimTodos.FormattedText) Then
                         VB6.VB6Methods.MsgBox6("Data inválida ou faltando!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Aviso")
                         mskdtFimTodos.SetFocus()
-                        Exit Sub
+                        GoTo FIM
                     End If
 
                     dDtIni = mskdtIniTodos.FormattedText
@@ -96,7 +96,7 @@ Partial Friend Class f76LocalImprime
                 clauFiltro = clauFiltro & " {TRN_EVENTO.EVEDATAINICIO} in Date(" & Year(dDtIni) & "," & Month(dDtIni) & "," & Day(dDtIni) & ") to  Date(" & Year(dDtFim) & "," & Month(dDtFim) & "," & Day(dDtFim) & ")"
 
                 'Mostrar o nome da empresa ...
-                Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 
                 'Nome do Relatório ...
                 Report1.ReportFileName = CR_f76MontaNomeExterno("rtuloc", False, 0)
