@@ -70,7 +70,7 @@ Friend Class f76ParticipanteImp
         Select Case OpcImp
             Case 0
                 'Lista de Frequência
-                Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.SetFormula("CustomID= '" & CR77LibLogin.HSIS.CustomID & "'", 1)
                 Report1.SetFormula("", 2)
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rtlpre", False, 0)
@@ -94,7 +94,7 @@ Friend Class f76ParticipanteImp
                     ' This skips Report1.Action, so nothing is previewed or printed for e-mail.
                     GoTo L1
                 Else
-                    Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+                    Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
                     If chkConvite.Value = 0 Then
                         ' This mapping is the reverse of the checkbox: unchecked ("Convite") sends
                         ' IdConvite 1, checked ("Convocação") sends 0.
@@ -112,7 +112,7 @@ Friend Class f76ParticipanteImp
                 End If
 
             Case 2          'Outros relatórios
-                Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.SetFormula("", 1)
 
                 ' semdCodRelat holds the code chosen in the picklist, and the name is looked up
@@ -126,7 +126,7 @@ Friend Class f76ParticipanteImp
                 Next i
             Case 3
                 'Fichas de Avaliação de Reação
-                Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+                Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
                 Report1.SetFormula("CustomID= '" & CR77LibLogin.HSIS.CustomID & "'", 1)
                 Report1.SetFormula("", 2)
                 Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rtfavr", False, 0)
@@ -148,7 +148,8 @@ L1:
         MousePointer = VB6.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
 L2:
-        ' Any runtime error only restores the cursor. It shows no message.
+        ' Any runtime error is shown to the user, then the cursor is restored.
+        CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Impressão", 0)
         Resume L1
     End Sub
     Private Sub cmdPLst_Click(ByRef Index As Short)
