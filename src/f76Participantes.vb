@@ -293,9 +293,11 @@ L0:
         Dim oPerfil As CRLgnMgr80.CRPerfil
 
         ' Grava os dados atuais de usuário para restauração após processo
-        iBkpUsrNvl = CR77LibLogin.HSIS.UsrNivel
-        sBkpUsrNome = CR77LibLogin.HSIS.UsrNome
-        sBkpPrivNvl = CR77LibLogin.HSIS.UsrPrivilegioNivel
+        If Trim(sBkpUsrNome) = "" Then
+            iBkpUsrNvl = CR77LibLogin.HSIS.UsrNivel
+            sBkpUsrNome = CR77LibLogin.HSIS.UsrNome
+            sBkpPrivNvl = CR77LibLogin.HSIS.UsrPrivilegioNivel
+        End If
 
         ' Caso o usuário já tenha privilégio habilitado, nem executa o processo abaixo
         If CR77LibLogin.HSIS.UsrNivel > 0 Then
@@ -1085,6 +1087,7 @@ L18:
                 ' An event lacking either date stops here with the grid cleared and disabled.
                 If .DataInicio = "" Or .DataTermino = "" Then
                     VB6Methods.MsgBox6("Evento não possui data!", MsgBoxStyle.Critical, "Crítica")
+                    lValorEvento = 0
                     sSetTela(False)
                     Exit Sub
                 End If
@@ -1327,7 +1330,7 @@ L18:
 
     Private Sub txCodCurso_Change() Handles txCodCurso.Change
 
-        If lfAltCusto Then
+        If lfAltCusto And lblNroPart.Caption <> "" Then
             If Trim(txCodCurso.Text) <> "" And Trim(txCdEvento.Text) <> "" Then
                 ' Atualiza Custos do Rateio
                 With oEve

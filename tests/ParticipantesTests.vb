@@ -184,6 +184,8 @@ Public Class ParticipantesTests
                        Assert.Equal("1", Banco.Valor("SELECT COUNT(*) FROM SIS_AUDITORIA WHERE Descricao = 'Reabertura de Turma: P91-P9E1'"))
                        Clique(tela.grPart, 1)
                        Assert.True(tela.frEdicao.Enabled)
+                       ' A second click keeps the session's own user to give back.
+                       tela.cmdReabTurma.PerformClick()
                        ' Leaving gives the session back to its own user.
                        Programa.Clica(tela, "SAI")
                        Assert.Equal("P9USER", CR77LibLogin.HSIS.UsrNome)
