@@ -222,7 +222,6 @@ Partial Class f76PlanoCapImprime
             Else
                 If txLotacI.Text <> "" And txLotacF.Text = "" Then
                     txLotacF.Text = txLotacI.Text
-                    Exit Sub
                 End If
             End If
         End If
@@ -232,12 +231,12 @@ Partial Class f76PlanoCapImprime
             ' picklist button of the missing end.
             If txHabilI.Text = "" And txHabilF.Text <> "" Then
                 oErr.CR_Msg(24, vbInformation, "Crítica")
-                cmdPLst(3).SetFocus()
+                cmdPLst(4).SetFocus()
                 Exit Sub
             Else
                 If txHabilI.Text <> "" And txHabilF.Text = "" Then
                     oErr.CR_Msg(24, vbInformation, "Crítica")
-                    cmdPLst(4).SetFocus()
+                    cmdPLst(5).SetFocus()
                     Exit Sub
                 End If
             End If
@@ -266,7 +265,7 @@ Partial Class f76PlanoCapImprime
         If Not opRelPlano(5).Value Then     'deixo assim todos os relat.
 
             sFormula = "{TRN_PLANOCAP_HEADER.capCodEmpresa} = '" & P_EmpCurso & "'"
-            sFormula = sFormula & " AND {TRN_PLANOCAP_HEADER.capCodPlanoCapacitacao} = '" & T_pcpCodPlano & "'"
+            sFormula = sFormula & " AND {TRN_PLANOCAP_HEADER.capCodPlanoCapacitacao} = '" & Replace(T_pcpCodPlano, "'", "''") & "'"
 
             sFormula = sFormula & " AND {TRN_PLANOCAP_HEADER.capVersao} = " & CStr(T_pcpVersao)
             sFormula = sFormula & " AND {TRN_PLANOCAP_HEADER.capRevisao} = " & CStr(T_pcpRevisao)
@@ -330,7 +329,7 @@ Partial Class f76PlanoCapImprime
             sFormula = "{TRN_HIST_TREINAMENTO.htrCodEmpresa} = '" & P_EmpCurso & "'"
             ' The supplement report reads the history table, so the plan key fields and the
             ' lotation range use the htr columns instead of the plan header and detail columns.
-            sFormula = sFormula & " AND {TRN_HIST_TREINAMENTO.htrCodPlanoCapacitacao} = '" & T_pcpCodPlano & "'"
+            sFormula = sFormula & " AND {TRN_HIST_TREINAMENTO.htrCodPlanoCapacitacao} = '" & Replace(T_pcpCodPlano, "'", "''") & "'"
 
             sFormula = sFormula & " AND {TRN_HIST_TREINAMENTO.htrVersaoPlano} = " & CStr(T_pcpVersao)
             sFormula = sFormula & " AND {TRN_HIST_TREINAMENTO.htrRevisaoPlano} = " & CStr(T_pcpRevisao)
@@ -350,7 +349,7 @@ Partial Class f76PlanoCapImprime
 
         Report1.SelectionFormula = sFormula
 
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.ZENTATRA.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.ZENTATRA.NomeEmpresa, "'", "''") & "'", 0)
 
         ' Lotacao
         If opRelPlano(0).Value Then
