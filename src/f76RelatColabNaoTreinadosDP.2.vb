@@ -51,9 +51,9 @@ Finaliza:
 TrataErro: 
 		Dim wRetorno As Short
 		wRetorno = CR77Lib.oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Carrega Cursos")
-        ' A handler result of 5 resumes at the statement after the one that failed. Any other
-        ' result jumps to Finaliza.
-        If wRetorno = 5 Then
+        ' A handler result of 5 resumes at the statement after the one that failed, unless the
+        ' query itself failed and left no recordset. Any other result jumps to Finaliza.
+        If wRetorno = 5 AndAlso Not rs Is Nothing Then
             Resume Next
         End If
 		Resume Finaliza
@@ -98,7 +98,7 @@ Finaliza:
 TrataErro: 
 		Dim wRetorno As Short
 		wRetorno = CR77Lib.oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Carrega Cargos")
-        If wRetorno = 5 Then
+        If wRetorno = 5 AndAlso Not rs Is Nothing Then
             Resume Next
         End If
 		Resume Finaliza
