@@ -263,7 +263,7 @@ Partial Friend Class f76RelatColabNaoTreinadosDP
                     ' Formula slots are positional and differ per branch. Here NomEmpr is slot 0
                     ' and Admissoes slot 1. In the criticism branch CriClassif takes slot 0 and
                     ' the others shift up.
-                    Me.Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+                    Me.Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
                     ' The admission heading is set only when both dates are valid, because the
                     ' earlier check lets both stay empty.
                     If CR77Lib.oLib.CR_fIsDate(Me.mskDtAdmI.FormattedText) And CR77Lib.oLib.CR_fIsDate(Me.mskDtAdmF.FormattedText) Then
@@ -436,7 +436,7 @@ Partial Friend Class f76RelatColabNaoTreinadosDP
                     Else
                         Me.Report1.SetFormula("CriClassif= 1", 0)
                     End If
-                    Me.Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 1)
+                    Me.Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 1)
                     If CR77Lib.oLib.CR_fIsDate(Me.mskDtAdmI.FormattedText) And CR77Lib.oLib.CR_fIsDate(Me.mskDtAdmF.FormattedText) Then
                         Me.Report1.SetFormula("Admissoes= 'Admissões: " & Me.mskDtAdmI.FormattedText & " a " & Me.mskDtAdmF.FormattedText & "'", 2)
                     End If
@@ -640,7 +640,9 @@ Partial Friend Class f76RelatColabNaoTreinadosDP
 
                     ' The grouping filters come first, followed by the text from MontaSelForm,
                     ' which must start with " AND " or be empty.
-                    Me.Report1.SelectionFormula = Where & sWhereL
+                    Where = Where & sWhereL
+                    If Mid(Where, 1, 5) = " AND " Then Where = Mid(Where, 6)
+                    Me.Report1.SelectionFormula = Where
                     Me.Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rtctre", False, 0)
                 End If
 
