@@ -161,7 +161,7 @@ Partial Friend Class f76RelatColabNaoTreinadosDP
             chkGeral.Enabled = False
         End If
 
-        If P_EmpCurso = "000" Then
+        If P_EmpCurso = "000" And oSegMgr.CR_Restricao = 0 Then
             chkGeral.Enabled = True
         Else
             chkGeral.Enabled = False
@@ -384,9 +384,9 @@ Finaliza:
         Exit Sub
 Trata_Erro:
         i = oErr.CR_TrataErros(Err.Number, ErrorToString, 0, "Carrega Tipos de Pessoa")
-        ' A handler result of 5 resumes at the statement after the failing one. Any other result
-        ' jumps to the cleanup.
-        If i = 5 Then
+        ' A handler result of 5 resumes at the statement after the failing one, unless no
+        ' recordset was opened. Any other result jumps to the cleanup.
+        If i = 5 AndAlso Not rs Is Nothing Then
             Resume Next
         End If
         Resume Finaliza
@@ -420,7 +420,7 @@ Finaliza:
         Exit Sub
 Trata_Erro:
         i = oErr.CR_TrataErros(Err.Number, ErrorToString, 0, "Carrega Tipos de Pessoa")
-        If i = 5 Then
+        If i = 5 AndAlso Not rs Is Nothing Then
             Resume Next
         End If
         Resume Finaliza
@@ -457,7 +457,7 @@ Finaliza:
         Exit Sub
 Trata_Erro:
         i = oErr.CR_TrataErros(Err.Number, ErrorToString, 0, "Carrega Filiais")
-        If i = 5 Then
+        If i = 5 AndAlso Not rs Is Nothing Then
             Resume Next
         End If
         Resume Finaliza
