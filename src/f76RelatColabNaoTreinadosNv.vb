@@ -70,10 +70,10 @@ Sai:
 		
 		Exit Sub
 TrataErro: 
-		' A result of 5 from CR_TrataErros resumes at the statement after the failing one. Any
-		' other result ends the load through Sai, which closes the recordset.
+		' A result of 5 from CR_TrataErros resumes at the statement after the failing one, unless
+		' the query left no recordset. Any other result ends the load through Sai, which closes it.
 		Dim ErrNum As Short = CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Carrega Cursos")
-		If ErrNum = 5 Then
+		If ErrNum = 5 AndAlso Not TBTemp Is Nothing Then
 			Resume Next
 		End If
 		Resume Sai
@@ -105,7 +105,7 @@ Sai:
 		Exit Sub
 TrataErro: 
 		Dim ErrNum As Short = CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Carrega Cargos")
-		If ErrNum = 5 Then
+		If ErrNum = 5 AndAlso Not TBTemp Is Nothing Then
 			Resume Next
 		End If
 		Resume Sai
@@ -410,7 +410,7 @@ TrataErro:
                     ' The main report filters only by course company and checked courses; the
                     ' subreport filters come from MontaSelForm below.
                     Report1.SelectionFormula = sSelForm2
-                    Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                    Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
                     If CR77Lib.oLib.CR_fIsDate(mskDtAdmI.FormattedText) And CR77Lib.oLib.CR_fIsDate(mskDtAdmF.FormattedText) Then
                         Report1.SetFormula("Admissoes= 'Admissões: " & mskDtAdmI.FormattedText & " a " & mskDtAdmF.FormattedText & "'", 1)
                     End If
@@ -583,7 +583,7 @@ TrataErro:
                     Else
                         Report1.SetFormula("CriClassif= 1", 0)
                     End If
-                    Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 1)
+                    Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 1)
                     If CR77Lib.oLib.CR_fIsDate(mskDtAdmI.FormattedText) And CR77Lib.oLib.CR_fIsDate(mskDtAdmF.FormattedText) Then
                         Report1.SetFormula("Admissoes= 'Admissões: " & mskDtAdmI.FormattedText & " a " & mskDtAdmF.FormattedText & "'", 2)
                     End If
@@ -773,8 +773,8 @@ TrataErro:
 		End If
 		
 		' This test sets the final state of chkGeral, after the CR_Restricao test above. The box
-		' is enabled only when P_EmpCurso is "000".
-		If CR77Lib.P_EmpCurso = "000" Then
+		' is enabled only when P_EmpCurso is "000" and CR_Restricao is 0.
+		If CR77Lib.P_EmpCurso = "000" And CR77Lib.oSegMgr.CR_Restricao = 0 Then
 			chkGeral.Enabled = True
 		Else
 			chkGeral.Enabled = False
@@ -866,7 +866,7 @@ Sai:
 		Exit Sub
 TrataErro: 
 		Dim ErrNum As Short = CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Carrega Tipos de Pessoa")
-		If ErrNum = 5 Then
+		If ErrNum = 5 AndAlso Not TBTemp Is Nothing Then
 			Resume Next
 		End If
 		Resume Sai
@@ -902,7 +902,7 @@ Sai:
         Exit Sub
 TrataErro:
         Dim Errnum As Short = CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Carrega Filiais")
-        If Errnum = 5 Then
+        If Errnum = 5 AndAlso Not TBTemp Is Nothing Then
             Resume Next
         End If
         Resume Sai
@@ -937,7 +937,7 @@ Sai:
 		Exit Sub
 TrataErro: 
 		Dim ErrNum As Short = CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Carrega Lotações")
-		If ErrNum = 5 Then
+		If ErrNum = 5 AndAlso Not TBTemp Is Nothing Then
 			Resume Next
 		End If
 		Resume Sai
@@ -972,7 +972,7 @@ Sai:
         Exit Sub
 TrataErro:
         Dim ErrNum As Short = CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Carrega Situações")
-        If ErrNum = 5 Then
+        If ErrNum = 5 AndAlso Not TBTemp Is Nothing Then
             Resume Next
         End If
         Resume Sai

@@ -245,6 +245,26 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
+    Public Sub TodasAsEmpresasNaoSaoOferecidasAUsuarioComRestricao()
+        UI.Run(Sub()
+                   Programa.Principal()
+                   Dim usuario = CR77LibLogin.HSIS.UsrNome, nivel = CR77LibLogin.HSIS.UsrNivel, empCurso = CR77Lib.P_EmpCurso
+                   Banco.Executa("DELETE FROM SIS_USUARIO_EMPRESA WHERE CodUsuario = 'L9USER'")
+                   Banco.Executa("INSERT INTO SIS_USUARIO_EMPRESA VALUES ('L9USER', ?, 1)", CR77LibLogin.HSIS.CodEmpresa)
+                   Try
+                       ' The shared course company offers every company's people, but not to a user restricted in this one.
+                       CR77Lib.P_EmpCurso = "000"
+                       CR77LibLogin.HSIS.UsrNome = "L9USER" : CR77LibLogin.HSIS.UsrNivel = 1
+                       Dim t = CType(Programa.Menu("mnuRelOpc", 6), f76RelatColabNaoTreinadosNv)
+                       Assert.False(t.chkGeral.Enabled)
+                   Finally
+                       CR77LibLogin.HSIS.UsrNome = usuario : CR77LibLogin.HSIS.UsrNivel = nivel
+                       CR77Lib.P_EmpCurso = empCurso
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ColaboradoresTreinadosDoClienteCST0139PorArea()
         UI.Run(Sub()
                    Programa.Principal()
