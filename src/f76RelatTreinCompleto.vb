@@ -88,7 +88,7 @@ Partial Class f76RelatTreinCompleto
         Me.Report1.SelectionFormula = lSelectionFormula
 
         'PASSA PARAMETROS PARA FORMULA DO RELATORIO
-        Me.Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Me.Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
         ' The slot numbers 0 to 6 are the formula positions. The dates are passed as the user
         ' typed them.
         Me.Report1.SetFormula("PeriodoInic= '" & d1 & "'", 1)
@@ -101,8 +101,8 @@ Partial Class f76RelatTreinCompleto
         Else
             Me.Report1.SetFormula("TipoDiscipl= 1", 3)
         End If
-        Me.Report1.SetFormula("CursoIn= '" & Me.txCdCursoIn.Text & "-" & Me.lblCursoInicial.Caption & "'", 4)
-        Me.Report1.SetFormula("CursoFn= '" & Me.txCdCursoFn.Text & "-" & Me.lblCursoFinal.Caption & "'", 5)
+        Me.Report1.SetFormula("CursoIn= '" & Replace(Me.txCdCursoIn.Text & "-" & Me.lblCursoInicial.Caption, "'", "''") & "'", 4)
+        Me.Report1.SetFormula("CursoFn= '" & Replace(Me.txCdCursoFn.Text & "-" & Me.lblCursoFinal.Caption, "'", "''") & "'", 5)
         Me.Report1.SetFormula("PlanoVR= 'Plano: " & Me.txCodPlano.Text & _
                               "   Versão: " & Me.txVersao.text & _
                               "   Revisão: " & Me.txRevisao.Text & "'", 6)
