@@ -89,18 +89,18 @@ Partial Friend Class f76RelatTreinExtraPlanoB
 		' are written as text. If CDate gives 5 March 2024, this produces Date(2024,3,5).
 		sTitulos = sTitulos & " AND {TRN_EVENTO.eveDataInicio}" & " in Date(" & Year(CDate(dDataIniRel)) & "," & Month(CDate(dDataIniRel)) & "," & Day(CDate(dDataIniRel)) & ")" & " to " & " Date(" & Year(CDate(dDataFimRel)) & "," & Month(CDate(dDataFimRel)) & "," & Day(CDate(dDataFimRel)) & ")"
 		If txLotacI.Text <> "" Then
-			sTitulos = sTitulos & " AND {TRN_HIST_TREINAMENTO.htrCodLotacao} >='" & txLotacI.Text & "'"
-			sTitulos = sTitulos & " AND {TRN_HIST_TREINAMENTO.htrCodLotacao} <='" & txLotacF.Text & "'"
+			sTitulos = sTitulos & " AND {TRN_HIST_TREINAMENTO.htrCodLotacao} >='" & Replace(txLotacI.Text, "'", "''") & "'"
+			sTitulos = sTitulos & " AND {TRN_HIST_TREINAMENTO.htrCodLotacao} <='" & Replace(txLotacF.Text, "'", "''") & "'"
 		End If
 		Report1.SelectionFormula = sTitulos
 
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		' The period formulas receive the date text as typed, not the converted dates.
 		Report1.SetFormula("PeriodoInic= '" & dDataIniRel & "'", 1)
 		Report1.SetFormula("PeriodoFim= '" & dDataFimRel & "'", 2)
 		' With no unit range chosen, these formulas print just "-".
-		Report1.SetFormula("LotInic= '" & txLotacI.Text & "-" & lblLotacInicial.Caption & "'", 3)
-		Report1.SetFormula("LotFinal= '" & txLotacF.Text & "-" & lblLotacFinal.Caption & "'", 4)
+		Report1.SetFormula("LotInic= '" & Replace(txLotacI.Text & "-" & lblLotacInicial.Caption, "'", "''") & "'", 3)
+		Report1.SetFormula("LotFinal= '" & Replace(txLotacF.Text & "-" & lblLotacFinal.Caption, "'", "''") & "'", 4)
 		' Keep this before the loop below, which walks the subreports of the report named here;
 		' each subreport gets its own logon.
 		Report1.ReportFileName = CR_f76MontaNomeExterno("rttrex", False, 0)
