@@ -99,12 +99,12 @@ Partial Friend Class f76RelatTreinResumo
         '*** Definição/Atribuição das fórmulas de cabeçalho do Relatório (TODA PARAMETRIZAÇÃO DEVE SER FEITA NESTE MODULO) *****
         Report1.SelectionFormula = formulastr
 
-        Report1.SetFormula("NomEmpr= '" + CR77LibLogin.HSIS.NomeEmpresa + "'", 0)
+        Report1.SetFormula("NomEmpr= '" + Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") + "'", 0)
         Report1.SetFormula("PeriodoInic= '" & DataInicio & "'", 1)
         Report1.SetFormula("PeriodoFim= '" & DataFinal & "'", 2)
 
-        Report1.SetFormula("LotInic= '" & txLotacI.Text & "-" & lblLotacInicial.Caption & "'", 3)
-        Report1.SetFormula("LotFinal= '" & txLotacF.Text & "-" & lblLotacFinal.Caption & "'", 4)
+        Report1.SetFormula("LotInic= '" & Replace(txLotacI.Text & "-" & lblLotacInicial.Caption, "'", "''") & "'", 3)
+        Report1.SetFormula("LotFinal= '" & Replace(txLotacF.Text & "-" & lblLotacFinal.Caption, "'", "''") & "'", 4)
         Report1.SetFormula("PlanoVR= 'Plano: " & txCodPlano.Text & "   Versão: " & txVersao.Text & "   Revisão: " & txRevisao.Text & "'", 5)
 
         '--------------------------------------------------------------
