@@ -10,9 +10,9 @@ Partial Friend Class f76Resumo
 	
 	Private Sub sImprime()
 
-		' Printer errors are skipped here, so they never reach the error message in
+		' Printer errors are passed on to the error message in
 		' CRTBAR1_Clicado.
-		On Error Resume Next
+		On Error GoTo 0
         VB6Support.FontChangeName6(Printer6.Font, cbFonte.Text)
         Printer6.FontSize = 8
         Printer6.PrintLine(txMsg)
@@ -82,10 +82,15 @@ Trata_Erro:
                 Exit For
             End If
         Next
-        ' If no entry matched, Courier New is added to the list and selection index 0 is set.
+        ' If no entry matched, Courier New is added to the list and selected.
         If cbFonte.ListIndex = -1 Then
             Call cbFonte.AddItem("Courier New", -1)
-            cbFonte.ListIndex = 0
+            For i = 0 To Printer6.FontCount + 1
+                If cbFonte.List(i) = "Courier New" Then
+                    cbFonte.ListIndex = i
+                    Exit For
+                End If
+            Next
         End If
 
         txMsg.Text = ""
