@@ -224,6 +224,7 @@ TrataErro:
 	
     Private Sub Form_Load() Handles MyBase.Load
 
+        fLoading = True
         CR77Lib.setaHelpContextID(Me)
 
         Call CR77LibView.CR_s76CenterForm(Me)
@@ -322,6 +323,7 @@ TrataErro:
             optLig.Item(0).Value = True 'Sem ligacao
             cbCond.ListIndex = 0
         End If
+        fLoading = False
 
     End Sub
 
