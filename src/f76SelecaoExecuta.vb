@@ -459,10 +459,9 @@ L_Erro:
             If Indice = 0 Then
                 txCodCurso.Text = ""
                 lblCurso.Caption = ""
-            ElseIf Indice = 0 Then
+            ElseIf Indice = 1 Then
                 txCodEvento.Text = ""
                 lblEvento.Caption = ""
-                cmdPlist(1).Enabled = False
             End If
         End If
 
