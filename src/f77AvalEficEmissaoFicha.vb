@@ -219,7 +219,7 @@ L1:
                     LstColab.Selected(Flg) = False
                 Next
                 Me.LstColab.Visible = True
-                LstColab.ListIndex = 0
+                If LstColab.ListCount > 0 Then LstColab.ListIndex = 0
         End Select
     End Sub
 
@@ -532,7 +532,7 @@ L1:
             ' if at least one was added.
             sFilSel = CR77Lib.CR_GetSqlRelRestricao(VB.Trim(vEmpresa(i)), "{MATRICULA_EXTERNA.mteNroFilial}", "{PESSOA_FUNC.pfuCodLotacao}", CR77Lib.oSegMgr.CR_TipoRestricao(vEmpresa(i)))
             If Trim(sFilSel) <> "" Then
-                If i = 1 Then
+                If Not bRestr Then
                     s = s & " AND (({MATRICULA_EXTERNA.mteCodEmpresa} = '" & vEmpresa(i) & "'" & sFilSel & ")"
                 Else
                     s = s & " OR ({MATRICULA_EXTERNA.mteCodEmpresa} = '" & vEmpresa(i) & "'" & sFilSel & ")"
@@ -558,7 +558,7 @@ L1:
             s = s & "]"
         End If
         Report1.SelectionFormula = s
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
         ' Formula slots 0, 1 and 2 carry the company name, form code and form title, each wrapped
         ' in single quotes.
         Report1.SetFormula("CodFicha= '" & Me.txCodFicha.Text & "'", 1)
@@ -649,7 +649,7 @@ L1:
                     LstColab.Selected(Flg) = True
                 Next
                 Me.LstColab.Visible = True
-                LstColab.ListIndex = 0
+                If LstColab.ListCount > 0 Then LstColab.ListIndex = 0
         End Select
     End Sub
 

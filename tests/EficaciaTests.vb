@@ -314,6 +314,8 @@ Public Class EficaciaTests
                    t.SSTab1.Tab = 5
                    t.lstTpPess.Selected(Enumerable.Range(0, t.lstTpPess.ListCount).First(Function(i) t.lstTpPess.List(i).StartsWith("E1"))) = True
                    t.SSTab1.Tab = 6
+                   ' Ticking or clearing all on the people tab before anyone is added does nothing.
+                   t.cmdSelTodos.PerformClick() : t.cmdDesmTodos.PerformClick()
                    Dim matricula = CType(t.CRMATR1.Controls.Find("txMatricula", True)(0), TextBox)
                    matricula.Text = "9101"
                    GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(matricula, {New KeyEventArgs(Keys.Enter)})
