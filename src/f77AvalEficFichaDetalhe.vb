@@ -209,9 +209,9 @@ TrataErro:
 			End If
 			
 			' Key and tag both combine question and order. For question 12 with order 3, the key
-			' is "Q123" and the tag is "3@12". TWFicha_NodeClick splits the tag at "@", so the tag
+			' is "Q12@3" and the tag is "3@12". TWFicha_NodeClick splits the tag at "@", so the tag
 			' must keep the form order@question.
-			oAux = Me.TWFicha.Nodes.Add(lsIndiceKea, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, "Q" & CStr(oFARDet.CodQuestao) & CStr(oFARDet.OrdemQuestao), CStr(oFARDet.CodQuestao) & " - " & oFARDet.texto & oFARDet.texto1, 0, 0)
+			oAux = Me.TWFicha.Nodes.Add(lsIndiceKea, VBLibrary.MSComctlLib.TreeRelationshipConstants.tvwChild, "Q" & CStr(oFARDet.CodQuestao) & "@" & CStr(oFARDet.OrdemQuestao), CStr(oFARDet.CodQuestao) & " - " & oFARDet.texto & oFARDet.texto1, 0, 0)
 			'UPGRADE_WARNING: Couldn't resolve default property of object oAux.Tag. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 			oAux.Tag = CStr(oFARDet.OrdemQuestao) & "@" & CStr(oFARDet.CodQuestao)
 			oAux.Image = 11

@@ -276,7 +276,7 @@ Public Class EficaciaTests
                                                               Programa.Clica(d, "SALVA")
                                                           Next
                                                           Assert.Equal("Questões da Ficha | E1 - Grupo E1 | 902 - Questao 902 | 901 - Questao 901", Textos(d.TWFicha))
-                                                          ClicaNo(d.TWFicha, d.TWFicha.Nodes("Q9021"))
+                                                          ClicaNo(d.TWFicha, d.TWFicha.Nodes("Q902@1"))
                                                           UI.AnswerMsgBox(DialogResult.Yes)
                                                           Programa.Clica(d, "EXCLUI")
                                                           Programa.Clica(d, "SAI")
