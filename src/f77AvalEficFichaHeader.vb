@@ -235,6 +235,7 @@ TrataErro:
             ' the node, so selecting a form does not enable Save/Undo or enter edit mode. It must
             ' be reset at the end of this branch.
             lfLoading = True
+            liModoEdicao = 0
             CRTBAR1.CR_SetBotao(CR2080.crtbSalvarItem, CR2080.crtbBotaoStatusDisabled)
             CRTBAR1.CR_SetBotao(CR2080.crtbDesfazer, CR2080.crtbBotaoStatusDisabled)
 

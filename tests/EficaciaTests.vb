@@ -255,6 +255,8 @@ Public Class EficaciaTests
                    Assert.Contains("Informe a denominação", UI.Messages.Last())
                    Programa.Clica(t, "CANCELA")
                    Assert.False(Programa.Botao(t, "EXCLUI").Enabled)
+                   ' An insert left unsaved gives way to the sheet clicked in the tree.
+                   Programa.Clica(t, "INCLUI")
                    ClicaNo(t.TWFicha, t.TWFicha.Nodes("FEF1"))
                    t.txDenom.Text = "Ficha um"
                    t.chkHabilitado.Value = 0
