@@ -16,8 +16,7 @@ Friend Class f77AvalEficFichaIndiv
     ''' </summary>
     Private GridMax As Short
     ''' <summary>
-    ''' True when the selected question takes a long text answer. Save uses it to decide which box
-    ''' to write.
+    ''' True when the selected question takes a long text answer. The save checks also read it.
     ''' </summary>
     Private RespTexto As Boolean
     Dim oQst As o77AvalEficFichaDetalhe = New o77AvalEficFichaDetalhe
@@ -178,7 +177,7 @@ Trata_Erro:
                 PL1.Tipo = CRPLst80.crEnumTipoPickList.PLCodigoDenominacao
                 PL1.Titulo = "Resposta"
                 PL1.TituloCol1 = "Cód. Resposta"
-                PL1.TituloCol1 = "Denominação"
+                PL1.TituloCol2 = "Denominação"
                 PL1.Campo1 = "etcNroOrdem"
                 PL1.Campo2 = "etcTituloColuna"
                 ' Offers only the answer columns defined for this question's type.
@@ -270,7 +269,7 @@ Trata_Erro:
                     ' The long text is stored in six parts. A 600-character answer fills parts 1
                     ' and 2 with 250 characters each, part 3 with 100, and leaves 4 to 6 empty.
                     ' MaxLength 1400 leaves at most 150 characters for part 6.
-                    If RespTexto Then
+                    If T_TRN.T_QST(CInt(txQuestao.Text)).TpResp = 1 Then
                         .ColunaResposta = 1
                         .TextoResposta1 = VB.Left(txValorL.Text, 250)
                         .TextoResposta2 = VB.Mid(txValorL.Text, 251, 250)
@@ -480,6 +479,12 @@ Trata_Erro:
                 txCodFicha.Text = CStr(PL1.Retorno1)
                 lblFicha.Caption = CStr(PL1.Retorno2)
                 ' A newly chosen form replaces all questions and answers in the grid.
+                txQuestao.Text = ""
+                txValorC.Text = ""
+                txValorL.Text = ""
+                lblQuestao.Caption = ""
+                lblTituloResposta.Caption = ""
+                CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crTBSalva, CRToolBar80.crEnumTBBotaoStatus.crBotaoDesabilita)
                 sCarregaQuestoes()
                 sCarregaRespostas()
         End Select
@@ -498,8 +503,8 @@ Trata_Erro:
                 CR77Lib.oErr.CR_Msg(152, 16, "Crítica")
                 Exit Sub
             End If
-            ' Only the upper bound is checked here, while Save checks 1 to GridMax.
-            If Val(txQuestao.Text) > GridMax Then
+            ' The question number must be numeric and within 1 to GridMax, as Save also checks.
+            If Not IsNumeric(txQuestao.Text) OrElse Val(txQuestao.Text) < 1 OrElse Val(txQuestao.Text) > GridMax Then
                 CR77Lib.oErr.CR_Msg(488, 16, "Crítica")
                 Exit Sub
             End If

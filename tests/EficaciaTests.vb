@@ -354,6 +354,11 @@ Public Class EficaciaTests
                    NaTela(Of f77AvalEficFichaIndiv)(Sub() Programa.Clica(t, "EDITA"), Sub(d)
                                                         Assert.Equal("EF1", d.txCodFicha.Text)
                                                         Assert.Equal("Pessoa E1", d.stBar.Panels(2).Text)
+                                                        ' A question number that is not one of the sheet's is refused.
+                                                        d.txQuestao.Text = "x"
+                                                        UI.AnswerMsgBox(DialogResult.OK)
+                                                        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.txQuestao, {New KeyPressEventArgs(ChrW(13))})
+                                                        Assert.Equal("Crítica | Número de questão fora da faixa.", UI.Messages.Last())
                                                         ' A choice question with no answer opens the answers' list, whose pick is saved.
                                                         Escolhe("2")
                                                         d.grQuest.Row = 1 : d.grQuest.Col = 1 : Clique(d.grQuest)
