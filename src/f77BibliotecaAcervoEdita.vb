@@ -145,6 +145,7 @@ Partial Friend Class f77BibliotecaAcervoEdita
 				' A new record is cleared. A stored one is reread, dropping unsaved edits.
 				If lfModoEdicao = CR77BD.crVERDADEIRO Then
           sLimpaTela()
+          txCdObra.Enabled = True
 				Else
 					sBuscaDados()
 					lfModoEdicao = CR77BD.crFALSO
@@ -257,6 +258,7 @@ L0:
     Me.MousePointer = VBRUN.MousePointerConstants.vbDefault
 		Exit Sub
 L1:
+    lfLoading = CR77BD.crFALSO
     oErr.CR_ExibeErros(Err.Number, Err.Description, 0, "Exibição da Tela", 0)
     Resume L0
 	End Sub
