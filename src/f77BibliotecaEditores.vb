@@ -32,7 +32,7 @@ Friend Class f77BibliotecaEditores
 
          Case "EDITA"
             frEditor.Enabled = True
-            lfModoEdicao = 0
+            lfModoEdicao = 2
             Call sMostraTela()
             Call CRTBAR1.CR_SetBarra("2222102")
 
@@ -114,7 +114,7 @@ Friend Class f77BibliotecaEditores
             MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
             Report1.LogOnServer(CR77Lib.CR_oRegConexao.FonteDados, CR77Lib.CR_oRegConexao.UserID, CR77Lib.CR_oRegConexao.UserPWD)
 
-            Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+            Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
             Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rtedit", False, 0)
             If Not Report1.Action(1) Then
                Call CR77Lib.oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)
@@ -247,6 +247,7 @@ Form_Load_Error:
       lfLoading = False
 
 Fim_Sub:
+      lfLoading = False
       MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault  'Hourglass
       Exit Sub
 
