@@ -127,6 +127,7 @@ Exit_cmdVincula_Click:
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
         Exit Sub
 Err_cmdVincula_Click:
+        If vArqOrigem <> "" Then Call CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
         Resume Exit_cmdVincula_Click
     End Sub
 
@@ -177,6 +178,7 @@ Err_cmdVincula_Click:
                 rdoDocColab.MoveNext()
             Loop
         End If
+        rdoDocColab.Close()
     End Sub
 
     Private Sub CRTBAR1_Clicado(ByVal Button As Object) Handles CRTBAR1.Clicado
@@ -266,7 +268,11 @@ Err_Renamed:
                     ' lbldoc first receives the viewer program for the extension, then the
                     ' location and file name are appended after a space.
                     Call CR77Lib.oModObj.CR_f77GetGenerica("DOCUMENTO_PARAMETROS", "programaVisualizador", "", "", "TipoArquivo = '" & Replace(vExten, "'", "''") & "'", False, "programaVisualizador", lbldoc.Text)
-                    lbldoc.Caption = lbldoc.Caption & " " & vColab & vArq
+                    If Trim(lbldoc.Caption) = "" Then
+                        lbldoc.Caption = lbldoc.Caption & " " & vColab & vArq
+                    Else
+                        lbldoc.Caption = lbldoc.Caption & " " & VB.Chr(34) & vColab & vArq & VB.Chr(34)
+                    End If
                     ' With no viewer found, a header row leaves " - ..." and the blank separator
                     ' leaves " ". Both are rejected, so only file rows can be opened.
                     If VB.Left(lbldoc.Caption, 3) = " - " Or VB.Left(lbldoc.Caption, 3) = " " Then
