@@ -51,7 +51,7 @@ Partial Friend Class f77CursoEditaDP
         Dim liConfirm As Short
         ' The privilege check runs before the confirmation, so users without the privilege are
         ' never asked.
-        If Not CR_f76ChecaUsrPriv(T_Priv.CadCurso, crInsert, 0) Then
+        If Not CR_f76ChecaUsrPriv(T_Priv.CadCurso, crDel, 0) Then
             Exit Sub
         End If
         liConfirm = oErr.CR_Msg(12, 292, "Confirmação")

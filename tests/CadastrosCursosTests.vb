@@ -255,6 +255,40 @@ Public Class CadastrosCursosTests
     End Sub
 
     <Fact>
+    Public Sub HabilidadeDoCursoDPSoSaiComDireitoDeExclusao()
+        Dim antes As Integer
+        UI.Run(Sub()
+                 Programa.Principal()
+                 LimpaCursos()
+                 Banco.Executa("INSERT INTO HABILID (cadCodDetAssunto, cadDenominacao, cadCodGrupoFator, cadDenominacaoGrupo) VALUES ('AH1','Habil A1','AG','Grupo A')")
+                 Banco.Executa("INSERT INTO TRN_CURSO (crsCodEmpresa, crsCodCurso, crsTituloCurso) VALUES ('001','A05','Com habilidade')")
+                 Banco.Executa("INSERT INTO TRN_CURSO_HABILIDADE VALUES ('001','A05','AH1',1)")
+                 Programa.ComoCliente("CST0139", Sub()
+                                                     Dim guia As f77CursoGuia = Programa.Menu("mnuCadOpc", 0)
+                                                     Seleciona(guia.List1, "A05 - Com habilidade")
+                                                     UI.OnShown(Of f77CursoEditaDP)(Sub(f)
+                                                                                    f.SSTab1.Tab = 2
+                                                                                    ClicaNo(f.TVHabil, f.TVHabil.Nodes("%AG*AH1"))
+                                                                                    ' A user who may include but not delete.
+                                                                                    Dim priv = T_TRN.T_Priv.CadCurso
+                                                                                    T_TRN.T_Priv.CadCurso = "SSNS" : CR77LibLogin.HSIS.UsrNivel = 1
+                                                                                    Try
+                                                                                        antes = UI.Messages.Count
+                                                                                        UI.AnswerMsgBox(DialogResult.Yes)
+                                                                                        f.cmdExcHab.PerformClick()
+                                                                                    Finally
+                                                                                        T_TRN.T_Priv.CadCurso = priv : CR77LibLogin.HSIS.UsrNivel = 0
+                                                                                    End Try
+                                                                                    Programa.Clica(f, "SAI")
+                                                                                End Sub)
+                                                     Programa.Clica(guia, "EDITA")
+                                                 End Sub)
+                 Assert.Equal({"AH1"}, Texto("SELECT chcCodHabilidade FROM TRN_CURSO_HABILIDADE WHERE chcCodCurso = 'A05'"))
+             End Sub)
+        Assert.Equal("Privilégio | Usuário sem privilégio para esta operação.", UI.Messages(antes))
+    End Sub
+
+    <Fact>
     Public Sub GruposDeCursosOrdenadosEditadosVinculadosEExcluidos()
         Dim antes As Integer
         UI.Run(Sub()
