@@ -73,6 +73,7 @@ Partial Friend Class f77FornecedorPortfolio
 
             Case "EDITA"
 
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crPrivAltera, 0) Then Exit Sub
 
                 SSTab1.set_TabEnabled(1, True)
 
@@ -110,7 +111,7 @@ Partial Friend Class f77FornecedorPortfolio
                     If .Retorno > 2 Then
                         oErr.CR_Msg(.Retorno, 16, "Salva")
                     ElseIf .Retorno = 0 Then
-                        oAudit.CR_Registra("Recursos/Edita/Cód.:" & T_recCodRecurso)
+                        oAudit.CR_Registra("Treinamento Forn. Portfólio/Edita/Cód.:" & mCodPrestador & "-" & txCodigo.Text)
                         sMontaGrid()
                     End If
                 End With
@@ -330,7 +331,7 @@ L1:
         Grid1.set_ColWidth(0, 2000)
         Grid1.set_ColAlignment(0, 2)
         Grid1.set_ColWidth(1, 5250)
-        Grid1.set_ColAlignment(0, 2)
+        Grid1.set_ColAlignment(1, 2)
 
         With oFornecedorPort
             .CodEmpresa = P_EmpCurso
