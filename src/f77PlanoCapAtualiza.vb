@@ -165,6 +165,8 @@ L1:
 51000:  tSql = tSql & oLib.CR_FormatData((sDataIni), HSIS.BDClasse)
 52000:  tSql = tSql & " AND " & oLib.CR_FormatData((sDataEvento), HSIS.BDClasse)
 53000:  tSql = tSql & " ORDER BY evpCodCurso,evpCodEvento,evpCodPessoa"
+        oRec.Close()
+        oRec = Nothing
 55000:  oRec = HSIS.BDConexao.Execute(tSql)
 57000:  If oRec.EOF Then
 58000:      Call MsgBox6("Nenhum Evento para atualizar!", vbInformation, "Atualização")
@@ -189,7 +191,7 @@ NovaOperacao:
 70000:      If oRec.Fields.Item("evpCodCurso").Value <> sCodCurso Then
 71000:          .Curso = oRec.Fields.Item("evpCodCurso").Value
 72000:          iNroHCPlan = fBuscaHabilDoCurso(oRec.Fields.Item("evpCodCurso").Value)
-73000:          If oRec.Fields.Item("crsCargaHoraria").Value = 0 Then
+73000:          If IsDBNullToDouble(oRec.Fields.Item("crsCargaHoraria").Value) = 0 Then
 74000:              sMinHcCurso = True
 75000:              Call FilePrintLine6(iFileNum, "*** Curso:" & .Curso & " - carga horária zerada")
 76000:          End If
@@ -209,7 +211,7 @@ NovaOperacao:
 90000:                  DoEvents6()
 91000:              Loop
 92000:              If oRec.EOF Then
-93000:                  GoTo ExitSub
+93000:                  GoTo GravaLog
 94000:              Else
 95000:                  GoTo NovaOperacao
 96000:              End If
@@ -233,6 +235,7 @@ NovaOperacao:
 114000:             GoTo ExitSub
 115000:         End If
 116000:     End If
+            If nNroPartic = 0 Then GoTo GotoProximo
 117000:     .Matricula = oRec.Fields.Item("mteNroMatrExterno").Value
 118000:     .CodPessoa = oRec.Fields.Item("evpCodpessoa").Value
 119000:     .CodEvento = "" & oRec.Fields.Item("evpcodevento").Value
@@ -273,6 +276,7 @@ GotoProximo:
         iAux = iAux + 1
         oRec.MoveNext()
         If Not oRec.EOF Then GoTo NovaOperacao
+GravaLog:
         ' ******************************
         ' Grava LOG de Auditoria:
         ' ******************************

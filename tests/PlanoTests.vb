@@ -624,6 +624,29 @@ Public Class PlanoTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AtualizaPlanoComCursoSemCargaHoraria()
+        Teste(Sub()
+                   Evento77("INSERT INTO PESSOA_HIST_LOTACAO VALUES (7701,'2023-01-01','PL1')")
+                   Banco.Executa("UPDATE TRN_CURSO SET crsCargaHoraria = NULL WHERE crsCodCurso = 'PC1'")
+                   Dim tela = Plano()
+                   Dim resumo = ""
+                   UI.OnShown(Of f77PlanoCapAtualiza)(
+                       Sub(f)
+                           UI.OnShown(Of fPlanoCapErro)(Sub(e) e.cmdInterrompe.PerformClick())
+                           UI.OnShown(Of fResumo)(Sub(r)
+                                                      resumo = r.List1.List(0)
+                                                      Programa.Clica(r, "SAI")
+                                                  End Sub)
+                           f.cmdAtualiza.PerformClick()
+                           Programa.Clica(f, "SAI")
+                       End Sub)
+                   tela.cmdAtualiza.PerformClick()
+                   Assert.Equal("*** Curso:PC1 - carga horária zerada", resumo)
+                   Assert.Equal(2, CInt(Banco.Valor("SELECT COUNT(*) FROM TRN_HIST_TREINAMENTO WHERE htrCodPlanoCapacitacao = 'P1'")))
+               End Sub)
+    End Sub
+
     ' ---- J16.8: history notes ----
 
     <Fact>
