@@ -328,6 +328,7 @@ L1:
         Dim i, ii, j, jj, lii As Short
         Dim llCodItemMatriz As Object = Nothing
         Dim ldMesesVcto As Short
+        Dim lbAutoHabil As Boolean = False
 
         'Determina modo de geracao
         '   Pelo nivel de habilidades/conhecimentos do cargo OCUPANTE
@@ -347,6 +348,7 @@ L1:
             Me.List4.Visible = True
             Me.List1.Clear()
             Call sMostraHabilidades()
+            lbAutoHabil = True
 
         End If
 
@@ -435,9 +437,10 @@ L1:
                 For lii = 0 To List3.ListCount - 1
                     If List3.Selected(lii) = True Then
                         llCodPessoa = List3.ItemData(lii)
-                        ' In this branch every entry in List1 is added for each ticked person,
-                        ' whether the entry is ticked or not.
+                        ' In this branch every ticked entry in List1 is added for each ticked
+                        ' person.
                         For i = 0 To List1.ListCount - 1
+                            If List1.Selected(i) = True Then
                             .CodPessoa = llCodPessoa
                             ' The skill code is the trimmed text before the first "-" of the list
                             ' entry.
@@ -447,6 +450,7 @@ L1:
                             ' skill, so existing plan entries are kept rather than duplicated.
                             If Not .BuscaChave() Then
                                 .Salva(1)
+                            End If
                             End If
                         Next i
                     End If
@@ -560,7 +564,7 @@ L1:
             End If
         End With
 
-        If liModoGera = 0 And Me.chkGapAceito.Value = vbChecked And Me.List1.ListCount = 0 And Me.chkHabilCargo.Value = vbUnchecked Then
+        If lbAutoHabil Then
             Me.List4.Visible = False
             Me.List1.Clear()
             Me.List1.Visible = True
