@@ -89,6 +89,7 @@ Partial Friend Class f77PlanoCapacitacao
         lblStatus.Caption = ""
 
         cmdProcStatus.Enabled = False
+        cmdReabrePlano.Enabled = False
         cmdProcStatus.Caption = "Status"
         CRTBAR1.CR_SetBarra("1022202")
         cmdDetalhe.Enabled = False
@@ -108,6 +109,9 @@ Partial Friend Class f77PlanoCapacitacao
         Dim liRegAtual As Integer
         Dim sngPctRegistro As Single
         Dim siProgressoAtual As Short
+        Dim lsCodNovo As String
+        Dim lsVersaoNova As String
+        Dim lsRevisaoNova As String
 
         On Error GoTo ErrorHandler
         If oErr.CR_Msg(MsgBoxMsgNumber:=12, MsgBoxStyle:=36, sTitlePadrao:="Confirmação") <> vbYes Then Exit Sub
@@ -170,7 +174,11 @@ Partial Friend Class f77PlanoCapacitacao
             ' below relies on that branch clearing lfErroSalva only when Retorno is 0. Any
             ' validation exit or Retorno other than 0 leaves it True, so nothing is copied.
             CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.Salva)
+            lfNovaVersao = False
             If Not lfErroSalva Then
+                lsCodNovo = txCodPlano.Text
+                lsVersaoNova = txVersao.Text
+                lsRevisaoNova = txRevisao.Text
                 'cria um novo plano, copiando todos os dados do anterior
 
                 MousePointer = VBRUN.MousePointerConstants.vbHourglass
@@ -200,8 +208,8 @@ Partial Friend Class f77PlanoCapacitacao
                         ' Each source row is given the new version and revision and saved with
                         ' mode 1. LeProximo then continues through the source set.
                         Do While .Retorno = 0
-                            .VERSAO = txVersao.Text
-                            .Revisao = txRevisao.Text
+                            .VERSAO = lsVersaoNova
+                            .Revisao = lsRevisaoNova
                             If .BuscaChave() Then
                             End If
                             .Salva(1)
@@ -223,7 +231,7 @@ Partial Friend Class f77PlanoCapacitacao
                         ' when the source version has detail rows.
                         With oVlrCap
                             .CodEmpresa = P_EmpCurso
-                            .CodPlanoCapacitacao = txCodPlano.Text
+                            .CodPlanoCapacitacao = lsCodNovo
                             .Versao = lsVersaoAtual
                             .Revisao = lsRevisaoAtual
                             liRegTotal = .CalcNroRegistros()
@@ -233,8 +241,8 @@ Partial Friend Class f77PlanoCapacitacao
                                 .MontaSet()
                                 liRegAtual = 0
                                 Do While .Retorno = 0
-                                    .Versao = txVersao.Text
-                                    .Revisao = txRevisao.Text
+                                    .Versao = lsVersaoNova
+                                    .Revisao = lsRevisaoNova
                                     If .BuscaChave() Then
                                     End If
                                     .Salva(1)
@@ -289,7 +297,7 @@ ErrorHandler:
             .Versao = txVersao.Text
             .Revisao = txRevisao.Text
             .DataAlteracao = Format(Today, "dd/MM/yyyy")
-            .HoraAlteracao = Format(TimeOfDay, "hh:mm:ss")
+            .HoraAlteracao = Format(TimeOfDay, "HH:mm:ss")
             .Historico = "*** Reabertura de Plano " & txVersao.Text & "." & txRevisao.Text
             If .BuscaChave() Then
                 'grava o registro lido
@@ -379,8 +387,8 @@ ErrorHandler:
                 MousePointer = VBRUN.MousePointerConstants.vbDefault
 
             Case "SALVA"
-                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crIncluir, 0) Then Exit Sub
                 lfErroSalva = True
+                If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.crIncluir, 0) Then Exit Sub
                 If Trim(txCodPlano.Text) = "" Then
                     oErr.CR_Msg(sTitlePadrao:="Crítica", MsgBoxMsgNumber:=490, MsgBoxStyle:=16)
                     txCodPlano.SetFocus()
@@ -567,14 +575,14 @@ tbErro:
                 If sNomePlanoAnterior <> .CodPlanoCapacitacao Then
                     ' The parent key is built from the first version row of the plan. Later
                     ' versions hang under it through sChavePai.
-                    sChavePai = "P" & .CodPlanoCapacitacao & .Versao & .Revisao
+                    sChavePai = "P" & .CodPlanoCapacitacao & .Versao & VB6Methods.Format6(.Revisao, "0#", 0, 0)
                     nodx = TWPlanos.Nodes.Add("Root", 4, sChavePai, .CodPlanoCapacitacao & " - " & .Denominacao, 0, 0)
                     nodx.Tag = .CodPlanoCapacitacao
                     nodx.Image = 10
                     nodx.Expanded = True
                     sNomePlanoAnterior = .CodPlanoCapacitacao
                 End If
-                nodx = TWPlanos.Nodes.Add(sChavePai, 4, "V" & .CodPlanoCapacitacao & .Versao & .Revisao, "Versão: " & .Versao & "." & VB6Methods.Format6(.Revisao, "0#", 0, 0), 0, 0)
+                nodx = TWPlanos.Nodes.Add(sChavePai, 4, "V" & .CodPlanoCapacitacao & .Versao & VB6Methods.Format6(.Revisao, "0#", 0, 0), "Versão: " & .Versao & "." & VB6Methods.Format6(.Revisao, "0#", 0, 0), 0, 0)
                 ' Example: version 1, revision 3 gives tag "1@3". NodeClick reads the first
                 ' character as the version, which holds only because versions are a single digit
                 ' (1 to 9). It pads the text after "@" to "03".

@@ -154,7 +154,7 @@ Public Class PlanoTests
     ''' <summary>The plan screen from the menu, with version 1.01 of plan codigo clicked.</summary>
     Private Shared Function Plano(Optional ByVal codigo As String = "P1") As f77PlanoCapacitacao
         Dim tela = CType(Programa.Menu("mnuTrnOpc", 0), f77PlanoCapacitacao)
-        ClicaNo(tela.TWPlanos, "V" & codigo & "11")
+        ClicaNo(tela.TWPlanos, "V" & codigo & "101")
         Return tela
     End Function
 
@@ -207,15 +207,15 @@ Public Class PlanoTests
                    tela.txeDtFim.Text = "31/12/2025"
                    Programa.Clica(tela, "SALVA")
 
-                   ClicaNo(tela.TWPlanos, "VP211")
+                   ClicaNo(tela.TWPlanos, "VP2101")
                    Assert.Equal("Plano P2", tela.txDenom.Text)
                    Assert.Equal("ABERTO", tela.lblStatus.Caption)
                    tela.txDenom.Text = "Plano dois"
                    Programa.Clica(tela, "SALVA")
                    Assert.Equal("Plano dois", Banco.Valor("SELECT capDenominacao FROM TRN_PLANOCAP_HEADER WHERE capCodPlanoCapacitacao = 'P2'"))
-                   Assert.Equal("P2 - Plano dois", tela.TWPlanos.Nodes("PP211").Text)
+                   Assert.Equal("P2 - Plano dois", tela.TWPlanos.Nodes("PP2101").Text)
 
-                   ClicaNo(tela.TWPlanos, "VP211")
+                   ClicaNo(tela.TWPlanos, "VP2101")
                    UI.AnswerMsgBox(DialogResult.Yes)
                    Programa.Clica(tela, "EXCLUI")
                    Assert.Equal({"P1|1|1|Plano P1|2024-01-01|2024-12-31|0|1000"},
@@ -229,7 +229,15 @@ Public Class PlanoTests
                    Programa.Clica(tela, "CANCELA")
                    Assert.Equal("", tela.txCodPlano.Text)
                    Assert.False(Programa.Botao(tela, "SALVA").Enabled)
-                   Assert.DoesNotContain("VP211", Enumerable.Range(1, tela.TWPlanos.Nodes.Count).Select(Function(i) tela.TWPlanos.Nodes(i).Key))
+                   Assert.DoesNotContain("VP2101", Enumerable.Range(1, tela.TWPlanos.Nodes.Count).Select(Function(i) tela.TWPlanos.Nodes(i).Key))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ArvoreMostraPlanosDeCodigosParecidos()
+        Teste(Sub()
+                   Dados("INSERT INTO TRN_PLANOCAP_HEADER VALUES ('001','P1',1,11,'Plano P1','2024-01-01','2024-12-31',0,0),('001','P11',1,1,'Plano P11','2024-01-01','2024-12-31',0,0)")
+                   Assert.Equal("Plano P11", Plano("P11").txDenom.Text)
                End Sub)
     End Sub
 
@@ -271,7 +279,7 @@ Public Class PlanoTests
                    Assert.Equal({"1|8|250", "2|8|250"}, Banco.Linhas("SELECT pcvRevisao, pcvCargaHoraria, pcvValor FROM TRN_PLANOCAP_VALORES WHERE pcvCodPlanoCapacitacao = 'P1' ORDER BY 1").Select(Function(r) String.Join("|", r)))
                    Assert.Equal({"1|*** Fechamento da Versão 1.01", "1|*** Fechamento da Versão 1.01", "1|*** Reabertura de Plano 1.01", "2|*** Inclusão - abertura inaugural da Versão 1.02"},
                                 Banco.Linhas("SELECT pchRevisao, pchHistorico FROM TRN_PLANOCAP_HISTORICO WHERE pchCodPlanoCapacitacao = 'P1' ORDER BY 1, 2").Select(Function(r) String.Join("|", r)))
-                   ClicaNo(tela.TWPlanos, "VP112")
+                   ClicaNo(tela.TWPlanos, "VP1102")
                    Assert.Equal("ABERTO", tela.lblStatus.Caption)
                End Sub)
     End Sub
