@@ -45,7 +45,7 @@ Partial Friend Class f77RelatCursoArea
         Report1.SelectionFormula = Formula
 
         '* Empresa corrente
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'", 0)
 
         '* Nome do arquivo
         Report1.ReportFileName = CR77Lib.CR_f76MontaNomeExterno("rtcrar", False, 0)
@@ -128,10 +128,14 @@ L1:
 
             rs.MoveNext()
         Loop
+        rs.Close()
         Exit Sub
 
 L0:     Dim I As Short
         I = CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
+        If Not rs Is Nothing Then
+            If rs.State <> 0 Then rs.Close()
+        End If
     End Sub
 
     Private Sub Form_Unload(ByRef Cancel As Short) Handles MyBase.Unload
