@@ -875,7 +875,7 @@ L6:
 			P_prfCodGrupoFator = .Text
 			.Col = 1
 			P_prfCodFator = .Text
-			.Col = 2
+			.Col = 3
 			P_pflDenom = .Text
 			.Col = 5
 			P_prfNroGrau = Val(.Text)
@@ -905,7 +905,7 @@ L6:
 			P_prfCodGrupoFator = .Text
 			.Col = 1
 			P_prfCodFator = .Text
-			.Col = 2
+			.Col = 3
 			P_pflDenom = .Text
 			.Col = 5
 			P_prfNroGrau = Val(.Text)
@@ -999,6 +999,8 @@ L6:
 		sSql = sSql & " AND   eveCodCurso=prfCodCurso"
 		sSql = sSql & " AND   eveCodEmpresa='" & P_EmpCurso & "'"
 		sSql = sSql & " AND   eveCodEvento='" & Replace(Me.txCdEvento.Text, "'", "''") & "'"
+		rr.Close()
+		rr = Nothing
 		rr = CR77LibLogin.HSIS.BDConexao.Execute(sSql)
 		If Not rr.EOF Then
 
