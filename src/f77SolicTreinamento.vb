@@ -186,9 +186,11 @@ Trata_Erro:
         txNroSolicitacao.Text = pNroSolic
         cbStatus.ListIndex = .Status
         
-        ' An invalid date leaves the earlier text in place, because the field is not cleared.
+        ' An invalid date clears the field.
         If VB6Methods.IsDate6(.DataEnvio) Then
           txDataInclusao.Text = .DataEnvio
+        Else
+          txDataInclusao.Text = ""
         End If
         
         txRequisitante.Text = oModObj.CR_fGetMatrExterna(.CodSolicitante) & " - " & _
