@@ -149,8 +149,8 @@ TratErro:
         ' stay empty and no date filter is added.
         If CR77Lib.oModObj.GetTextBoxValue(Me.txeDataInicio) <> "" And CR77Lib.oModObj.GetTextBoxValue(Me.txeDataFinal) <> "" Then
 
-            ' When exactly one of the two dates is invalid, focus goes to the bad box.
-            If VB6.VB6Methods.IsDate6(Me.txeDataInicio.Text) = False And VB6.VB6Methods.IsDate6(Me.txeDataFinal.Text) = True Then
+            ' When a date is invalid, focus goes to the bad box (the start box when both are invalid).
+            If VB6.VB6Methods.IsDate6(Me.txeDataInicio.Text) = False Then
                 Call CR77Lib.oErr.CR_Msg(22, 64, "Crítica")
                 Me.txeDataInicio.SetFocus()
                 Exit Sub
@@ -256,11 +256,11 @@ TratErro:
             Call CR77LibRelats.CR_s77SetRPreviewDim(Report1, "Controle de vencimento de treinamentos")
             Call CR77Lib.oModObj.CR_sCarregaFiliais(cbFilial, 1)
             Call CR77Lib.oModObj.CR_sCarregaTpPess(cbTpPess, 5)
-            cbTpPess.ListIndex = 0
+            If cbTpPess.ListCount > 0 Then cbTpPess.ListIndex = 0
             Call Me.CRTBAR1.CR_SetBarra("0000001")
 
         Catch ex As Exception
-
+            Dim iRet As Short = CR77Lib.oErr.CR_ExibeErros(Err.Number, ex.Message, 16, "Operação", 0)
         End Try
     End Sub
     Private Sub Form_Unload(ByRef Cancel As Short) Handles MyBase.Unload
