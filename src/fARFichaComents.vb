@@ -148,7 +148,10 @@ TrataErro:
                     .NroComentario = CShort(txNumero.Text)
                     'exclui
                     .Exclui()
-                    If .Retorno = 0 Then sCarregaComents()
+                    If .Retorno = 0 Then
+                        sCarregaComents()
+                        CRTBAR1.CR_ClicaBotao(crTBCancelaTab)
+                    End If
                 End With
 
             Case "CANCELA"
