@@ -277,6 +277,7 @@ TrataErro:
             ' This keeps txDenom_Change from enabling save and cancel, or switching to edit mode,
             ' while the fields are filled from the selected node.
             lfLoading = True
+            liModoEdicao = 0
 
             CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.IndiceBGRAVA, CRToolBar80.crEnumTBBotaoStatus.Desativado)
             CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.IndiceBCANCELA, CRToolBar80.crEnumTBBotaoStatus.Desativado)

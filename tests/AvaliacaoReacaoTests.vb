@@ -268,6 +268,8 @@ Public Class AvaliacaoReacaoTests
                    Next
                    Assert.Equal(2, Conta("TRN_AVALREACAO_FICHAHDR WHERE fahCodFicha LIKE 'RF_'"))
 
+                   ' An insert left unsaved gives way to the form clicked in the tree.
+                   Programa.Clica(tela, "INCLUI")
                    ClicaNo(tela.TWFicha, "FRF1")
                    Dim arvore As String = Nothing
                    UI.OnShown(Of fARFichaDetalhe)(Sub(d)
