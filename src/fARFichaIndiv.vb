@@ -396,6 +396,8 @@ ProcError:
                                 .Salva(-1)
                                 liRet = .Retorno
                             End With
+                            ' Salva has already reported a failure; nothing more is written.
+                            If liRet <> 0 Then GoTo ProcExit
                             'Gravação de Questões que nao alcançaram media em branco...
                             For liLinha = 1 To GridMax
                                 With grQuest
@@ -727,7 +729,7 @@ ProcError:
                 oErr.CR_Msg(152, 16, "Crítica")
                 Exit Sub
             End If
-            If Val(txQuestao.Text) > GridMax Then
+            If Not IsNumeric(txQuestao.Text) OrElse Val(txQuestao.Text) < 1 OrElse Val(txQuestao.Text) > GridMax Then
                 oErr.CR_Msg(488, 16, "Crítica")
                 Exit Sub
             End If

@@ -340,6 +340,11 @@ Public Class AvaliacaoReacaoTests
                    Assert.Equal("RFI", Banco.Valor("SELECT eveCodFicha FROM TRN_EVENTO WHERE eveCodCurso = 'RC1'"))
                    Assert.Equal("1", tela.txNroFicha.Text)
                    Assert.Equal("Conteúdo N/R|Sugestões <texto>", Celula(tela.grQuest, 1, 1) & " " & Celula(tela.grQuest, 1, 2) & "|" & Celula(tela.grQuest, 2, 1) & " " & Celula(tela.grQuest, 2, 2))
+                   ' A question number that is not one of the form's is refused.
+                   tela.txQuestao.Text = "x"
+                   UI.AnswerMsgBox(DialogResult.OK)
+                   GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela.txQuestao, {New KeyPressEventArgs(ChrW(13))})
+                   Assert.Equal("Crítica | Número de questão fora da faixa.", UI.Messages.Last())
                    ' A scored question opens the answer list; the pick is saved at once.
                    Escolhe("2") : ClicaGrade(tela.grQuest, 1)
                    ClicaGrade(tela.grQuest, 2)
