@@ -52,7 +52,7 @@ Friend Class fConceitoEdita
 
                 ' Both bounds at zero are rejected, since the range text treats a zero bound as an
                 ' open side.
-                If Val(txNMin.Text) = 0 And Val(txNMax.Text) = 0 Then
+                If CSng(txNMin.Text) = 0 And CSng(txNMax.Text) = 0 Then
                     CR77Lib.oErr.CR_Msg(427, 16, "Crítica")
                     txNMin.SetFocus()
                     Exit Sub
@@ -176,10 +176,10 @@ Trata_Erro:
 
             ' A zero bound leaves that side open: min 0 and max 5.00 gives "< 5.00", and min 2.00
             ' with max 5.00 gives ">= 2.00 e < 5.00".
-            If Val(txNMin.Text) = 0 Then
+            If CSng(txNMin.Text) = 0 Then
                 T_TRN.T_conIntervalo = "< " & txNMax.Text
 
-            ElseIf Val(txNMax.Text) = 0 Then
+            ElseIf CSng(txNMax.Text) = 0 Then
                 T_TRN.T_conIntervalo = ">= " & txNMin.Text
 
             Else
