@@ -90,6 +90,7 @@ L1:
 			Case 5
 				Resume Next
 		End Select
+		lfLoading = False
 		MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
 	End Sub
 	
@@ -112,9 +113,9 @@ L1:
 L0: 
 		If lfModoEdicao = 0 Then Exit Sub
 		
-		' Blank, non-numeric and zero numbers are rejected. Numbers 1 and 2 are reserved, so
+		' Blank, non-numeric, zero and negative numbers are rejected. Numbers 1 and 2 are reserved, so
 		' "0002" is also refused.
-		If Not VBLibrary.VB6Methods.IsNumeric6(Trim(txNroLancamento.Text)) Or Val(Trim(txNroLancamento.Text)) = 0 Then
+		If Not VBLibrary.VB6Methods.IsNumeric6(Trim(txNroLancamento.Text)) Or Val(Trim(txNroLancamento.Text)) <= 0 Then
 			Call CR77Lib.oErr.CR_Msg(13, 16, ("Crítica"))
 			txNroLancamento.SetFocus()
 			Exit Sub
@@ -157,6 +158,7 @@ L0:
 			If .Retorno = 0 Then
 				' For example, this writes "Conta Treinamento/Inclui/Conta:15".
 				Call CR77Lib.oAudit.CR_Registra("Conta Treinamento/" & lsModoEdicao & "/Conta:" & txNroLancamento.Text)
+				lsModoEdicao = "Edita"
 				Call sMostraTela(3)
 			End If
 			
