@@ -402,39 +402,41 @@ TrataErro:
                     End If
 
                     'Horário da manhã
-                    liMinMan = Val(CDbl(Strings.Right(lHoraIniMan, 2)) / 60)
-                    lHoraIniMan1 = Val(CInt(Strings.Left(lHoraIniMan, 2)) & "." & CStr(liMinMan))
+                    liMinMan = CInt(Strings.Right(lHoraIniMan, 2))
+                    lHoraIniMan1 = CInt(Strings.Left(lHoraIniMan, 2)) + liMinMan / 60
                     ' With a morning end, the day is two sessions. Without one, it is one span
                     ' from morning start to afternoon end.
                     If lHoraFimMan <> "" Then
-                        liMinMan = Val(CDbl(Strings.Right(lHoraFimMan, 2)) / 60)
-                        lHoraFimMan1 = Val(CInt(Strings.Left(lHoraFimMan, 2)) & "." & CStr(liMinMan))
+                        liMinMan = CInt(Strings.Right(lHoraFimMan, 2))
+                        lHoraFimMan1 = CInt(Strings.Left(lHoraFimMan, 2)) + liMinMan / 60
                         If lHoraIniMan1 > lHoraFimMan1 Then
                             lHoraFimMan1 = lHoraFimMan1 + 24
-                            lTotHorasMan = lTotHorasMan + (lHoraIniMan1 - lHoraFimMan1)
+                            lTotHorasMan = lTotHorasMan + (lHoraFimMan1 - lHoraIniMan1)
                         Else
                             lTotHorasMan = lTotHorasMan + (lHoraFimMan1 - lHoraIniMan1)
                         End If
 
+                        If lHoraIniTar <> "" Then
                         'Horário da Tarde
-                        liMinTar = Val(CDbl(Strings.Right(lHoraIniTar, 2)) / 60)
-                        lHoraIniTar1 = Val(CInt(Strings.Left(lHoraIniTar, 2)) & "." & CStr(liMinTar))
+                        liMinTar = CInt(Strings.Right(lHoraIniTar, 2))
+                        lHoraIniTar1 = CInt(Strings.Left(lHoraIniTar, 2)) + liMinTar / 60
 
-                        liMinTar = Val(CDbl(Strings.Right(lHoraFimTar, 2)) / 60)
-                        lHoraFimTar1 = Val(CInt(Strings.Left(lHoraFimTar, 2)) & "." & CStr(liMinTar))
+                        liMinTar = CInt(Strings.Right(lHoraFimTar, 2))
+                        lHoraFimTar1 = CInt(Strings.Left(lHoraFimTar, 2)) + liMinTar / 60
                         If lHoraIniTar1 > lHoraFimTar1 Then
                             lHoraFimTar1 = lHoraFimTar1 + 24
-                            lTotHorasTar = lTotHorasTar + (lHoraIniTar1 - lHoraFimTar1)
+                            lTotHorasTar = lTotHorasTar + (lHoraFimTar1 - lHoraIniTar1)
                         Else
                             lTotHorasTar = lTotHorasTar + (lHoraFimTar1 - lHoraIniTar1)
                         End If
+                        End If
                     Else
                         'Horário sem intervalo
-                        liMinTar = Val(CDbl(Strings.Right(lHoraFimTar, 2)) / 60)
-                        lHoraFimTar1 = Val(CInt(Strings.Left(lHoraFimTar, 2)) & "." & CStr(liMinTar))
+                        liMinTar = CInt(Strings.Right(lHoraFimTar, 2))
+                        lHoraFimTar1 = CInt(Strings.Left(lHoraFimTar, 2)) + liMinTar / 60
                         If lHoraIniMan1 > lHoraFimTar1 Then
                             lHoraFimTar1 = lHoraFimTar1 + 24
-                            lTotHorasMan = lTotHorasMan + (lHoraIniMan1 - lHoraFimTar1)
+                            lTotHorasMan = lTotHorasMan + (lHoraFimTar1 - lHoraIniMan1)
                         Else
                             lTotHorasMan = lTotHorasMan + (lHoraFimTar1 - lHoraIniMan1)
                         End If
@@ -500,6 +502,7 @@ TrataErro:
 
         End With
 
+TrataSaida:
         lfLoading = False
 
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbDefault
@@ -508,7 +511,7 @@ TrataErro:
 TrataErro:
         Select Case CR77Lib.oErr.CR_TrataErros(Err.Number, ErrorToString(), CShort(0), "Exibição das Datas")
             Case 5 : Resume Next
-            Case Else : Resume
+            Case Else : Resume TrataSaida
         End Select
     End Sub
 

@@ -398,6 +398,27 @@ Public Class AgendaTests
     End Sub
 
     <Fact>
+    Public Sub DatasComMinutosNaCargaHorariaDoCurso()
+        UI.Run(Sub()
+                   NoEvento(Sub(f)
+                                Banco.Executa("UPDATE TRN_CURSO SET crsCargaHoraria = 8 WHERE crsCodCurso = 'G1'")
+                                Na(Of fEventoDatas)(Sub(d)
+                                                        Programa.Clica(d, "INCLUI")
+                                                        d.txeDataInicio.Text = "10/03/2025"
+                                                        d.txeHoraIni.Text = "0800" : d.txeHoraFim.Text = "1145"
+                                                        d.txeHoraIniT.Text = "1300" : d.txeHoraFimT.Text = "1715"
+                                                        Programa.Clica(d, "SALVA")
+                                                        ' 3h45 and 4h15 make the eight hours: nothing asked on leaving.
+                                                        UI.AnswerMsgBox(DialogResult.Yes)
+                                                        Programa.Clica(d, "SAI")
+                                                    End Sub)
+                                f.cmdDatas.PerformClick()
+                            End Sub)
+                   Assert.Empty(UI.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AgendaDoClienteCST0139()
         UI.Run(Sub()
                    Programa.Principal()
