@@ -407,12 +407,12 @@ TrataErro:
           GoTo Saida
         End If
 
-        lnIniM = Val(Microsoft.VisualBasic.Right(lsHoraIniM, 2) / 60)
-        lnHoraIniM = Val(CInt(Microsoft.VisualBasic.Left(lsHoraIniM, 2)) & "." & lnIniM)
+        lnIniM = Val(Microsoft.VisualBasic.Right(lsHoraIniM, 2))
+        lnHoraIniM = CInt(Microsoft.VisualBasic.Left(lsHoraIniM, 2)) + lnIniM / 60
 
         If lsHoraFimM <> "" Then
-          lnFimM = Val(Microsoft.VisualBasic.Right(lsHoraFimM, 2) / 60)
-          lnHoraFimM = Val(CInt(Microsoft.VisualBasic.Left(lsHoraFimM, 2)) & "." & lnFimM)
+          lnFimM = Val(Microsoft.VisualBasic.Right(lsHoraFimM, 2))
+          lnHoraFimM = CInt(Microsoft.VisualBasic.Left(lsHoraFimM, 2)) + lnFimM / 60
 
           ' An end earlier than its start is taken as crossing midnight, so 24 hours are added.
           If lnHoraIniM > lnHoraFimM Then
@@ -421,22 +421,24 @@ TrataErro:
 
           lnTotalHorasM = lnTotalHorasM + (lnHoraFimM - lnHoraIniM)
 
-          lnIniT = Val(Microsoft.VisualBasic.Right(lsHoraIniT, 2) / 60)
-          lnHoraIniT = Val(CInt(Microsoft.VisualBasic.Left(lsHoraIniT, 2)) & "." & lnIniT)
+          If lsHoraIniT <> "" Then
+          lnIniT = Val(Microsoft.VisualBasic.Right(lsHoraIniT, 2))
+          lnHoraIniT = CInt(Microsoft.VisualBasic.Left(lsHoraIniT, 2)) + lnIniT / 60
 
-          lnFimT = Val(Microsoft.VisualBasic.Right(lsHoraFimT, 2) / 60)
-          lnHoraFimT = Val(CInt(Microsoft.VisualBasic.Left(lsHoraFimT, 2)) & "." & lnFimT)
+          lnFimT = Val(Microsoft.VisualBasic.Right(lsHoraFimT, 2))
+          lnHoraFimT = CInt(Microsoft.VisualBasic.Left(lsHoraFimT, 2)) + lnFimT / 60
 
           If lnHoraIniT > lnHoraFimT Then
             lnHoraFimT = lnHoraFimT + 24
           End If
 
           lnTotalHorasT = lnTotalHorasT + (lnHoraFimT - lnHoraIniT)
+          End If
 
         Else
 
-          lnFimT = Val(Microsoft.VisualBasic.Right(lsHoraFimT, 2) / 60)
-          lnHoraFimT = Val(CInt(Microsoft.VisualBasic.Left(lsHoraFimT, 2)) & "." & lnFimT)
+          lnFimT = Val(Microsoft.VisualBasic.Right(lsHoraFimT, 2))
+          lnHoraFimT = CInt(Microsoft.VisualBasic.Left(lsHoraFimT, 2)) + lnFimT / 60
 
           If lnHoraIniM > lnHoraFimT Then
             lnHoraFimT = lnHoraFimT + 24
