@@ -72,7 +72,7 @@ Friend Class fEventoRecursoEdita
                     txQtd.SetFocus()
                     Exit Sub
                 End If
-                If Val(txQtd.Text) = 0 Then
+                If CSng(txQtd.Text) = 0 Then
                     CR77Lib.oErr.CR_Msg(410, vbOKOnly + vbCritical, "Crítica")
                     txQtd.SetFocus()
                     Exit Sub
@@ -80,7 +80,7 @@ Friend Class fEventoRecursoEdita
                 ' txCdRec is disabled, so it is only filled by Form_Load in edit mode or by the
                 ' pick list. Both paths also load QtdDisp, so the non-empty code check above
                 ' ensures this limit has been set.
-                If Val(txQtd.Text) > QtdDisp Then
+                If CSng(txQtd.Text) > QtdDisp Then
                     CR77Lib.oErr.CR_Msg(411, vbOKOnly + vbCritical, "Crítica")
                     txQtd.SetFocus()
                     Exit Sub
@@ -95,7 +95,7 @@ Friend Class fEventoRecursoEdita
                 End If
                 ' Blank and zero both save as 100. A new record starts at 0, so an untouched field
                 ' is saved as 100.
-                If Val(txFatorUso.Text) = 0 Then
+                If CSng(txFatorUso.Text) = 0 Then
                     txFatorUso.Text = 100
                 End If
 
