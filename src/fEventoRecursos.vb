@@ -534,8 +534,8 @@ TrataErro:
 
             Call .MontaSet()
 
-            ' When the query returns no records, the grid stays empty and txCustoTotal keeps its
-            ' earlier text.
+            ' When the query returns no records, the grid stays empty and txCustoTotal shows a
+            ' zero total.
             If .Retorno = 0 Then
 
                 iLoop = 1
@@ -574,6 +574,9 @@ TrataErro:
                 Loop
                 txCustoTotal.Caption = VBLibrary.VB6Methods.Format6(TotCusto, "#,##0.00", 0, 0)
 
+            Else
+                TotCusto = 0
+                txCustoTotal.Caption = VBLibrary.VB6Methods.Format6(TotCusto, "#,##0.00", 0, 0)
             End If
         End With
 
