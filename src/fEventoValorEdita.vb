@@ -113,7 +113,7 @@ ErrorHandler:
 							txValor.SetFocus()
 							Exit Sub
 						Else
-							If Val(txValor.Text) = 0 Then
+							If CDbl(txValor.Text) = 0 Then
 								iCodErro = 24
 								iCodBotao = 16
 								sTitulo = "Crítica"
