@@ -9,6 +9,7 @@ Friend Class fEventoValores
     Private lsCdCurso As String = ""
     Private lsCdLocal As String = ""
     Private liModoApura As Short
+    Private liNroLancSel As Short
     Private NroPartic As Short
     Private oCustoEve As New oCustosEvento
 
@@ -244,8 +245,8 @@ L1:
                     .CodEmpresa = P_EmpCurso
                     .CodCurso = T_eveCodCurso
                     .CodEvento = stBar.Panels(1).Text
-                    ' T_tceNroLanc holds the entry picked by the last grid click.
-                    .NroLancamento = T_tceNroLanc
+                    ' liNroLancSel holds the entry picked by the last grid click.
+                    .NroLancamento = liNroLancSel
                     .Exclui()
                     If .Retorno = 0 Then
                         oAudit.CR_Registra("Valores do Evento/Exclui/Evento:" & stBar.Panels(1).Text)
@@ -355,6 +356,7 @@ L6:
                 CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crToolBarbtnCancela)
             Else
                 T_tceNroLanc = CShort(.Text)
+                liNroLancSel = T_tceNroLanc
                 ' Entries numbered 1 and 2 leave the toolbar Edit button disabled. Any higher
                 ' number enables it.
                 If T_tceNroLanc > 2 Then
@@ -381,6 +383,7 @@ L6:
                 CRTBAR1.CR_SetBotao(CRToolBar80.crEnumTBBotoes.crToolBarbtnEdita, CRToolBar80.crEnumTBBotaoStatus.crToolBarbtnStatus_Desabilitado)
                 CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.crToolBarbtnCancela)
             Else
+                If CShort(.Text) <= 2 Then Exit Sub
                 MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
                 T_tceNroLanc = CShort(.Text)
                 .Col = 1 ' Tipo
@@ -450,8 +453,8 @@ L0:
             .CodEvento = stBar.Panels(1).Text
             .MontaSet()
 
-            ' When MontaSet returns nonzero, the grid stays empty and the totals labels keep
-            ' whatever they showed before. On first load they stay blank, as cleared in Form_Load.
+            ' When MontaSet returns nonzero, the grid stays empty and the totals labels are
+            ' cleared. On first load they stay blank, as cleared in Form_Load.
             If .Retorno = 0 Then
                 ' Row 0 holds the column headers, so entries start at row 1.
                 liNew = 1
@@ -508,6 +511,12 @@ L0:
                 Else
                     lblRateio.Caption = ""
                 End If
+            Else
+                lblRec.Caption = ""
+                lblDesp.Caption = ""
+                lblSaldo.Caption = ""
+                lblNPart.Caption = ""
+                lblRateio.Caption = ""
             End If
 
         End With
