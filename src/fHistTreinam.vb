@@ -85,8 +85,8 @@ Partial Friend Class fHistTreinam
 				If lsCodEventoAnt <> .CodEvento Then
 					lsNomeTitElem = .CodEvento & "-" & oTRNObj.TRN_fGetNomeEvento(.CodCurso, .CodEvento)
 					' The key joins course and session codes so the same session code under two
-					' courses stays distinct, e.g. course "10", session "3" gives "EVE103".
-					With TVTrein.Nodes.Add("CRS" & .CodCurso, MSComctlLib.TreeRelationshipConstants.tvwChild, "EVE" & .CodCurso & .CodEvento, lsNomeTitElem, 0, 0)
+					' courses stays distinct, e.g. course "10", session "3" gives "EVE10|3".
+					With TVTrein.Nodes.Add("CRS" & .CodCurso, MSComctlLib.TreeRelationshipConstants.tvwChild, "EVE" & .CodCurso & "|" & .CodEvento, lsNomeTitElem, 0, 0)
 						' NodeClick reads this Tag as the session and the parent's Tag as the
 						' course.
 						.Tag = oHstTrn.CodEvento

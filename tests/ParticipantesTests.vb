@@ -357,7 +357,7 @@ Public Class ParticipantesTests
                    Assert.Equal("200,00", tela.lblCustoTot.Caption)
                    Assert.Equal("12", tela.lblCHTot.Caption)
                    ' A click on a class lists its dates, lotação and cost.
-                   Dim no = tela.TVTrein.Nodes("EVEP91P9E1")
+                   Dim no = tela.TVTrein.Nodes("EVEP91|P9E1")
                    Dim args As New TreeNodeMouseClickEventArgs(no, MouseButtons.Left, 1, no.Bounds.Left + 3, no.Bounds.Top + 3)
                    tela.TVTrein.GetType().GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tela.TVTrein, {args})
                    UI.Pump()
