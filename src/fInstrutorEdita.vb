@@ -418,7 +418,8 @@ Traps:
             .TotalSet = False
             .MontaSet()
             If .Retorno <> 0 Then
-                Exit Sub
+                lfLoading = 0
+                GoTo Escapar
             End If
             frColab.Enabled = False
             If .Origem = 0 Then
