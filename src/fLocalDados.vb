@@ -115,12 +115,12 @@ Friend Class fLocalDados
                     .Salva(lfModoEdicao)
 
                     'Análise de retorno sempre
-                    If .Retorno > 2 Then
-                        oErr.CR_Msg(.Retorno, 16, "Salva")
-                    ElseIf .Retorno <> 0 Then
+                    If .Retorno <> 0 Then
+                        If .Retorno > 2 Then oErr.CR_Msg(.Retorno, 16, "Salva")
+                        GoTo TrataFim
+                    Else
                         'Grava log de auditoria
                         oAudit.CR_Registra("Dados de Local/" & stBar.Panels(3).Text & "/local:" & stBar.Panels(1).Text)
-                    Else
                         stBar.Panels(3).Text = "Alteração" 'Carrega coluna do statusbar com indicação do estado da tela
                         lfModoEdicao = 0                   'Indica que está alterando o registro
                     End If
