@@ -43,15 +43,15 @@ Partial Friend Class fPlanoCapCusto
 
                 .Col = 1
                 ' Pads the name with spaces to 30 characters so the C.H. fields line up.
-                sRET = sRET & "-" & .Text & VBLibrary.VB6Methods.String6(30 - VBLibrary.VB6Methods.Len6(.Text), " ")
+                sRET = sRET & "-" & .Text & VBLibrary.VB6Methods.String6(Math.Max(0, 30 - VBLibrary.VB6Methods.Len6(.Text)), " ")
 
                 .Col = 2
                 ' Right-aligns the value in a 13-character field. For example, "1,234.50" has 8
                 ' characters, so 5 spaces go in front of it.
-                sRET = sRET & " C.H.=" & VBLibrary.VB6Methods.String6(13 - VBLibrary.VB6Methods.Len6(VBLibrary.VB6Methods.Format6(.Text, "#,##0.00", 0, 0)), " ") & VBLibrary.VB6Methods.Format6(.Text, "#,##0.00", 0, 0)
+                sRET = sRET & " C.H.=" & VBLibrary.VB6Methods.String6(Math.Max(0, 13 - VBLibrary.VB6Methods.Len6(VBLibrary.VB6Methods.Format6(.Text, "#,##0.00", 0, 0))), " ") & VBLibrary.VB6Methods.Format6(.Text, "#,##0.00", 0, 0)
 
                 .Col = 3
-                sRET = sRET & " Vlr=" & VBLibrary.VB6Methods.String6(13 - VBLibrary.VB6Methods.Len6(VBLibrary.VB6Methods.Format6(.Text, "#,##0.00", 0, 0)), " ") & VBLibrary.VB6Methods.Format6(.Text, "#,##0.00", 0, 0)
+                sRET = sRET & " Vlr=" & VBLibrary.VB6Methods.String6(Math.Max(0, 13 - VBLibrary.VB6Methods.Len6(VBLibrary.VB6Methods.Format6(.Text, "#,##0.00", 0, 0))), " ") & VBLibrary.VB6Methods.Format6(.Text, "#,##0.00", 0, 0)
 
                 VisualBasic6_Support.Printer6.PrintLine(sRET)
             End With
