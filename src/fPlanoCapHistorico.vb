@@ -206,9 +206,12 @@ TrataErro:
                         End If
                     End With
 
-                    ' Runs after every save attempt that passed validation, so the fields are
-                    ' cleared and the toolbar reset whether the save worked or not.
-                    Call CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.TBCANCELA)
+                    ' Runs after a save attempt that passed validation, so the fields are
+                    ' cleared and the toolbar reset, unless Salva returned a code above 2: then
+                    ' the typed note stays for a retry under the refreshed time.
+                    If oPlnCapHist.Retorno <= 2 Then
+                        Call CRTBAR1.CR_ClicaBotao(CRToolBar80.crEnumTBBotoes.TBCANCELA)
+                    End If
                 Case "EXCLUI"
                 ''-----------------------------------------------------------------------------------
                 '' CANCELA
