@@ -121,9 +121,9 @@ Friend Class fPlanoCapSuplemento
             For i As Short = 1 To .Rows - 1
                 .Row = i
                 .Col = 0
-                ' The first blank code marks the end of the data rows, and control jumps straight
-                ' to LeaveFunction from there.
-                If .Text = "" Then GoTo LeaveFunction
+                ' The first blank code marks the end of the data rows, and the loop stops
+                ' there.
+                If .Text = "" Then Exit For
                 mCod = .Text
                 .Col = 4
                 mValor = CDbl(.Text)
@@ -166,8 +166,7 @@ LeaveFunction:
         lflotac = 1
 
         ' A final lotação without an initial one is rejected. An initial one alone is copied into
-        ' the final box and the method returns without searching, so the user must press Busca
-        ' again.
+        ' the final box, so the search covers that single lotação.
         If txLotacI.Text = "" And txLotacF.Text <> "" Then
             CR77Lib.oErr.CR_Msg(24, 64, "Crítica")
             cmdPLst(0).SetFocus()
@@ -175,7 +174,6 @@ LeaveFunction:
 
         ElseIf txLotacI.Text <> "" And txLotacF.Text = "" Then
             txLotacF.Text = txLotacI.Text
-            Exit Sub
         End If
 
         ' lflotac 0 asks MontaSet for every lotação of the company, and 1 asks for the typed
