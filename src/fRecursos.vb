@@ -147,6 +147,11 @@ Friend Class fRecursos
                     End With
                 End If
 
+                ' Returns the toolbar to its state with nothing selected, so a new edit needs a
+                ' grid click that sets the current row again.
+                CRTBAR1.CR_ClicaBotao(7)
+                cmdMovimento.Enabled = False
+
             Case "EXCLUI"
 
                 If Not CR_f76ChecaUsrPriv(lsUsrPrivInd, CRSegMgr80.crEnumPrivilegios.PrivExclui, 0) Then Exit Sub

@@ -173,6 +173,8 @@ Public Class CadastrosTests
                    Clique(tela.Grid1, LinhaDe(tela.Grid1, "B2"))
                    Recurso(Nothing, True, "Projetor multimídia", "2", "950")
                    Programa.Clica(tela, "EDITA")
+                   ' A saved edit releases the row: the next edit needs a click that reads it again.
+                   Assert.False(Programa.Botao(tela, "EDITA").Enabled)
                    Clique(tela.Grid1, LinhaDe(tela.Grid1, "B2"))
                    Assert.False(tela.cmdMovimento.Enabled)
                    UI.AnswerMsgBox(DialogResult.Yes)
