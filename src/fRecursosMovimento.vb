@@ -20,6 +20,7 @@ Partial Friend Class fRecursosMovimento
                 T_TRN.T_tmrTipoMov = 0
                 T_TRN.T_tmrDataMovim = ""
                 T_TRN.T_tmrQuantMov = 0
+                T_TRN.T_tmrPrecoMov = 0
                 T_TRN.T_tmrDocumento = ""
                 T_TRN.T_tmrResponsavel = CR77LibLogin.HSIS.UsrNome
                 T_TRN.T_tmrModoEdMov = 0

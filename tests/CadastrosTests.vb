@@ -205,7 +205,7 @@ Public Class CadastrosTests
                                                          Programa.Clica(f, "SALVA")
                                                      End Sub)
                    Clique(mov.Grid1, Linhas(mov.Grid1).FindIndex(Function(l) l.Contains("Entrada")), True)
-                   Assert.Equal({"001|B1|2024-03-10 00:00:00|0|1|5|3|NF 1/A|ADMIN", "001|B1|2024-03-12 00:00:00|1|1|4|3|Req 7|ADMIN"},
+                   Assert.Equal({"001|B1|2024-03-10 00:00:00|0|1|5|3|NF 1/A|ADMIN", "001|B1|2024-03-12 00:00:00|1|1|4|0|Req 7|ADMIN"},
                                 Texto("SELECT tmrCodEmpresa, tmrCodRecurso, DATE_FORMAT(tmrDataMovimento, '%Y-%m-%d %T'), tmrTipoMovimento, tmrNroLancamento, tmrQuantidade, tmrPreco, tmrDocumento, tmrResponsavel FROM TRN_MOVIM_RECURSO WHERE tmrCodRecurso LIKE 'B%' ORDER BY tmrDataMovimento"))
                    Assert.Equal({"001|B1|Apostila|11|3|C"}, Texto("SELECT * FROM TRN_RECURSO WHERE recCodRecurso LIKE 'B%'"))
                    Programa.Clica(mov, "SAI")
