@@ -12,7 +12,7 @@ Friend Class fResumo
 
     Private Sub sImprime()
 
-        On Error Resume Next
+        On Error GoTo 0
 
         Dim fContador As Short
         Dim vMax As Short
@@ -151,7 +151,11 @@ Trata_erro:
             fStHdl = CShort(VB6FileMethods.FreeFile6(0))
 
             ' DiretorioTemp is joined with no separator, so it must already end with one.
+            Err.Clear()
             VB6FileMethods.FileOpen6(fStHdl, CR77LibLogin.HSIS.DiretorioTemp & fArquivo, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
+            If Err.Number <> 0 Then
+                Exit Sub
+            End If
 
             Do While Not VB6FileMethods.EOF6(fStHdl)
                 Ctr = VB6FileMethods.FileLineInput6(fStHdl)
