@@ -271,7 +271,9 @@ Trata_Erro:
         ''Verifica se o Código do Curso é branco
         If Trim(grVizImp.Text) = "" Then
             ''Ativa inclusão desabilita alteração e exclusão.
-            CRTBAR1.CR_ClicaBotao(crExclui)
+            CRTBAR1.CR_SetBotao(crInclui, crEstadoBtnEnab)
+            CRTBAR1.CR_SetBotao(crEdita, crEstadoBtnDesab)
+            CRTBAR1.CR_SetBotao(crExclui, crEstadoBtnDesab)
             Exit Sub
         Else
             ''Ativa inclusão/alteração e habilita exclusão
