@@ -288,14 +288,14 @@ MontaSet_Erro:
       Else
         Call CR77Lib.oErr.CR_ExibeErros(45, "", 16, "Método: Salva", 1)
         mvarRetorno = 2
-        Exit Sub
+        GoTo Salva_Fim
       End If
     Else
       'altera
       If pModo = 1 Then
         Call CR77Lib.oErr.CR_ExibeErros(15, "", 16, "Método: Salva", 1)
         mvarRetorno = 2
-        Exit Sub
+        GoTo Salva_Fim
       Else
         wFlTem = 0
       End If
@@ -330,13 +330,16 @@ MontaSet_Erro:
       Else
         Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & Chr(13) & Chr(10) & .CR_SQLGerado, 16, "Método: Salva", 0)
         mvarRetorno = 2
-        Exit Sub
+        GoTo Salva_Fim
       End If
     End With
 
     mvarRetorno = 0
 
 Salva_Fim:
+    If Not dso Is Nothing Then
+      If dso.State = 1 Then dso.Close()
+    End If
     dso = Nothing
     Exit Sub
 
