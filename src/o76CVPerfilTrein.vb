@@ -159,6 +159,7 @@ Friend Class o76CVPerfilTrein
 
         End If
 
+        If Not mDset Is Nothing AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
         mDset = Nothing
         mDset = New ADODB.Recordset
 
@@ -270,6 +271,7 @@ TrataErro:
         mBuscaChave = True
 
 L1:
+        If Not vDset Is Nothing AndAlso vDset.State = ADODB.ObjectStateEnum.adStateOpen Then vDset.Close()
         vDset = Nothing
 
         Exit Function
@@ -379,6 +381,7 @@ L1:
 
                 Dim xRet As Short
                 xRet = oErr.CR_ExibeErros(1019, (.CR_MsgErro & vbCrLf & .CR_SQLGerado), vbCritical, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
 
             End If
@@ -548,7 +551,12 @@ TrataErro:
             Exit Sub
         End If
 
+        Err.Clear()
         mDset.MoveNext()
+        If Err.Number <> 0 Then
+            mRetorno = 2
+            Exit Sub
+        End If
 
         'Verifica o fim do arquivo
         If mDset.EOF Then
@@ -567,6 +575,7 @@ TrataErro:
     Private Sub Class_Terminate_VB6()
         'Destroi objetos não destruidos
         On Error Resume Next
+        If Not mDset Is Nothing Then mDset.Close()
         mDset = Nothing
         mCnx = Nothing
     End Sub
