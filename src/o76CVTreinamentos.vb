@@ -297,6 +297,9 @@ Saida:
 
         ' Every exit after the query reaches Saida, including errors through Resume Saida, so the
         ' local recordset is always released.
+        If Not Dset Is Nothing Then
+            If Dset.State = ADODB.ObjectStateEnum.adStateOpen Then Dset.Close()
+        End If
         Dset = Nothing
 
         Exit Function
@@ -392,6 +395,7 @@ MontaSQL:
                 mCnx.Execute(.CR_SQLGerado)
             Else
                 Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbCrLf & .CR_SQLGerado, 16, "Método: Salva", 0)
+                mRetorno = 2
                 Exit Sub
             End If
         End With
