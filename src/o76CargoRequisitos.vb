@@ -187,9 +187,9 @@ Friend Class o76CargoRequisitos
 		' CR_Traduz produces in CR_SQLGerado.
 		vSQL = vSQL & " CodEmpresa =$[" & mCodEmpresa & "]"
 		vSQL = vSQL & " AND CodCargo =$[" & mCodCargo & "]"
-		' Used only in list mode. It narrows the list to one factor group; otherwise all groups of
-		' the position are returned.
-		If mTotalGrp Then
+		' Always applied to a single-record lookup. In list mode it narrows the list to one factor
+		' group; otherwise all groups of the position are returned.
+		If mTotalGrp Or mTotalSet = False Then
 			vSQL = vSQL & " AND CodGrupoFator =$[" & mCodGrupoFator & "]"
 		End If
 
@@ -273,6 +273,7 @@ vTrata:
 		mBuscaChave = True
 		
 vFim: 
+		If Not vRst Is Nothing AndAlso vRst.State = ADODB.ObjectStateEnum.adStateOpen Then vRst.Close()
 		vRst = Nothing
 		
 		Exit Function
@@ -363,6 +364,7 @@ TrataErro:
 				Call mCnx.Execute(.CR_SQLGerado)
 			Else
 				Call CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
