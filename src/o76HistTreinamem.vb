@@ -240,7 +240,10 @@ Friend Class o76HistTreinamem
       Exit Sub
     End If
 
-    mvarDset = Nothing
+    If mvarDset IsNot Nothing Then
+      mvarDset.Close()
+      mvarDset = Nothing
+    End If
 
     pSQL = "SELECT * FROM " & mvarBDEsquema & "TRN_HIST_TREINAMENTO"
     pSQL = pSQL & " WHERE "
@@ -346,7 +349,10 @@ TrataErro:
       Exit Sub
     End If
 
-    mvarDset = Nothing
+    If mvarDset IsNot Nothing Then
+      mvarDset.Close()
+      mvarDset = Nothing
+    End If
 
     ' The skill is not filtered, so every skill the person has for this course and event is
     ' listed.
@@ -730,6 +736,7 @@ TrataErro:
     End If
 
     vContReg = rset("c").Value
+    rset.Close()
     rset = Nothing
     If vContReg = 0 Then
       DesfazTransfHistoricos = 1 'PlanoCap   Cadastrar plano a ser atualizado
@@ -869,6 +876,9 @@ TrataErro:
     End If
 
 TrataSaida:
+    If rset IsNot Nothing Then
+      rset.Close()
+    End If
     rset = Nothing
     Exit Function
 
@@ -916,6 +926,9 @@ TrataErro:
     End If
 
 TrataSaida:
+    If rset IsNot Nothing Then
+      rset.Close()
+    End If
     rset = Nothing
     Exit Function
 
@@ -1022,6 +1035,9 @@ TrataErro:
     End If
 
 TrataSaida:
+    If rset IsNot Nothing Then
+      rset.Close()
+    End If
     rset = Nothing
     Exit Function
 
@@ -1120,6 +1136,9 @@ TrataErro:
     CalcQHRealizada = vAux
 
 TrataSaida:
+    If rset IsNot Nothing Then
+      rset.Close()
+    End If
     rset = Nothing
     Exit Function
 
@@ -1227,6 +1246,9 @@ TrataErro:
     CalcAtividadesRealizadas = True
 
 TrataSaida:
+    If rset IsNot Nothing Then
+      rset.Close()
+    End If
     rset = Nothing
     Exit Function
 
