@@ -346,6 +346,7 @@ GetProxVersao_err:
         dSet = mvarCn.Execute(sSQL, , 0)
         If dSet.EOF Then
             mvarRetorno = 1
+            GoTo InicializaNovaVersao_exit
         Else
             Do While Not dSet.EOF
                 ' Lets the form handle its messages while rows are copied.
