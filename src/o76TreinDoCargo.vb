@@ -124,6 +124,9 @@ Friend Class o76TreinDoCargo
       mvarRetorno = 2
       Exit Sub
     End If
+    If Not (mvarDset Is Nothing) Then
+      If mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
+    End If
     mvarDset = Nothing
     sSql = "SELECT TRN_CARGO_CURSO.*, TRN_CURSO.*"
     sSql = sSql & " FROM TRN_CARGO_CURSO, TRN_CURSO"
@@ -158,6 +161,9 @@ Err_Renamed:
             mvarRetorno = 2
             Exit Sub
         End If
+        If Not (mvarDset Is Nothing) Then
+            If mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
+        End If
         mvarDset = Nothing
         sSql = "SELECT * FROM TRN_CARGO_CURSO, TRN_CURSO"
         sSql = sSql & " WHERE "
@@ -191,13 +197,19 @@ Err_Renamed:
     Dim sSql As String
     On Error GoTo Err_Renamed
     Dim bExecuta As Short
+    Dim rsExiste As ADODB.Recordset
+    Dim bVazio As Boolean
     sSql = "SELECT * FROM TRN_CARGO_CURSO"
     sSql = sSql & " WHERE "
     sSql = sSql & " tccCodEmpresa ='" & fTrataAspas(mtccCodEmpresa) & "'"
     sSql = sSql & " AND tccCodCargo = '" & fTrataAspas(mtccCodCargo) & "'"
     sSql = sSql & " AND tccCodEmpCurso ='" & fTrataAspas(mtccCodEmpCurso) & "'"
     sSql = sSql & " AND tccCodCurso ='" & fTrataAspas(mtccCodCurso) & "'"
-    If mvarCn.Execute(sSql).EOF Then
+    rsExiste = mvarCn.Execute(sSql)
+    bVazio = rsExiste.EOF
+    rsExiste.Close()
+    rsExiste = Nothing
+    If bVazio Then
       ' pModo 1 inserts and returns 15 when the link already exists, so duplicates are never
       ' added. Any other mode needs an existing row (45 if missing) and writes nothing, since the
       ' table holds only the four key columns.
@@ -321,14 +333,16 @@ Err_Renamed:
   End Sub
 
   Public Sub LeProximo()
-    ' Errors from MoveNext or sMoveDados are ignored here. Retorno is 1 when there is no recordset
-    ' or the end is reached, otherwise whatever sMoveDados set.
+    ' Errors from sMoveDados are ignored here. Retorno is 2 when MoveNext fails, 1 when there is no
+    ' recordset or the end is reached, otherwise whatever sMoveDados set.
     On Error Resume Next
     If mvarDset Is Nothing Then
       mvarRetorno = 1
     Else
       mvarDset.MoveNext()
-      If mvarDset.EOF Then
+      If Err.Number <> 0 Then
+        mvarRetorno = 2
+      ElseIf mvarDset.EOF Then
         mvarRetorno = 1
       Else
         sMoveDados()
