@@ -397,6 +397,9 @@ Friend Class o76TrnCursos
 
         ' Cleared before the query so that, if Execute fails, LeProximo and sMoveDados find
         ' Nothing and report 1 instead of reading an older result.
+        If Not mvarDset Is Nothing Then
+            If mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
+        End If
         mvarDset = Nothing
 
         sSQL = "SELECT * FROM TRN_CURSO"
