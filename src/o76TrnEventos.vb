@@ -678,9 +678,9 @@ TRATA_ERRO:
             sSQL = sSQL & meveRevisao & ","
             If mvarCdCustom <> "CST0065" Then
                 ' For CST0065 the duration is stored as text in eveDuracaoEvento.
-                sSQL = sSQL & meveValorEvento & ")"
+                sSQL = sSQL & oLib.CR_DesformatVlr(meveValorEvento) & ")"
             Else
-                sSQL = sSQL & meveValorEvento & ","
+                sSQL = sSQL & oLib.CR_DesformatVlr(meveValorEvento) & ","
                 sSQL = sSQL & "'" & fAspas(meveHrEvento) & "')"
             End If
         Else
@@ -927,9 +927,9 @@ TRATA_ERRO:
         mvarCn.Execute(sSQL)
         '8) EXCLUI HISTORICO DE TREINAMENTO DO EVENTO
         sSQL = "DELETE FROM TRN_HIST_TREINAMENTO"
-        ' This filter matches only course and event, so rows of this course and event code under
-        ' every company are removed.
-        sSQL = sSQL & " WHERE htrCodCurso ='" & fAspas(meveCodCurso) & "'"
+        ' This filter matches company, course and event, so only this company's rows are removed.
+        sSQL = sSQL & " WHERE htrCodEmpresa ='" & fAspas(meveCodEmpresa) & "'"
+        sSQL = sSQL & " AND htrCodCurso ='" & fAspas(meveCodCurso) & "'"
         sSQL = sSQL & " AND htrCodEvento ='" & fAspas(meveCodEvento) & "'"
         mvarCn.Execute(sSQL)
         '9) EXCLUI OS INSTRUTORES DA FICHA QUE FORAM INDICADOS NO EVENTO

@@ -33,7 +33,7 @@ Public Class AgendaTests
 
     ' A course G1 and a place GL1 for 20, with nothing of an earlier run.
     Private Shared Sub Curso()
-        For Each t In {"TRN_CURSO WHERE crsCodCurso", "TRN_EVENTO WHERE eveCodCurso", "TRN_EVENTO_DATA WHERE edtCodCurso", "TRN_EVENTO_INSTRUTOR WHERE ievCodCurso", "TRN_EVENTO_PARTICIP WHERE evpCodCurso", "TRN_EVENTO_RECURSO WHERE ercCodCurso", "TRN_CUSTO_EVENTO WHERE tceCodCurso", "TRN_LOCAL WHERE locCodLocal"}
+        For Each t In {"TRN_CURSO WHERE crsCodCurso", "TRN_EVENTO WHERE eveCodCurso", "TRN_EVENTO_DATA WHERE edtCodCurso", "TRN_EVENTO_INSTRUTOR WHERE ievCodCurso", "TRN_EVENTO_PARTICIP WHERE evpCodCurso", "TRN_EVENTO_RECURSO WHERE ercCodCurso", "TRN_CUSTO_EVENTO WHERE tceCodCurso", "TRN_LOCAL WHERE locCodLocal", "TRN_HIST_TREINAMENTO WHERE htrCodCurso"}
             Banco.Executa("DELETE FROM " & t & " LIKE 'G%'")
         Next
         Banco.Executa("INSERT INTO TRN_CURSO (crsCodEmpresa, crsCodCurso, crsTituloCurso, crsNumeroVagas, crsCargaHoraria, crsHabilitado, crsPeriodicidadeVencimento, crsTipoEstrutura) VALUES ('001','G1','Curso G1',10,16,0,1,1)")
@@ -91,6 +91,8 @@ Public Class AgendaTests
                                              Programa.Clica(f, "SAI")
                                          End Sub)
                    Programa.Clica(tela, "EDITA")
+                   ' The history of the same course and event under another company stays.
+                   Banco.Executa("INSERT INTO TRN_HIST_TREINAMENTO (htrCodPessoa, htrCodCurso, htrCodEvento, htrCodHabilConhecim, htrCodLotacao, htrCodEmpresa, htrCodPlanoCapacitacao, htrVersaoPlano, htrRevisaoPlano) VALUES (91799,'G1','GE2','','','001','',0,0), (91799,'G1','GE2','','','002','',0,0)")
                    Clique(tela.grEvento, 2)
                    UI.AnswerMsgBox(DialogResult.Yes)
                    UI.AnswerMsgBox(DialogResult.Yes)
@@ -101,6 +103,7 @@ Public Class AgendaTests
                                  "Confirmação | Confirma a exclusão do registro selecionado?"}, UI.Messages)
                    Assert.Equal({"GE1|Turma da manhã|Habilitado"}, Linhas(tela.grEvento, 0, 1, 4))
                    Assert.Equal({"GE1|Turma da manhã|GL1|1"}, Texto("SELECT eveCodEvento, eveTituloEvento, eveCodLocal, eveSituacao FROM TRN_EVENTO WHERE eveCodCurso = 'G1'"))
+                   Assert.Equal({"002"}, Texto("SELECT htrCodEmpresa FROM TRN_HIST_TREINAMENTO WHERE htrCodCurso = 'G1'"))
                    ' Only enabled events again: the one left is listed.
                    tela.chkHabilitados.Value = 1
                    Assert.Equal({"GE1"}, Linhas(tela.grEvento, 0))
