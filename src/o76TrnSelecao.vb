@@ -140,6 +140,7 @@ Friend Class o76TrnSelecao
         End If
 
         ' Cleared first, so after a failed Execute LeProximo sees Nothing and returns 1.
+        If Not mvarDset Is Nothing AndAlso mvarDset.State <> ObjectStateEnum.adStateClosed Then mvarDset.Close()
         mvarDset = Nothing
 
         vSQL = "SELECT * FROM TRN_IDENTIFICACAO"
