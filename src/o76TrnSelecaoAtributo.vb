@@ -176,6 +176,7 @@ Friend Class o76TrnSelecaoAtributo
 
         ' The reference is dropped before the query runs. If Execute fails, LeProximo then finds
         ' Nothing and returns 1 instead of reading an old set.
+        If Not mvarDset Is Nothing AndAlso mvarDset.State <> ObjectStateEnum.adStateClosed Then mvarDset.Close()
         mvarDset = Nothing
 
         vSQL = "SELECT *"
@@ -316,8 +317,17 @@ TrataErro:
             Exit Sub
         End If
 
-        matrDenominacao = mvarDset.Fields("atrDenominacao").Value
-        matrTipoAtributo = mvarDset.Fields("atrTipoAtributo").Value
+        If IsDBNull(mvarDset.Fields("atrDenominacao").Value) Then
+            matrDenominacao = ""
+        Else
+            matrDenominacao = mvarDset.Fields("atrDenominacao").Value
+        End If
+
+        If IsDBNull(mvarDset.Fields("atrTipoAtributo").Value) Then
+            matrTipoAtributo = 0
+        Else
+            matrTipoAtributo = mvarDset.Fields("atrTipoAtributo").Value
+        End If
 
         If IsDBNull(mvarDset.Fields("idaCodEmpresa").Value) Then
             midaCodEmpresa = ""
