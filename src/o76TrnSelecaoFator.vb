@@ -172,6 +172,9 @@ Friend Class o76TrnSelecaoFator
       Exit Sub
     End If
     'MONTA SELECT
+    If Not mvarDset Is Nothing Then
+      If mvarDset.State = ObjectStateEnum.adStateOpen Then mvarDset.Close()
+    End If
     mvarDset = Nothing
     xSQL = "SELECT T.*, F.DenominacaoFator"
     ' This is an inner join, so a row whose group and factor have no entry in CAD_FATOR is never
@@ -240,7 +243,7 @@ MontaSet_Error:
       Else
         Call oErr.CR_ExibeErros(45, "", 16, "Método: Salva", 1)
         mvarRetorno = 2
-        Exit Sub
+        GoTo Salva_Cleanup
       End If
     Else
       If pModo = 1 Then
@@ -249,7 +252,7 @@ MontaSet_Error:
           Call oErr.CR_ExibeErros(15, "", 16, "Método: Salva", 1)
         End If
         mvarRetorno = 2
-        Exit Sub
+        GoTo Salva_Cleanup
       Else
         iModo = 0
       End If
@@ -287,6 +290,9 @@ MontaSet_Error:
     mvarRetorno = 0
 
 Salva_Cleanup:
+    If Not vSet Is Nothing Then
+      If vSet.State = ObjectStateEnum.adStateOpen Then vSet.Close()
+    End If
     Exit Sub
 
 Salva_Error:
@@ -302,7 +308,11 @@ Salva_Error:
     'RETORNO:
     On Error GoTo sMoveDados_Error
 
-    mfatDenominacao = mvarDset.Fields("DenominacaoFator").Value
+    If IsDBNull(mvarDset.Fields("DenominacaoFator").Value) Then
+      mfatDenominacao = ""
+    Else
+      mfatDenominacao = mvarDset.Fields("DenominacaoFator").Value
+    End If
 
     If IsDBNull(mvarDset.Fields("idfCodEmpresa").Value) Then
       midfCodEmpresa = ""
