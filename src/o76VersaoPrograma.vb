@@ -114,12 +114,13 @@ Friend Class o76VersaoPrograma
         End If
 
         'MONTA SELECT
+        If Not IsNothing(mvarDset) AndAlso mvarDset.State = ADODB.ObjectStateEnum.adStateOpen Then mvarDset.Close()
         mvarDset = Nothing
         mvarDset = New Recordset
         xSQL = "SELECT * FROM SIS_VERSAO_PROGRAMA"
-        ' The full name is compared here, but Salva stores only the first 8 characters. A name
-        ' longer than 8 characters will therefore not find the row Salva wrote.
-        xSQL = xSQL & " WHERE vpgNomePrograma ='" & Replace(mvpgNomePrograma, "'", "''") & "'"
+        ' Salva stores only the first 8 characters, so the name is cut the same way here before
+        ' it is compared.
+        xSQL = xSQL & " WHERE vpgNomePrograma ='" & Replace(Microsoft.VisualBasic.Left(mvpgNomePrograma, 8), "'", "''") & "'"
 
         'MONTA O SET DE REGISTROS
         mvarDset = mvarCn.Execute(xSQL, , 0)
@@ -165,7 +166,7 @@ MontaSet_Return:
             iModo = 0
         End If
 
-' A retry jumps back here and reuses the iModo from the earlier check. It does not query again.
+' From here the INSERT or UPDATE chosen by iModo is built and run.
 Salva_Resume:
         If iModo = 1 Then
             xSQL = "INSERT INTO SIS_VERSAO_PROGRAMA("
@@ -200,7 +201,7 @@ Salva_Cleanup:
 Salva_Error:
         ' Only vbRetry runs the statement again. Any other answer gives up with Retorno 2.
         If (oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Método: Salva" & " Programa: " & mvpgNomePrograma) = vbRetry) Then
-            Resume Salva_Resume
+            Resume
         Else
             mvarRetorno = 2
             Resume Salva_Cleanup
@@ -274,5 +275,10 @@ MoveDados_Return:
     Public Sub New()
         MyBase.New()
         Class_Initialize_VB6()
+    End Sub
+
+    Protected Overrides Sub Finalize()
+        Class_Terminate_VB6()
+        MyBase.Finalize()
     End Sub
 End Class
