@@ -265,6 +265,9 @@ Erro_MontaSet:
 		mBuscaChave = True
 		
 Sai_BuscaChave: 
+		If Not dSet Is Nothing Then
+			If dSet.State = ADODB.ObjectStateEnum.adStateOpen Then dSet.Close()
+		End If
 		dSet = Nothing
 		
 		Exit Function
@@ -346,6 +349,7 @@ Grava_Salva:
 				mCnx.Execute(.CR_SQLGerado, , -1)
 			Else
 				iRetorno = CR77Lib.oErr.CR_ExibeErros(1019, .CR_MsgErro & vbCrLf & .CR_SQLGerado, 16, "Método: Salva", 0)
+				mRetorno = 2
 				Exit Sub
 			End If
 		End With
@@ -432,7 +436,11 @@ Erro_CalcNroRegs:
 		Else
 			mOrdemGrau = mDset.Fields("OrdemGrau").Value
 		End If
-		mDenomFator = mDset.Fields("DenominacaoFator").Value
+		If IsDBNull(mDset.Fields("DenominacaoFator").Value) Then
+			mDenomFator = ""
+		Else
+			mDenomFator = mDset.Fields("DenominacaoFator").Value
+		End If
 		mRetorno = 0
 		Exit Sub
 Erro_MoveDados: 
@@ -535,6 +543,9 @@ Erro_Exclui:
 		
 		On Error Resume Next
 		
+		If Not mDset Is Nothing Then
+			If mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
+		End If
 		mDset = Nothing
 		
 	End Sub
