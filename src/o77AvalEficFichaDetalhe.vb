@@ -446,6 +446,7 @@ MoveDadosErr:
         mvarWhere = mvarWhere & " WHERE einCodEmpresa ='" & Replace(pEmp, "'", "''") & "'"
         mvarWhere = mvarWhere & " AND einCodFicha='" & Replace(mefdCodFicha, "'", "''") & "'"
         mvarWhere = mvarWhere & " AND einCodQuestao=" & mefdCodQuestao
+        mvarCn.Execute(mvarWhere, , -1)
 
 
         mvarRetorno = 0
