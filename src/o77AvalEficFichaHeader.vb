@@ -10,7 +10,8 @@ Friend Class o77AvalEficFichaHeader
     Implements IDisposable
 
     ''' <summary>
-    ''' These are set only by BuscaChave. Salva uses them to refuse to run before a lookup and to
+    ''' These are set by BuscaChave, and a successful insert in Salva marks the code as existing.
+    ''' Salva uses them to refuse to run before a lookup and to
     ''' choose between insert and update.
     ''' </summary>
     Dim mvarChaveExiste As Boolean = False
@@ -284,6 +285,8 @@ BuscaChaveErr:
         End If
 
         mvarCn.Execute(mvarWhere, , -1)
+
+        mvarChaveExiste = True
 
         mvarRetorno = 0
 
