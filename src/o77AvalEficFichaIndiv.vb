@@ -114,7 +114,7 @@ Partial Friend Class o77AvalEficFichaIndiv
 			vbSql = vbSql & " AND mteUltSituacao <>'3'"
 		End If
 		
-		If mvarIncluiDesligados = 0 Then
+		If mvarIncluiDesligados = 0 And mvarCandidato = 0 Then
 			vbSql = vbSql & " AND mteUltSituacao <>'3'"
 		End If
 		
@@ -152,12 +152,16 @@ Partial Friend Class o77AvalEficFichaIndiv
 			
 		Loop
 		
+Sair_Renamed:
+		On Error Resume Next
+		If Not dset Is Nothing Then dset.Close()
+		dset = Nothing
 		Exit Function
 		
 Err_Renamed:
 		Call oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Método: BuscaFilialLotacao")
 		mvarRetorno = 2
-		Exit Function
+		Resume Sair_Renamed
 		
 	End Function
 	
@@ -604,6 +608,7 @@ Err_Renamed:
 		vbSql = vbSql & " einCodQuestao=eqsCodQuestao"
 		vbSql = vbSql & " AND eqsTipoQuestao=etqTipoQuestao"
 		vbSql = vbSql & " AND einCodEmpresa =" & "'" & fSqlTexto(meinCodEmpresa) & "'"
+		vbSql = vbSql & " AND einCodEmpCurso =" & "'" & fSqlTexto(meinCodEmpCurso) & "'"
 		vbSql = vbSql & " AND mteCodEmpresa=einCodEmpresa"
 		vbSql = vbSql & " AND einCodCurso =" & "'" & fSqlTexto(meinCodCurso) & "'"
 		vbSql = vbSql & " AND einCodFicha =" & "'" & fSqlTexto(meinCodFicha) & "'"
