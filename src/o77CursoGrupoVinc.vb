@@ -95,6 +95,7 @@ Friend Class o77CursoGrupoVinc
       Exit Sub
     End If
 
+    If Not (mDset Is Nothing) AndAlso mDset.State = ADODB.ObjectStateEnum.adStateOpen Then mDset.Close()
     mDset = Nothing
     mDset = New ADODB.Recordset
 
@@ -169,7 +170,6 @@ Erro_Processa:
       BuscaChave = True
     End If
     mBuscaChave = True
-    BuscaChave = True
 
 BuscaChave_Sair:
     lDset = Nothing
@@ -185,9 +185,12 @@ Erro_Processa:
   Public Sub Salva(ByVal pModo As Short)
     On Error GoTo Erro_Processa
     Dim lChaveExiste As Short
+    Dim lVazio As Boolean
     Dim lDset As ADODB.Recordset
     Dim lSQL As String = "SELECT * FROM TRN_CURSO_GRUPO_VINC"
 
+Verifica:
+    lSQL = "SELECT * FROM TRN_CURSO_GRUPO_VINC"
     lSQL = lSQL & " WHERE "
     lSQL = lSQL & " CodEmpresa =$[" & mCodEmpresa & "]"
     lSQL = lSQL & " AND CodCurso =$[" & mCodCurso & "]"
@@ -195,13 +198,17 @@ Erro_Processa:
     With oSQL
       If .CR_Traduz(lSQL, False) = True Then
         lDset = mCnx.Execute(.CR_SQLGerado, , 0)
+        lVazio = lDset.EOF
+        lDset.Close()
+        lDset = Nothing
       Else
         Call oErr.CR_ExibeErros(1019, .CR_MsgErro, CR_MsgIcon.CR_MsgCritico, "Método: Salva", CR_TrataErr.CR_TrataErr_Exit)
+        mRetorno = 2
         Exit Sub
       End If
     End With
 
-    If lDset.EOF Then
+    If lVazio Then
       If pModo = 1 Then
         lChaveExiste = 1
       Else
@@ -244,6 +251,7 @@ Aqui:
         mCnx.Execute(.CR_SQLGerado)
       Else
         Call oErr.CR_ExibeErros(1019, .CR_MsgErro & vbNewLine & .CR_SQLGerado, CR_MsgIcon.CR_MsgCritico, "Método: Salva", CR_TrataErr.CR_TrataErr_Exit)
+        mRetorno = 2
         Exit Sub
       End If
     End With
@@ -254,7 +262,7 @@ Salva_Sair:
 
 Erro_Processa:
     If oErr.CR_ExibeErros(Err.Number, Err.Description, CR_MsgIcon.CR_MsgCritico, "Método: Salva", CR_TrataErr.CR_TrataErr_Exit) = vbRetry Then
-      Resume Aqui
+      Resume Verifica
     End If
     mRetorno = 2
     Resume Salva_Sair
