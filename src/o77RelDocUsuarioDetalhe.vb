@@ -262,7 +262,9 @@ Trata_Erro:
             ' Other access types see scope 0 or Null rows, scope 1 rows owned by a listed profile
             ' in the same module, and scope 2 rows owned by IdDono.
             sSQL = sSQL & " AND ((rldEscopo=0 OR rldEscopo is NULL) "
-            sSQL = sSQL & " OR (rldEscopo=1 AND rldIdDono IN (" & fListaSqlTexto(psLstPrfl) & ")" & " AND rldNroModulo=" & mrldNroModulo & ")"
+            If fListaSqlTexto(psLstPrfl) <> "" Then
+                sSQL = sSQL & " OR (rldEscopo=1 AND rldIdDono IN (" & fListaSqlTexto(psLstPrfl) & ")" & " AND rldNroModulo=" & mrldNroModulo & ")"
+            End If
             sSQL = sSQL & " OR (rldEscopo=2 AND rldIdDono='" & fSqlTexto(UCase(mrldIdDono)) & "'))"
 
             sSQL = sSQL & " ORDER BY rldCodDetal"
