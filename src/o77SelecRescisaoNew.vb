@@ -1778,7 +1778,11 @@ Err_SalvaInfFolhaResc:
             Exit Sub
         End If
 
-        mvarNomeExtenso = mvarDset.Fields!mteNomeExtenso.Value
+        If IsDBNull(mvarDset.Fields!mteNomeExtenso.Value) Then
+            mvarNomeExtenso = ""
+        Else
+            mvarNomeExtenso = mvarDset.Fields!mteNomeExtenso.Value
+        End If
 
         If IsDBNull(mvarDset.Fields!rscCodPessoa.Value) Then
             mrscCodPessoa = 0
