@@ -190,6 +190,7 @@ Trata_Erro:
 		If Not (mvarDset Is Nothing) Then
 			' The old set is closed here and replaced by the new one below.
 			mvarDset.Close()
+			mvarDset = Nothing
 		End If
 		
 		sSQL = "SELECT *"
@@ -240,6 +241,7 @@ Trata_Erro:
 		
 		Dim rs As Recordset
 		Dim sSQL As String
+		Dim bTrans As Boolean
 		
 		
 		On Error GoTo Trata_Erro
@@ -250,7 +252,9 @@ Trata_Erro:
 		sSQL = sSQL & "creCodEmpresa = '" & fSqlTexto(mcreCodEmpresa) & "'"
 		sSQL = sSQL & " AND "
 		sSQL = sSQL & "creCodCurso = '" & fSqlTexto(mcreCodCurso) & "'"
-        ' If the insert below fails, the row removed here is already gone and Retorno is 2.
+        ' If the insert below fails, the delete here is rolled back and Retorno is 2.
+        mvarCn.BeginTrans()
+        bTrans = True
         mvarCn.Execute(sSQL, , ADODB.CommandTypeEnum.adCmdText Or ADODB.ExecuteOptionEnum.adExecuteNoRecords)
 
         sSQL = "INSERT INTO TRN_CURSO_EXTERNO"
@@ -268,11 +272,18 @@ Trata_Erro:
 
         mvarCn.Execute(sSQL, , ADODB.CommandTypeEnum.adCmdText Or ADODB.ExecuteOptionEnum.adExecuteNoRecords)
 
+        mvarCn.CommitTrans()
+        bTrans = False
+
         mvarRetorno = 0
 		
 Termina: 
 		
 		On Error Resume Next
+		
+		If bTrans Then
+			mvarCn.RollbackTrans()
+		End If
 		
 		If Not (rs Is Nothing) Then
 			rs.Close()
