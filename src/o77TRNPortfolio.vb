@@ -201,6 +201,7 @@ Trata_Erro:
         ' one open set at a time.
         If Not mvarDset Is Nothing Then
             mvarDset.Close()
+            mvarDset = Nothing
         End If
 
         lSQL = "SELECT *"
@@ -323,7 +324,7 @@ Trata_Erro:
             lSQL = lSQL & "'" & Replace(mprtCodPrestador, "'", "''") & "',"
             lSQL = lSQL & "'" & Replace(mprtCodCurso, "'", "''") & "',"
             lSQL = lSQL & "'" & CR77Lib.oLib.CR_fCheckTexto(mprtTituloCurso) & "',"
-            lSQL = lSQL & mprtCargaHoraria & ","
+            lSQL = lSQL & mprtCargaHoraria.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
             ' The description is stored as twelve 250-character slices (prtDescricao, then
             ' prtDescricao1 to prtDescricao11), so at most 3000 characters are kept. A
             ' 600-character text fills slices 1-250, 251-500 and 501-600, and the remaining
@@ -351,7 +352,7 @@ Trata_Erro:
         Else
             lSQL = "UPDATE TRN_FORNECEDOR_PORTFOLIO SET "
             lSQL = lSQL & "prtTituloCurso = '" & CR77Lib.oLib.CR_fCheckTexto(mprtTituloCurso) & "',"
-            lSQL = lSQL & "prtCargaHoraria = " & mprtCargaHoraria & ","
+            lSQL = lSQL & "prtCargaHoraria = " & mprtCargaHoraria.ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
             lSQL = lSQL & "prtDescricao = '" & CR77Lib.oLib.CR_fCheckTexto(Mid(mprtDescricao, 1, 250)) & "',"
             lSQL = lSQL & "prtDescricao1 = '" & CR77Lib.oLib.CR_fCheckTexto(Mid(mprtDescricao, 251, 250)) & "',"
             lSQL = lSQL & "prtDescricao2 = '" & CR77Lib.oLib.CR_fCheckTexto(Mid(mprtDescricao, 501, 250)) & "',"

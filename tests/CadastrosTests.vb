@@ -541,6 +541,12 @@ Public Class CadastrosTests
                        Assert.Equal({"BC2|Curso avançado"}, Linhas(port.Grid1).Skip(1))
                        Assert.Equal({"BF1|BC2|Curso avançado|40|Sobre BC2"},
                                     Texto("SELECT prtCodPrestador, prtCodCurso, prtTituloCurso, prtCargaHoraria, prtDescricao FROM TRN_FORNECEDOR_PORTFOLIO WHERE prtCodPrestador LIKE 'B%'"))
+                       ' Hours with a decimal comma, as this locale types them.
+                       Clique(port.Grid1, LinhaDe(port.Grid1, "BC2"))
+                       Programa.Clica(port, "EDITA")
+                       port.txCH.Text = "1,5"
+                       Programa.Clica(port, "SALVA")
+                       Assert.Equal({"1.5"}, Texto("SELECT prtCargaHoraria FROM TRN_FORNECEDOR_PORTFOLIO WHERE prtCodPrestador LIKE 'B%'"))
                        Programa.Clica(port, "SAI")
 
                        Clique(tela.Grid1, LinhaDe(tela.Grid1, "BF1"))
