@@ -364,6 +364,9 @@ Friend Class o77TRNSolicTrein
         End If
 
         ' Drops the previous result set so that LeProximo cannot keep stepping through old rows.
+        If Not mvarDset Is Nothing Then
+            If (mvarDset.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then mvarDset.Close()
+        End If
         mvarDset = Nothing
 
         pSql = "SELECT *"
@@ -509,7 +512,8 @@ Private Sub Class_Initialize_VB6()
 End Sub
 Private Sub Class_Terminate_VB6()
     On Error Resume Next
-    ' Only the result set reference is released; the connection belongs to whoever set BDConexao.
+    ' Only the result set is closed and released; the connection belongs to whoever set BDConexao.
+    If Not mvarDset Is Nothing Then mvarDset.Close()
     mvarDset = Nothing
 End Sub
 Sub New()
