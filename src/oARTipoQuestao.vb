@@ -283,6 +283,7 @@ Trata_Erro:
 
     If mvarTipoBanco = -1 Then
       VBLibrary.VB6Methods.MsgBox6("oARQuestoes:Tipo do Banco de Dados não informado!", MsgBoxStyle.Critical, "Método: ProximoRegistro")
+      ProximoRegistro = -1
       Exit Function
     End If
 
@@ -409,7 +410,7 @@ Trata_Erro:
 
     ' Negative counts are stored as 0. Otherwise the value goes through the string "0" & value
     ' before conversion back to a number, so 3 becomes "03" and then 3.
-    If mvarDset.Fields("atqNroColunas").Value < 0 Then
+    If IsDBNull(mvarDset.Fields("atqNroColunas").Value) OrElse mvarDset.Fields("atqNroColunas").Value < 0 Then
       matqNroColunas = 0
     Else
       matqNroColunas = 0 & mvarDset.Fields("atqNroColunas").Value
