@@ -152,6 +152,7 @@ Trata_Erro:
 
     If mvarTipoBanco = -1 Then
       VBLibrary.VB6Methods.MsgBox6("oARQuestoes:Tipo do Banco de Dados não informado!", MsgBoxStyle.Critical, "Método: ProximoRegistro")
+      ProximoRegistro = -1
       Exit Function
     End If
 
