@@ -145,6 +145,7 @@ Friend Class oBibAcervo
 
         ' Closes the set from an earlier call before a new one replaces it.
         If Not mvarDset Is Nothing Then mvarDset.Close()
+        mvarDset = Nothing
 
         vSql = "SELECT  * "
         vSql = vSql & " FROM TRN_BIB_ACERVO "
