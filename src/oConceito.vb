@@ -107,6 +107,7 @@ Friend Class oConceito
 
         ' Closes the set from an earlier call before a new one replaces it.
         If Not mvarDset Is Nothing Then mvarDset.Close()
+        mvarDset = Nothing
 
         vSql = "SELECT * FROM TRN_CONCEITO"
 
