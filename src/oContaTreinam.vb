@@ -197,6 +197,7 @@ ErrorHandler:
         CR77Lib.oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Método: BuscaChave")
         mvarBuscaChave = False
         BuscaChave = False
+        mvarRetorno = 2
         ' Both paths reach DestroziRset, so the lookup recordset is closed on success and on
         ' error.
         Resume DestroziRset
