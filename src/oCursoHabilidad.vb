@@ -366,7 +366,11 @@ Erro_Salva:
             mchcCodHabilidade = mvarDset.Fields("chcCodHabilidade").Value
         End If
 
-        mcadDenominacao = mvarDset.Fields("cadDenominacao").Value
+        If IsDBNull(mvarDset.Fields("cadDenominacao").Value) Then
+            mcadDenominacao = ""
+        Else
+            mcadDenominacao = mvarDset.Fields("cadDenominacao").Value
+        End If
         If IsDBNull(mvarDset.Fields("cadOrigem").Value) Then
             mcadOrigem = 0
         Else
