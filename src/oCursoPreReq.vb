@@ -341,7 +341,7 @@ Erro_BuscaChave:
         End If
 
         '--- executo o SQL
-        mvarCn.Execute(wSQL, )
+        If wSQL <> "" Then mvarCn.Execute(wSQL, )
 
         mvarRetorno = 0
 Sai:
