@@ -663,6 +663,7 @@ Erro_Exclui: CR77Lib.oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Método
             lvSql = lvSql & "  AND ievCodCurso='" & fTextoSql(mtceCodCurso) & "'"
             lvSql = lvSql & "  AND ievCodEvento='" & fTextoSql(mtceCodEvento) & "'"
             lvSql = lvSql & "  AND ievCodDisciplina='00000000'"
+            sFechaRec(lrec)
             lrec = mvarCn.Execute(lvSql, , 0)
             If lrec.EOF = False Then
                 If IsDbnull(lrec.Fields("S").Value) Then
@@ -714,6 +715,7 @@ Erro_Exclui: CR77Lib.oErr.CR_TrataErros(Err.Number, Err.Description, 0, "Método
             lvSql = lvSql & "  AND ievCodCurso='" & fTextoSql(mtceCodCurso) & "'"
             lvSql = lvSql & "  AND ievCodEvento='" & fTextoSql(mtceCodEvento) & "'"
             lvSql = lvSql & "  AND ievCodDisciplina<>'00000000'"
+            sFechaRec(lrec)
             lrec = mvarCn.Execute(lvSql, , 0)
             If lrec.EOF = False Then
                 If IsDbnull(lrec.Fields("S").Value) Then
@@ -778,6 +780,7 @@ FALSOA: 'Custo Despesas com Instrutores=0
         lvSql = lvSql & "  AND ercCodEmpresa='" & fTextoSql(mtceCodEmpresa) & "'"
         lvSql = lvSql & "  AND ercCodCurso='" & fTextoSql(mtceCodCurso) & "'"
         lvSql = lvSql & "  AND ercCodEvento='" & fTextoSql(mtceCodEvento) & "'"
+        sFechaRec(lrec)
         lrec = mvarCn.Execute(lvSql, , 0)
         If lrec.EOF = False Then
             ' Prefixing "0" turns a NULL sum into "0", so a session without resources gives 0 and
@@ -797,6 +800,7 @@ FALSOB: 'Custo Despesas com Recursos=0
         lvSql = lvSql & "  WHERE eveCodEmpresa='" & fTextoSql(mtceCodEmpresa) & "'"
         lvSql = lvSql & "  AND eveCodCurso='" & fTextoSql(mtceCodCurso) & "'"
         lvSql = lvSql & "  AND eveCodEvento='" & fTextoSql(mtceCodEvento) & "'"
+        sFechaRec(lrec)
         lrec = mvarCn.Execute(lvSql, , 0)
         ' Without a session row or a venue code there is no venue cost, and the routine ends.
         If lrec.EOF OrElse IsDbnull(lrec.Fields("eveCodLocal").Value) Then
@@ -805,6 +809,7 @@ FALSOB: 'Custo Despesas com Recursos=0
         lvSql = "SELECT locCusto FROM TRN_LOCAL"
         lvSql = lvSql & " WHERE "
         lvSql = lvSql & " locCodLocal ='" & fTextoSql(lrec.Fields("eveCodLocal").Value) & "'"
+        sFechaRec(lrec)
         lrec = mvarCn.Execute(lvSql, , 0)
         If lrec.EOF = True Then
             GoTo FIM
@@ -878,6 +883,13 @@ FIM_ERRO:
         ' becomes O''Neil.
         fTextoSql = Replace(pTexto, "'", "''")
     End Function
+
+    Private Sub sFechaRec(ByRef pRec As ADODB.Recordset)
+        If Not pRec Is Nothing Then
+            pRec.Close()
+        End If
+        pRec = Nothing
+    End Sub
 	
     Private Sub Class_Initialize_VB6()
 	End Sub
