@@ -526,10 +526,13 @@ Erro_Declaracao:
 
         'Verificar se o local está ocupado
         'para este dia/período
+        mvarRetorno = 0
         If fVerificaDataHora(pCodLocal) Then
             VB6Methods.MsgBox6("Local sendo utilizado para esta Data e horário!", MsgBoxStyle.Critical, "Aviso")
-            Exit Sub
+            mvarRetorno = 2
+            GoTo Final
         End If
+        If mvarRetorno = 2 Then GoTo Final
 
         If (pInclui = 1) Then
 
@@ -733,7 +736,7 @@ Erro_Declaracao:
                 .Titulo = "" & pRst.Fields("crsTituloCurso").Value
                 .CodArea = "" & pRst.Fields("crsArea").Value
                 .CargaHoraria = CR_fFormataValor(pRst.Fields("crsCargaHoraria").Value)
-                .Cidade = pRst.Fields("eveCidade").Value
+                .Cidade = "" & pRst.Fields("eveCidade").Value
                 .Estado = "" & pRst.Fields("eveEstado").Value
                 .Pais = "" & pRst.Fields("evePais").Value
                 .dtInicio = pDtIni
