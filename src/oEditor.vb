@@ -98,6 +98,7 @@ Friend Class oEditor
 		' LeProximo loop.
 		If Not mvarDset Is Nothing Then
 			mvarDset.Close()
+			mvarDset = Nothing
 		End If
 		
 		IStrSql = "SELECT * FROM " & mvarEsquema & "TRN_BIB_EDITOR "
@@ -154,12 +155,12 @@ Erro_Execute:
 				iModo = 1
 			Else 
 				mvarRetorno = 45
-				Exit Sub
+				GoTo Libera
 			End If
 		Else 
 			If pModo = 1 Then
 				mvarRetorno = 45
-				Exit Sub
+				GoTo Libera
 			Else 
 				iModo = 0
 			End If
@@ -167,7 +168,7 @@ Erro_Execute:
 		
 		'Grava os dados
 		If iModo = 1 Then
-			IStrSql = "INSERT INTO TRN_BIB_EDITOR("
+			IStrSql = "INSERT INTO " & mvarEsquema & "TRN_BIB_EDITOR("
 			IStrSql = IStrSql & "edtCodEditor,"
 			IStrSql = IStrSql & "edtNome,"
 			IStrSql = IStrSql & "edtEndereco)"
@@ -177,7 +178,7 @@ Erro_Execute:
 			IStrSql = IStrSql & "'" & Replace(medtNome, "'", "''") & "',"
 			IStrSql = IStrSql & "'" & Replace(medtEndereco, "'", "''") & "')"
 		Else 
-			IStrSql = "UPDATE TRN_BIB_EDITOR SET "
+			IStrSql = "UPDATE " & mvarEsquema & "TRN_BIB_EDITOR SET "
 			IStrSql = IStrSql & " edtNome ='" & Replace(medtNome, "'", "''") & "',"
 			IStrSql = IStrSql & " edtEndereco ='" & Replace(medtEndereco, "'", "''") & "'"
 			IStrSql = IStrSql & " WHERE "
