@@ -172,7 +172,7 @@ Friend Class oEventoPartic
         Set(ByVal Value As ADODB.Connection)
             mvarCn = Value
             '----retira a opção TOTAL, se definida anteriormente
-            TotalSet = True
+            TotalSet = False
         End Set
     End Property
     Public ReadOnly Property Retorno() As Short
