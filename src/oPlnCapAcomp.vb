@@ -312,7 +312,13 @@ NaoComportamento:
         vSql = vSql & " AND pcaCodHabilConhecimento ='" & Replace(mpcaCodHabilConhecimento, "'", "''") & "'"
         vSql = vSql & " AND pcaCodCurso='" & Replace(mpcaCodCurso, "'", "''") & "'"
         vSql = vSql & " AND pcaCodEvento='" & Replace(mpcaCodEvento, "'", "''") & "'"
-        If mvarCn.Execute(vSql, , 0).EOF Then
+        Dim vRsChave As ADODB.Recordset
+        Dim vSemChave As Boolean
+        vRsChave = mvarCn.Execute(vSql, , 0)
+        vSemChave = vRsChave.EOF
+        vRsChave.Close()
+        vRsChave = Nothing
+        If vSemChave Then
             If pModo = 1 Or pModo = -1 Then
                 vInserir = 1
             Else
