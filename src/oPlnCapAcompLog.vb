@@ -11,8 +11,8 @@ Friend Class oPlnCapAcompLog
     Implements IDisposable
 
     ''' <summary>
-    ''' These hold the result of the last BuscaChave and whether one succeeded. Salva relies on both
-    ''' instead of querying.
+    ''' These hold whether the key exists, as of the last BuscaChave or Salva, and whether a lookup
+    ''' succeeded. Salva relies on both instead of querying.
     ''' </summary>
     Private mvarChaveExiste As Boolean
     Private mvarBuscaChave As Boolean
@@ -303,6 +303,7 @@ TrataErro:
             vSql = vSql & " AND pclRevisao = " & mpclRevisao
         End If
         Call mvarCn.Execute(vSql)
+        mvarChaveExiste = True
         mvarRetorno = 0
 ExitSub:
         Exit Sub
