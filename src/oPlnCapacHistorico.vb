@@ -204,8 +204,6 @@ Friend Class oPlnCapacHistorico
 		'Criar o Set
 		'UPGRADE_WARNING: Execute tem um novo comportamento. Clique aqui para obter mais informações: 'ms-help://MS.VSCC.2003/commoner/redir/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DEDAF088CC7"'
               mvarDset = mvarCn.Execute(str_Renamed, , 0)
-        'UPGRADE_WARNING: Execute tem um novo comportamento. Clique aqui para obter mais informações: 'ms-help://MS.VSCC.2003/commoner/redir/redirect.htm?keyword="9B7D5ADD-D8FE-4819-A36C-6DEDAF088CC7"'
-              mvarDset = mvarCn.Execute(str_Renamed, , 0)
 
 		' An empty result leaves the properties unchanged, with Retorno = 1.
 		If mvarDset.EOF Then
