@@ -268,6 +268,7 @@ Friend Class oPreReqCurso
 		' before the new query replaces it.
 		If Not mvarDset Is Nothing Then
 			mvarDset.Close()
+			mvarDset = Nothing
 		End If
 		wSQL = "SELECT *"
 		wSQL = wSQL & " FROM TRN_PREREQ_ATR,TRN_ATRIBUTO"
@@ -473,6 +474,7 @@ ExcluiAtrErr:
 		On Error GoTo MontaSetFatErr
 		If Not mvarDset Is Nothing Then
 			mvarDset.Close()
+			mvarDset = Nothing
 		End If
 		wSQL = "SELECT *"
 		wSQL = wSQL & " FROM TRN_PREREQ_FAT, FATOR"
