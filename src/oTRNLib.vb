@@ -131,7 +131,7 @@ Erro:
         ' the same course still count.
         sSql = sSql & " AND (eveCodEmpresa <> '" & fSqlTexto(pCodEmpresa) & "'"
         sSql = sSql & " OR eveCodCurso <> '" & fSqlTexto(pCodCurso) & "'"
-        sSql = sSql & " OR eveCodEvento <> '" & fSqlTexto(pCodEvento) & " ')"
+        sSql = sSql & " OR eveCodEvento <> '" & fSqlTexto(pCodEvento) & "')"
         ' Inclusive overlap test: an event that starts on pDtF or ends on pDtI counts as a clash.
         sSql = sSql & " AND eveDataInicio <=" & oLib.CR_FormatData(pDtF, mvarTipoBanco)
         sSql = sSql & " AND eveDataTermino >=" & oLib.CR_FormatData(pDtI, mvarTipoBanco)
@@ -226,6 +226,8 @@ Erro:
             sSql = sSql & " AND CodHorario ='" & fSqlTexto(cod_hor) & "'"
             sSql = sSql & " AND DiaSemana = " & CStr(cod_resp)
 
+            If Not rs Is Nothing Then rs.Close()
+            rs = Nothing
             rs = mvarCn.Execute(sSql)
 
             'O horário foi encontrado
@@ -291,6 +293,8 @@ Erro:
                 sSql = sSql & " AND edtCodEvento = evpCodEvento"
                 sSql = sSql & " AND evpCodPessoa = " & CStr(pCodPessoa)
 
+                If Not rsOutros Is Nothing Then rsOutros.Close()
+                rsOutros = Nothing
                 rsOutros = mvarCn.Execute(sSql)
 
                 While Not rsOutros.EOF
@@ -397,6 +401,8 @@ Erro:
             sSql = sSql & " AND cprCodEmpresa='" & fSqlTexto(pEmp) & "'"
             sSql = sSql & " AND cprCodCurso='" & fSqlTexto(pCdCurso) & "'"
             sSql = sSql & " AND CodPessoa=" & CStr(pCdPess)
+            rs.Close()
+            rs = Nothing
             rs = mvarCn.Execute(sSql)
 
             If rs.EOF Then
@@ -794,6 +800,7 @@ Erro:
         ' Branches with filHabilitado null or 0 are listed.
         sSql = sSql & " WHERE filCodEmpresa = '" & fSqlTexto(pEmp) & "' AND (filHabilitado Is Null OR filHabilitado = 0)"
         rs = mvarCn.Execute(sSql)
+        If rs Is Nothing Then Exit Sub
 
         ' An empty result shows message 149 and leaves the list empty, without "TODAS".
         If rs.EOF Then
@@ -827,6 +834,7 @@ Erro:
         ' is the lowest code.
         sSql = "SELECT * FROM EMPRESA WHERE (empReserva Is Null Or empReserva <> '1') ORDER BY empCodEmpresa"
         rs = mvarCn.Execute(sSql)
+        If rs Is Nothing Then Exit Sub
 
         While Not rs.EOF
 
