@@ -23,7 +23,7 @@ Friend Class f76AcervoImprime
 		If optOpc(1).Value = True Then
 			Report1.SelectionFormula = "{TRN_BIB_ACERVO.bibCodObra} = " & T_bibCodObra
 		End If
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		
         Report1.ReportFileName = CR_f76MontaNomeExterno("rtacer", False, 0)
 		

@@ -139,7 +139,7 @@ Friend Class f76Conceitos
 				Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 				
 				Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
-				Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+				Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 				Report1.ReportFileName = CR_f76MontaNomeExterno("rtconc", False, 0)
 				If Not Report1.Action(1) Then
 					Call oErr.CR_ExibeErros(Report1.CodErro, Report1.MsgErro, 16, "Impressão", 0)

@@ -129,7 +129,7 @@ Friend Class f76ContaTreinamento
 
                 With Report1
                     .LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
-                    .SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                    .SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
                     .ReportFileName = CR_f76MontaNomeExterno("rtcttr", False, 0)
 
                     If Not .Action(1) Then

@@ -45,7 +45,7 @@ Partial Friend Class f76CursoImprime
 		' Item 1 is "Seleção Corrente", disabled on load when T_crsCodCurso is blank.
 		If optOpc.Item(1).Value = True Then
 			' Só a Seleção Corrente
-			sSelForm = sSelForm & " AND {TRN_CURSO.crsCodCurso} = '" & Trim(T_crsCodCurso) & "'"
+			sSelForm = sSelForm & " AND {TRN_CURSO.crsCodCurso} = '" & Replace(Trim(T_crsCodCurso), "'", "''") & "'"
 		Else
 			' A null crsHabilitado is treated the same as 0.
 			sSelForm = sSelForm & " AND (IsNull({TRN_CURSO.crsHabilitado}) or {TRN_CURSO.crsHabilitado} = 0)"
@@ -53,7 +53,7 @@ Partial Friend Class f76CursoImprime
 
 		Report1.SelectionFormula = sSelForm
 
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 		If T_Opcoes.CursoPorDisciplina = True Then
 			' Inverse mapping: True sends 0, False sends 1, both to formula slot 3.
 			Report1.SetFormula("TipoDiscipl= 0", 3)

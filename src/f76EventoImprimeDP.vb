@@ -29,7 +29,7 @@ Partial Friend Class f76EventoImprimeDP
         End If
         Report1.SelectionFormula = sSelFml
 
-        Report1.SetFormula("NomEmpr= '" & CR77LibLogin.HSIS.NomeEmpresa & "'" & "", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(CR77LibLogin.HSIS.NomeEmpresa, "'", "''") & "'" & "", 0)
         Report1.SetFormula("TipoCusto= " & 0, 1)
         Report1.SetFormula("CustomID= '" & CR77LibLogin.HSIS.CustomID & "'", 2)
 

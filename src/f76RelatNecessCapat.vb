@@ -97,7 +97,7 @@ On Error GoTo L1
         .SelectionFormula = Formula
         ' The indexes 0 to 2 and the names NomEmpr, LotInic and LotFinal must match the formula
         ' fields in the report file.
-        .SetFormula("NomEmpr= '" & Me.sNomEmp & "'", 0)
+        .SetFormula("NomEmpr= '" & Replace(Me.sNomEmp, "'", "''") & "'", 0)
         .SetFormula("LotInic= '" & txLotacI.Text & "'", 1)
         .SetFormula("LotFinal= '" & txLotacF.Text & "'", 2)
 

@@ -98,7 +98,7 @@ Dim p_dtFim As Object = Nothing
         s_Formula = s_Formula & " AND {TRN_CUSTO_EVENTO.tceTipoLancamento} = 'R'"
     End If
     Report1.SelectionFormula = s_Formula
-    Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+    Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
     Report1.SetFormula("PeriodoI= '" & p_dtInicio & "'", 1)
     Report1.SetFormula("PeriodoF= '" & p_dtFim & "'", 2)
     Report1.SetFormula("Conta1= " & txContaI.Text, 3)

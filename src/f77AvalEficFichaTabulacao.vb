@@ -134,7 +134,7 @@ Err_Carga:
         'Definição da fórmula de seleção do Cabeçalho
         Report1.SelectionFormula = "{TRN_AVALEFIC_TABIMP.etiNroEstacao} = " & HSIS.NroEstacao
 
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 
         Report1.SetFormula(("PeriodoInic= '" & PerIni & "'"), 1)
         Report1.SetFormula(("PeriodoFim= '" & PerFim & "'"), 2)

@@ -76,7 +76,7 @@ L0:
         Me.MousePointer = VBLibrary.VBRUN.MousePointerConstants.vbHourglass
 
         Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
-        Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+        Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
         Report1.ReportFileName = CR_f76MontaNomeExterno(lstRelat.List(lstRelat.ListIndex), False, 0)
 
         If Report1.Action(1) = False Then

@@ -108,7 +108,7 @@ Friend Class f77RelatGerParticipacoes
 
 		Report1.SelectionFormula = wSelecao
 				
-		Report1.SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+		Report1.SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
 
 		Report1.SetFormula("DataIni= '" & txeDataIni.FormattedText & "'", 1)
 		Report1.SetFormula("DataFim= '" & txeDataFim.FormattedText & "'", 2)

@@ -78,7 +78,7 @@ Friend Class fInstrutorGuia
                 With Report1
                     .LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
                     .SelectionFormula = "{TRN_INSTRUTOR.itrCodEmpresa} = '" & P_EmpCurso & "'"
-                    .SetFormula("NomEmpr= '" & HSIS.NomeEmpresa & "'", 0)
+                    .SetFormula("NomEmpr= '" & Replace(HSIS.NomeEmpresa, "'", "''") & "'", 0)
                     .ReportFileName = CR_f76MontaNomeExterno("rtinst", False, 0)
 
                     If Not .Action(1) Then
