@@ -250,7 +250,7 @@ Trata_Erro:
     Private Sub cmdExcHab_Click() Handles cmdExcHab.Click
         ' The privilege check runs before the confirmation. A No answer leaves the data and the
         ' cursor untouched.
-        If CR_f76ChecaUsrPriv(T_Priv.CadCurso, 2, 0) Then
+        If CR_f76ChecaUsrPriv(T_Priv.CadCurso, 3, 0) Then
             If oErr.CR_Msg(12, 292, "Confirmação") = MsgBoxResult.Yes Then
                 Me.MousePointer = VBRUN.MousePointerConstants.vbHourglass
                 With oCrsHab
