@@ -472,6 +472,7 @@ TrataErro:
         wSQL = wSQL & " WHERE ariCodEmpresa ='" & pEmp & "'"
         wSQL = wSQL & " AND ariCodFicha='" & mfadCodFicha & "'"
         wSQL = wSQL & " AND ariCodQuestao=" & mfadCodQuestao
+        mvarCn.Execute(wSQL)
 
 
         'j std - exclusão em cascata
