@@ -416,7 +416,7 @@ ErrorHandler:
       End If
       ' A negative value becomes 0. Otherwise a "0" is prefixed and the text is converted back on
       ' assignment, e.g. 3 gives "03", which becomes 3.
-      If mvarDset.Fields("etqNroColunas").Value < 0 Then
+      If IsDBNull(mvarDset.Fields("etqNroColunas").Value) OrElse mvarDset.Fields("etqNroColunas").Value < 0 Then
          metqNroColunas = 0
       Else
          metqNroColunas = 0 & mvarDset.Fields("etqNroColunas").Value
