@@ -44,11 +44,12 @@ L0:
         pSQL = ""
         Exit Sub
 L1:
-        ' A return value of 5 resumes at the statement after the one that failed. Any other value
+        ' A return value of 5 resumes at the statement after the one that failed, unless the query
+        ' failed and left no recordset. Any other value
         ' goes to L0, which closes the recordset and leaves.
         Select Case oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Carrega Lotações")
             Case 5 'retorno em caso de erro
-                Resume Next
+                If Not adotemp Is Nothing Then Resume Next
         End Select
         Resume L0
     End Sub
@@ -81,7 +82,7 @@ L0:
 L1:
         Select Case oErr.CR_TrataErros(Err.Number, ErrorToString(), 0, "Carrega Situações")
             Case 5 'retorno em caso de erro
-                Resume Next
+                If Not adotemp Is Nothing Then Resume Next
         End Select
         Resume L0
     End Sub
