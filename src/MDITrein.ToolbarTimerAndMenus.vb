@@ -184,7 +184,7 @@ TrataErro:
 
         ' Idle seconds are whole and rounded. For example, GetTickCount 125400 with dwTime 120000
         ' gives 5400 ms, which becomes 5.
-        iTempo = CShort(Math.Min(CDbl(FormatNumber((CR77LibWAPI.GetTickCount() - LInputInfo.dwTime) / 1000, 0)), Short.MaxValue))
+        iTempo = Math.Min(CDbl(FormatNumber((CR77LibWAPI.GetTickCount() - LInputInfo.dwTime) / 1000, 0)), Short.MaxValue)
 
         ' Lock checks run only while unlocked. Once locked, each tick goes straight to the unlock
         ' attempt further down.

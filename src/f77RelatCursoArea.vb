@@ -134,7 +134,7 @@ L1:
 L0:     Dim I As Short
         I = CR77Lib.oErr.CR_ExibeErros(Err.Number, Err.Description, 16, "Operação", 0)
         If Not rs Is Nothing Then
-            If rs.State <> 0 Then rs.Close()
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
         End If
     End Sub
 

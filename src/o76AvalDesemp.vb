@@ -338,7 +338,7 @@ MontaSet_Erro:
 
 Salva_Fim:
     If Not dso Is Nothing Then
-      If dso.State = 1 Then dso.Close()
+      If dso.State = ADODB.ObjectStateEnum.adStateOpen Then dso.Close()
     End If
     dso = Nothing
     Exit Sub
