@@ -474,7 +474,6 @@ TrataErro:
         cbTreinamento.AddItem("Trein. Solda Elétrica")
         cbTreinamento.ListIndex = -1
 
-        ' #26238
         cbPeriodicidadeVencimento.AddItem("0-Sem Controle Vcto.")
         cbPeriodicidadeVencimento.AddItem("1-Trimestral")
         cbPeriodicidadeVencimento.AddItem("2-Semestral")
