@@ -31,14 +31,12 @@ Partial Friend Class f77SelPartTreinColetiva
     Private iDiasFimCtr As Short
     Private sMens As String = ""
     Private llCompetResc As Integer
-    'SS65593
     Private lsDtCompetResc As String = ""
     Private DT As TD_ParamPessoa
     Private ldInIAqs
     Private ldFimAqs
     Private oSelRsc As New o77SelecRescisaoNew
     
-    'T70990
     Private sArea As String = ""
     ''' <summary>
     ''' Filled once per enrolment run. Its dates drive every check in fConsisteInscricao.
@@ -104,7 +102,6 @@ Partial Friend Class f77SelPartTreinColetiva
                     GoTo cSaiConiste
                 End If
 
-                'BS53473
                 If Not T_Main.oTRNObj.TRN_fConsisteDatasEvento(P_EmpCurso, T_evpCodCurso, T_evpCodEvento, oEve.DataInicio, oEve.DataTermino, _
                             T_evpCodPessoa, DtIniConfl, DtFimConfl) Then
                     'inconsistente
@@ -291,7 +288,6 @@ cSaiConiste:
                 .CodGPS = txCodGPS.Text
             End If
 
-            'T70990
             .CodArea = txArea.Text & ""
             .MontaSetSelColet(CR77LibLogin.HSIS.CodEmpresa)
             lsSituative = ""
@@ -439,12 +435,11 @@ TrataErro:
                     Else
                         PL1.SqlOrdCod = "ORDER BY TO_NUMBER(Codcargo) ASC"
                     End If
-                Else 'T21844
+                Else
                     PL1.SqlOrdCod = "ORDER BY Codcargo ASC"
                 End If
                 PL1.SqlOrdAlfa = "ORDER BY Denominacao ASC"
 
-                'T70990
             Case 11
                 'seleciona área
                 PL1.Tipo = CRPLst80.crEnumTipoPickList.lcPlTabela
@@ -457,18 +452,16 @@ TrataErro:
                 PL1.SqlOrdCod = "ORDER BY CodArea ASC"
 
 
-            Case 12 'BOPS 1862 - Atualiza tipos de contrato para o eSocial.
+            Case 12 'Atualiza tipos de contrato para o eSocial.
                 'seleciona tipo de contrato TRCT/HomologNet
                 PL1.Titulo = "Tipo de Contrato TRCT/HomologNet "
                 PL1.Sql = "TPCTTRCT"
 
-                'BOPS 1862
             Case 13
                 'seleciona causas para o HomologNet
                 PL1.Titulo = "Rescisão: causas para HomologNet "
                 PL1.Sql = "TPAFHNET"
 
-                'BOPS 1862
             Case 14
                 'seleciona causas para o eSocial
                 PL1.Titulo = "Rescisão: causas para o eSocial "
@@ -515,7 +508,6 @@ TrataErro:
 
         CR77LibView.CR_fSetProgresso("Inicializando...", 0, "", "", 0)
 
-        'SS66437
         With oEve
             ' The event is loaded once before the loop. fConsisteInscricao reads its DataInicio
             ' and DataTermino for every row.
@@ -714,7 +706,6 @@ ErrorHandler:
         cbCond.AddItem("Diferente de")
         cbCond.ListIndex = 0
 
-        'T70990
         lblCdGrps.Caption = ""
         lblArea.Caption = ""
 

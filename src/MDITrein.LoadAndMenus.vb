@@ -110,7 +110,7 @@ Partial Friend Class MDITrein
                 End If
 
                 'verificar se ha cursos com validade proxima
-                ' CH18126 - Alteração exibição de mensagem Treinamento
+                ' Alteração exibição de mensagem Treinamento
                 If CR77Lib.oModObj.CR_fVerifVctoCursos(CR77LibLogin.HSIS.CodEmpresa, 1, T_Opcoes.DiasVctoCurso) = 1 Then
                     ' Mode 1 only checks and returns 1 when courses are due within
                     ' DiasVctoCurso days. Mode 2 at the Yes answer shows the list.
@@ -225,7 +225,6 @@ Partial Friend Class MDITrein
                 FMDI.mnuCadOpc_012.Visible = True
                 .mnuCadOpc(13).Visible = True
 
-                'CH36199
                 If (HSIS.CustomID = "CST0068") Then
                     ' "&&" shows a literal ampersand in a menu caption, so this reads "Ação de
                     ' T&D".

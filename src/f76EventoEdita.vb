@@ -412,7 +412,7 @@ Trata_Erro:
                     .Pais = txPais.Text
                     .CodigoFicha = txCodFicha.Text
                     .NumeroVagas = CShort(txNroVagas.Text)
-                    ' RQ0003 - Duracao do Treinamento
+                    ' Duracao do Treinamento
                     .HrEvento = txHrEvento.Text
                     '
                     .Revisao = CShort(If(optRevisao(0).Value = True, 0, 1))
@@ -454,7 +454,7 @@ Trata_Erro:
         Me.CRTBAR1.CR_MostraTitulo(HSIS.MostraTituloTBar)
         Me.CRTBAR1.CR_SetBarra("0002000")
 
-        ' RQ0003 - Duração Treinamento
+        ' Duração Treinamento
         '
         If HSIS.CustomID <> "CST0065" Then      ' fora desta customização, invisibiliza a duração do treinamento
             Me.lblHrEvento.Visible = False
@@ -773,7 +773,7 @@ Trata_Erro:
                     ' Situacao must be between 0 and 3 to match the combo items.
                     cbSituacao.ListIndex = .Situacao
                     txNroVagas.Text = CStr(.NumeroVagas)
-                    ' RQ0003 - Duração do Treinamento
+                    ' Duração do Treinamento
                     txHrEvento.Text = VBLibrary.VB6Methods.Format6(.HrEvento, "00#:0#", 0, 0)
                     ' Revisao must be 0 (Em aberto) or 1 (OK). These are the only indexes in
                     ' optRevisao, and save writes the same mapping.

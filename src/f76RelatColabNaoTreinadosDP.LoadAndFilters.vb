@@ -152,7 +152,7 @@ Partial Friend Class f76RelatColabNaoTreinadosDP
         ' being refilled.
         Me.lstAgEventosAux.Left = Me.lstAgEventos.Left
 
-        lblMsg.Text = ""    'C1065852 - 29019
+        lblMsg.Text = ""
 
         '28989-Novas restricoes de acesso ao programa pela dataunidade e't'
         If oSegMgr.CR_Restricao = 0 Then
