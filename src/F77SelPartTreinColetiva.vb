@@ -240,7 +240,7 @@ cSaiConiste:
         'invocando depois a Rotina MontaSetSelRescisao. O conjunto
         'de Colaboradores selecionados é retornado, nro de Matricula,
         'Nome Extenso e dias de Férias
-        Dim lsSituative As String
+        Dim lsUltSituacao As String
 
         ' With ExcludePromptAndLiterals, Text is only the typed digits and is empty when nothing
         ' was typed. FormattedText includes the slashes and is what gets validated and sent.
@@ -290,15 +290,15 @@ cSaiConiste:
 
             .CodArea = txArea.Text & ""
             .MontaSetSelColet(CR77LibLogin.HSIS.CodEmpresa)
-            lsSituative = ""
+            lsUltSituacao = ""
 
             ' Rows are read until Retorno becomes non-zero. LeProximoSelColet advances to the next
             ' row.
             While .Retorno = 0
-                lsSituative = Trim(.UltSituacao)
+                lsUltSituacao = Trim(.UltSituacao)
                 ' Situation codes 4 to 11 get a leave label. Any other code, blank included, is
                 ' listed as Ativo. The row is still listed and can be ticked either way.
-                Select Case lsSituative
+                Select Case lsUltSituacao
                     Case "4"
                         List1.AddItem(.NroMatrExterno & " - " & .NomeExtenso & "  -  (Serv.Militar)")
                     Case "5"

@@ -101,10 +101,10 @@ Partial Friend Class f76RelatAperfProfissional
 	End Sub
 	
 	Private Sub sImprime()
-        Dim sParamSomou As String
+        Dim sNomeSubRel As String
         Dim sql As String
 
-        sParamSomou = ""
+        sNomeSubRel = ""
         sql = ""
 
         On Error GoTo L1
@@ -191,8 +191,8 @@ Partial Friend Class f76RelatAperfProfissional
 
         ' Each subreport needs its own logon, or it cannot reach the data source.
         For I = 0 To Report1.GetNSubreports() - 1
-            sParamSomou = Report1.GetNthSubreportName(I)
-            Report1.SubreportToChange = sParamSomou
+            sNomeSubRel = Report1.GetNthSubreportName(I)
+            Report1.SubreportToChange = sNomeSubRel
             Report1.LogOnServer(CR_oRegConexao.FonteDados, CR_oRegConexao.UserID, CR_oRegConexao.UserPWD)
         Next
 
