@@ -180,8 +180,7 @@ TrataErro:
 
             'Carrega Grid
             Dim lCur As Short
-            ' When the course has no disciplines the loop is skipped and txQHTotal keeps whatever
-            ' it showed before.
+            ' When the course has no disciplines the loop is skipped and the total shows zero.
             If .Retorno = 0 Then
                 lCur = 1
                 ldQHTot = 0
@@ -209,6 +208,8 @@ TrataErro:
                 End While
 
                 txQHTotal.Caption = VBLibrary.VB6Methods.Format6(ldQHTot, "#,##0.00", 0, 0)
+            Else
+                txQHTotal.Caption = VBLibrary.VB6Methods.Format6(0, "#,##0.00", 0, 0)
             End If
         End With
 

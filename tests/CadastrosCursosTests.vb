@@ -139,6 +139,12 @@ Public Class CadastrosCursosTests
                                                                                 Assert.Equal("5,50", d.txQHTotal.Caption)
                                                                                 ClicaCelula(d.Grid1, 2)
                                                                                 Programa.Clica(d, "EXCLUI")
+                                                                                ' With the last discipline gone the total is zero.
+                                                                                ClicaCelula(d.Grid1, 1)
+                                                                                Programa.Clica(d, "EXCLUI")
+                                                                                Assert.Equal("0,00", d.txQHTotal.Caption)
+                                                                                Escolhe("A1")
+                                                                                Programa.Clica(d, "INCLUI")
                                                                                 Programa.Clica(d, "SAI")
                                                                             End Sub)
                                               f.cmdDisciplinas.PerformClick()
