@@ -59,6 +59,7 @@ Partial Friend Class fTreinImportacao
             cmdAbre.Enabled = True
         Else
             txArqMov.Text = ""
+            cmdProcessa.Enabled = True
             frImport.Enabled = False
             cmdAbre.Enabled = False
         End If

@@ -369,7 +369,14 @@ Public Class SelecaoTests
                    tela.chkModoImport.Value = 1
                    EscolheArquivo(arquivo)
                    tela.cmdAbre.PerformClick()
+                   ' Unchecking clears the file, and Importa stays enabled.
+                   tela.chkModoImport.Value = 0
+                   Assert.True(tela.cmdProcessa.Enabled)
+                   tela.chkModoImport.Value = 1
+                   EscolheArquivo(arquivo)
+                   tela.cmdAbre.PerformClick()
                    Assert.Equal(arquivo, tela.txArqMov.Text)
+                   Assert.True(tela.cmdProcessa.Enabled)
                    ' The summary lists the log.
                    UI.OnShown(Of fResumo)(Sub(f) Depois(f, Sub() Programa.Clica(f, "SAI")))
                    tela.cmdProcessa.PerformClick()
