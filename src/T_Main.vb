@@ -87,17 +87,17 @@ Module T_Main
 End Module
 
 
-Structure TD_SuplHCTitulo
+Class TD_SuplHCTitulo
     ''' <summary>
-    ''' Shared fields keep one copy for all instances of the structure.
+    ''' A class, so each record holds its own fixed-length fields.
     ''' </summary>
-    Shared CodLotacao As New FixedString(19)
-    Dim Denominacao As String
-End Structure
-Structure TD_suplHCValores
-    Shared offSet As New FixedString(19)
-    Shared OrcAprov As New FixedString(16)
-    Shared OrcGasto As New FixedString(16)
-    Shared SupAprov As New FixedString(16)
-    Shared SupGasto As New FixedString(16)
-End Structure
+    Public CodLotacao As New FixedString(19)
+    Public Denominacao As String
+End Class
+Class TD_suplHCValores
+    Public offSet As New FixedString(19)
+    Public OrcAprov As New FixedString(16)
+    Public OrcGasto As New FixedString(16)
+    Public SupAprov As New FixedString(16)
+    Public SupGasto As New FixedString(16)
+End Class
