@@ -422,7 +422,7 @@ Erro:
 
     End Function
 
-    Public Function TRN_fGetConceito(ByVal pAprov As String, Optional ByVal pCat As Short = 0) As String
+    Public Function TRN_fGetConceito(ByVal pAprov As String, Optional ByVal pCat As Object = Nothing) As String
 
         Dim sSql As String = ""
         Dim rs As ADODB.Recordset
@@ -431,8 +431,8 @@ Erro:
 
         sSql = "SELECT * FROM TRN_CONCEITO"
         sSql = sSql & " WHERE conCodConceito='" & fSqlTexto(pAprov) & "'"
-        ' An omitted pCat arrives as 0.
-        If Not VBLibrary.VB6VariantMethods.IsMissing6(pCat) Then
+        ' An omitted pCat arrives as Nothing and any category is found.
+        If Not IsNothing(pCat) Then
             sSql = sSql & " AND conCategoria=" & CStr(pCat)
         End If
         rs = mvarCn.Execute(sSql)
