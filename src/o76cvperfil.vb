@@ -332,8 +332,7 @@ Grava_Salva:
 			sSql = sSql & "%" & CStr(mOrdemGrau) & ")"
 			
 		Else
-			' The update matches on person, group and factor only, so it sets the grade on every
-			' row of that factor for the person.
+			' The update matches the whole key, grade included, as BuscaChave does.
 			sSql = "UPDATE CRL_PESSOA_PERFIL SET "
 			sSql = sSql & "OrdemGrau = %" & CStr(mOrdemGrau)
 			sSql = sSql & " WHERE "
@@ -342,6 +341,7 @@ Grava_Salva:
 			
 			sSql = sSql & " AND CodGrupoFator =$[" & mCodGrupoFator & "]"
 			sSql = sSql & " AND CodFator =$[" & mCodFator & "]"
+			sSql = sSql & " AND OrdemGrau =%" & CStr(mOrdemGrau)
 		End If
 		
 		With CR77Lib.oSQL
